@@ -1,0 +1,120 @@
+Imports System.IO
+
+Public Class InstalledApps
+    ''' <summary>
+    ''' Flat list of pairs: each file name is followed by its full path, so a name's path is at
+    ''' IndexOf(name) + 1, and a repeated name always resolves to its first pair.
+    ''' </summary>
+    Public Shared scDefaultApps As New List(Of String)
+    Public Shared sSelectedAppPath As String
+    ''' <summary>
+    ''' Update icons for installed apps
+    ''' </summary>
+    Sub UpdateIcons()
+        Dim ico As Icon
+        Dim I As Integer, x As Integer = 1
+        Dim sIcPath, sFilename As String
+        ImageList.Images.Clear()
+        ' Items are sorted, so their order can differ from scDefaultApps; each path is found by
+        ' name.
+        For I = 0 To lvApplications.Items.Count - 1
+            sFilename = lvApplications.Items(I).Text
+            sIcPath = scDefaultApps(scDefaultApps.IndexOf(sFilename) + 1)
+            ico = GetIcon(sIcPath)
+            If ico IsNot Nothing Then : ImageList.Images.Add(ico) : End If
+            lvApplications.SmallImageList = ImageList
+            lvApplications.LargeImageList = ImageList
+            lvApplications.Items(I).ImageIndex = I
+        Next
+    End Sub
+
+    Private Sub InstalledApps_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        scDefaultApps.Clear()
+        ' Reset so a choice from an earlier showing is not passed back.
+        sSelectedAppPath = ""
+        scDefaultApps = GetDefaultApps()
+        lvApplications.Clear()
+        Dim i As Integer, namt As String
+        ' Step 2 visits only the names at even indices.
+        For i = 0 To scDefaultApps.Count - 1 Step 2
+            namt = scDefaultApps(i)
+            lvApplications.Items.Add(namt)
+        Next
+        tbInfo.Clear()
+        tbInfo.AppendText("Select application, which will open files:" & ControlChars.NewLine)
+        For Each item As ListViewItem In MainForm.Files.SelectedItems
+            tbInfo.AppendText(item.Text & " | " & item.SubItems(1).Text & ControlChars.NewLine)
+        Next
+        ofdSelectDialog.InitialDirectory = Environment.GetEnvironmentVariable("ProgramFiles")
+        Call UpdateIcons()
+
+        Me.BackColor = DarkerCol
+        Me.ForeColor = TextCol
+        lvApplications.BackColor = LighterCol
+        lvApplications.ForeColor = TextCol
+        tbInfo.BackColor = LighterCol
+        tbInfo.ForeColor = TextCol
+        btnAddApp.ForeColor = TextCol
+        btnCancel.ForeColor = TextCol
+        btnDelApp.ForeColor = TextCol
+        btnErase.ForeColor = TextCol
+        btnOK.ForeColor = TextCol
+        Me.Text = "Default Applications - " & sProgNameShort
+    End Sub
+
+    Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
+        If lvApplications.SelectedItems.Count = 0 Then
+            ' Answering No keeps the dialog open; Yes closes it with no path chosen.
+            If MessageBox.Show("None of applications were selected. Abort Execution?", "Warning", _
+                               MessageBoxButtons.YesNo, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button2) _
+                               = Windows.Forms.DialogResult.No Then Exit Sub
+        Else
+            Dim s As String = lvApplications.SelectedItems.Item(0).Text
+            Dim i As Integer = scDefaultApps.IndexOf(s) + 1
+            Dim fullPath As String = scDefaultApps(i)
+            sSelectedAppPath = fullPath
+        End If
+        Call UpdateIcons()
+        Me.Close()
+    End Sub
+
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelApp.Click
+        If lvApplications.SelectedItems.Count > 0 Then
+            ' Only the list view item goes; its pair stays in scDefaultApps but is not saved,
+            ' since only listed items are written on close.
+            lvApplications.SelectedItems.Item(0).Remove()
+        End If
+        Call UpdateIcons()
+    End Sub
+
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnErase.Click
+        lvApplications.Items.Clear()
+    End Sub
+
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddApp.Click
+        ' Show FILE Selection dialog:
+        If ofdSelectDialog.ShowDialog = Windows.Forms.DialogResult.Cancel Then Exit Sub
+        Dim selectedPath As String = ofdSelectDialog.FileName
+        ' Keeps the text after the last backslash, e.g. "C:\Apps\player.exe" gives "player.exe".
+        Dim fileName As String = selectedPath.Remove(0, selectedPath.LastIndexOf("\") + 1)
+        lvApplications.Items.Add(fileName)
+        scDefaultApps.Add(fileName)
+        scDefaultApps.Add(selectedPath)
+        Call UpdateIcons()
+    End Sub
+
+    Private Sub InstalledApps_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        Dim i As Integer
+        Dim PFile As StreamWriter
+        ' Runs on every close, Cancel included, and overwrites the file with one name line and one
+        ' path line per listed item.
+        PFile = New StreamWriter(ConfigDir & "applications.cfg")
+        For Each item As ListViewItem In lvApplications.Items
+            PFile.WriteLine(item.Text)
+            i = scDefaultApps.IndexOf(item.Text) + 1
+            PFile.WriteLine(scDefaultApps(i))
+        Next
+        PFile.Flush()
+        PFile.Close()
+    End Sub
+End Class

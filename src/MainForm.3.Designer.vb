@@ -1,0 +1,56 @@
+Partial Class MainForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents MainMenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents tsmiFile As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiEdit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiView As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiHelpMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiImportFiles As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiImportLocation As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiSaveListAs As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiExitMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiSortTracks As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents StatusStrip As System.Windows.Forms.StatusStrip
+    Friend WithEvents tsslState As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents tspbProgressBar As System.Windows.Forms.ToolStripProgressBar
+    Friend WithEvents tsslProgressLabel As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents tsslSeparator As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents tsslFilesQuota As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents tsslListName As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents tsmiAbout As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiHideFromTaskbar As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmsTrayMenu As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents tsmiTrayShowHide As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiTrayHelp As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiTrayAboutDPC As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiTrayExit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ColorDialog As System.Windows.Forms.ColorDialog
+    Friend WithEvents ByIndex As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ByName As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ByAlbum As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ByGenre As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmiAscending As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiDescending As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tstbListName As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents tsmiPlstNameButton As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents dlgImportFilesDialog As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents StatusUpdater As System.Windows.Forms.Timer
+    Friend WithEvents tssbGroupsNames As System.Windows.Forms.ToolStripSplitButton
+    Friend WithEvents tsslGroupsCount As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents tsslFilesCount As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents tsmiOpenList As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripStatusLabel1 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel2 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents tsslGroupsLabel As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents tssbDeleteGroup As System.Windows.Forms.ToolStripSplitButton
+    Friend WithEvents dlgFolderBrowserDialog As System.Windows.Forms.FolderBrowserDialog
+    Friend WithEvents WinampPanel As System.Windows.Forms.Panel
+    Friend WithEvents WinAMPStatus As System.Windows.Forms.Label
+    Friend WithEvents lblStatus As System.Windows.Forms.Label
+    Friend WithEvents lblRemaining As System.Windows.Forms.Label
+    Friend WithEvents lblTotal As System.Windows.Forms.Label
+    Friend WithEvents lblTime As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,6 @@
+Imports System.Drawing.Drawing2D
+
+Partial Public Class MainForm
+    Inherits System.Windows.Forms.Form
+
+End Class

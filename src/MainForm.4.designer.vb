@@ -1,0 +1,53 @@
+Partial Class MainForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents tsmiNowPlaying As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lblRepeat As System.Windows.Forms.Label
+    Friend WithEvents lblRandom As System.Windows.Forms.Label
+    Friend WithEvents lblVolume As System.Windows.Forms.Label
+    Friend WithEvents lblTrackPos As System.Windows.Forms.Label
+    Friend WithEvents tsmiShowPaths As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiResetFormSize As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiCenterForm As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FilesCountChangesUpdater As System.Windows.Forms.Timer
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmiLock As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiLockAll As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiLockPos As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents WinampActivityUpdater As System.Windows.Forms.Timer
+    Friend WithEvents dlgOpenPlaylistDialog As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents dlgSavePlaylistDialog As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents tsmiSettings As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents lblPlstSelectionBy As System.Windows.Forms.Label
+    Friend WithEvents btnPlstByGroup As System.Windows.Forms.Button
+    Friend WithEvents btnPlstByCol As System.Windows.Forms.Button
+    Friend WithEvents pbEnqueuingPaused As System.Windows.Forms.PictureBox
+    Friend WithEvents btnAllGroups As System.Windows.Forms.Button
+    Friend WithEvents btnAllColors As System.Windows.Forms.Button
+    Friend WithEvents tsmiShowLyrics As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmiAlwaysShowTrayIcon As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiLockSize As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiMainMenuSelectAll As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tssbLyrics As System.Windows.Forms.ToolStripSplitButton
+    Friend WithEvents cmsFiles As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents tsmiPlayWithWinamp As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiPlayWith As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ChooseYouDefaultApplicationToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem9 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmiSelectAll As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmiEditTags As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiDelete As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmiMainMenuDeleteSelected As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmiMainMenuDeleteAllButSelected As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiDeleteBut As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiInvertSelection As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiMainMenuEditTags As System.Windows.Forms.ToolStripMenuItem
+End Class

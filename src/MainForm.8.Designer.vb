@@ -1,0 +1,49 @@
+Partial Class MainForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents tsmiSelectButWhere As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator15 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator16 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cmsColors As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents NewUserDefinedColorToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DeleteColorToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator17 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmiNoUserDefinedColors As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ResetColumnsSizeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator18 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmiUpdateList As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator19 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripStatusLabel3 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents tsmiEnqueuingFilesCount As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel5 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents tsmiTrayStartEnq As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiTrayStopEnq As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator20 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmiTrayShowCurrTrack As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator21 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmiTrayWinampOther As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiTrayVolumeUp As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiTrayVolumeDown As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiTrayBalanceLeft As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiTrayBalanceRight As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiTrayRating As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiTrayRating5 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiTrayRating4 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiTrayRating3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiTrayRating2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiTrayRating1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiTrayRating0 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiTrayShowCurrInExplorer As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiMainMenuSelectCurr As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator22 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmiTrayIfYouLikeDPC As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiIfYouLikeDPC As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiTrayBalanceCenter As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TrayMenuUpdater As System.Windows.Forms.Timer
+    Friend WithEvents FormWinStateRestoringReset As System.Windows.Forms.Timer
+    Friend WithEvents ManageMonitoredFoldersToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SynchronizationToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents fswWatcher As System.IO.FileSystemWatcher
+    Public WithEvents TrayIcon As System.Windows.Forms.NotifyIcon
+    Friend WithEvents FilesCreatedUpdater As System.Windows.Forms.Timer
+End Class

@@ -1,0 +1,293 @@
+<Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
+Partial Public Class MainForm
+    Inherits System.Windows.Forms.Form
+
+#Region "Private Variables And Declares"
+
+    ''' <summary>
+    ''' Components added to this container are disposed together with it.
+    ''' </summary>
+    Private components As System.ComponentModel.IContainer
+    Friend WithEvents tsmiClearList As ToolStripMenuItem
+    Friend WithEvents cmsGroupsNames As ContextMenuStrip
+    Friend WithEvents cmsDeleteGroup As ContextMenuStrip
+    Friend WithEvents pbRightPanelOptions As PictureBox
+    Friend WithEvents cmsRightPanelOptions As ContextMenuStrip
+    Friend WithEvents ResetPanelSizeToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents tsmiHideRightPanel As ToolStripMenuItem
+    Friend WithEvents lblPlayedTimes As Label
+    Friend WithEvents lblGroups As Label
+    Friend WithEvents tsmiChangeGroup As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator10 As ToolStripSeparator
+    Friend WithEvents tsmiRating As ToolStripMenuItem
+    Friend WithEvents tsmi5Stars As ToolStripMenuItem
+    Friend WithEvents tsmi4Stars As ToolStripMenuItem
+    Friend WithEvents tsmi3Stars As ToolStripMenuItem
+    Friend WithEvents tsmi2Stars As ToolStripMenuItem
+    Friend WithEvents tsmi1Star As ToolStripMenuItem
+    Friend WithEvents tsmi0Stars As ToolStripMenuItem
+    Friend WithEvents SetColorToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ByRating As ToolStripMenuItem
+    Friend WithEvents lvGroups As ListView
+    Friend WithEvents ColumnHeader16 As ColumnHeader
+    Friend WithEvents ColumnHeader17 As ColumnHeader
+    Friend WithEvents tsmiSaveList As ToolStripMenuItem
+    Friend WithEvents ByTimesPlayed As ToolStripMenuItem
+    Friend WithEvents TP As ColumnHeader
+    Friend WithEvents SearchActivator As System.Windows.Forms.Timer
+    Friend WithEvents FormResizeUpdater As System.Windows.Forms.Timer
+    Friend WithEvents lblColorsTop As System.Windows.Forms.Label
+    Friend WithEvents lblGroupsTop As System.Windows.Forms.Label
+    Friend WithEvents tsmiEnqueuing As ToolStripMenuItem
+    Friend WithEvents tsmiStartEnqueuing As ToolStripMenuItem
+    Friend WithEvents tsmiStopEnqueuing As ToolStripMenuItem
+    Friend WithEvents pbMoveUp As PictureBox
+    Friend WithEvents pbMoveDown As PictureBox
+    Friend WithEvents FilesImageList As ImageList
+    Friend WithEvents tsmiOpen As ToolStripMenuItem
+    Friend WithEvents cmsPlstRestrictions As ContextMenuStrip
+    Friend WithEvents tsmiPlstRestrCheckSelected As ToolStripMenuItem
+    Friend WithEvents tsmiPlstRestrUncheckSelected As ToolStripMenuItem
+    Friend WithEvents ArtistsToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents AlbumsToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents GenresToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents RatingToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents GroupsToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ColorsToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator11 As ToolStripSeparator
+    Friend WithEvents tsmiPlstRestrCheckColors As ToolStripMenuItem
+
+    ''' <summary>
+    ''' Private compile-time constant, like the one below; only code in this class can read it.
+    ''' </summary>
+    Private Const LeftPanelDefaultWidth As Integer = 155
+    Private Const RightPanelDefaultWidth As Integer = 130
+    ''' <summary>
+    ''' Private Const, so it is fixed at compile time and visible only inside this class.
+    ''' </summary>
+    Private Const lblHelpHeaderText As String = "Click on a track to see information about it here."
+    Private tmrFFFRMode As MainForm.tmrFFFRModeStruct
+    ''' <summary>
+    ''' A Double that starts at 0.
+    ''' </summary>
+    Private tmrFFFRCount As Double
+    Private WinampVer As String
+    Private WinampState As String
+    Private WinampSongName As String
+    ''' <summary>
+    ''' Holds 0 until assigned. Dividing by it before then gives Infinity or NaN with /, and throws
+    ''' DivideByZeroException with \.
+    ''' </summary>
+    Private TrackLenght As Integer
+    ''' <summary>
+    ''' Starts at 0 rather than -1, so before anything assigns it, it already points at the first
+    ''' row. It is Public, so code outside this class can change it.
+    ''' </summary>
+    Public LvAlbumsSelectedIndex As Integer
+    Private NotifyIconTxt As String
+    Private NotifyIconMouseLocation As System.Drawing.Point
+    ''' <summary>
+    ''' Holds Nothing until assigned, as does the ID3v2 field below, so each use needs a Nothing
+    ''' check.
+    ''' </summary>
+    Private idsID3v1 As IdSharp.Tagging.ID3v1.IID3v1
+    Private idsID3v2 As IdSharp.Tagging.ID3v2.IID3v2
+    ''' <summary>
+    ''' False until set.
+    ''' </summary>
+    Private FormWinStateRestoring As Boolean
+    ''' <summary>
+    ''' Public and starts at 0, so other classes can read and overwrite the stored count.
+    ''' </summary>
+    Public OldFilesItemsCount As Integer
+    Private OldGroupsCount As Integer
+    ''' <summary>
+    ''' Starts as Nothing, not an empty string. The VB = operator treats the two as equal, but
+    ''' String.Equals and .Length do not.
+    ''' </summary>
+    Private OldPlstName As String
+    ''' <summary>
+    ''' Starts as Nothing, with the same comparison rule as the field above.
+    ''' </summary>
+    Private OldLastOpenPlst As String
+    Private OldColorsCount As Integer
+    ''' <summary>
+    ''' Public and False at start.
+    ''' </summary>
+    Public ListSaved As Boolean
+    ''' <summary>
+    ''' Public and False at start; any class in the program can raise or clear it.
+    ''' </summary>
+    Public DoingDragDropByDPC As Boolean
+    Private pbAccToolTip As System.Windows.Forms.ToolTip
+    ''' <summary>
+    ''' IntPtr.Zero until assigned, as are the handle fields below it; a zero handle refers to no
+    ''' window.
+    ''' </summary>
+    Private handleFiles As IntPtr
+    Private handlePbVolume As IntPtr
+    Private handleTreeView1 As IntPtr
+    Private handleLvPlstRestrictions As IntPtr
+    Private handleLvGroups As IntPtr
+    Private handleLvAlbums As IntPtr
+    ''' <summary>
+    ''' Graphics implements IDisposable and holds GDI+ resources for as long as it is kept in this
+    ''' field.
+    ''' </summary>
+    Private PositionTrackerGraphics As System.Drawing.Graphics
+    ''' <summary>
+    ''' Every image field holds Nothing until it is loaded. Image implements IDisposable, so
+    ''' replacing one leaves the previous instance to be disposed.
+    ''' </summary>
+    Private ImgPaused As System.Drawing.Image
+    Private ImgPlaying As System.Drawing.Image
+    Public imgTssbLyrics_active As System.Drawing.Image
+    Public imgTssbLyrics_inactive As System.Drawing.Image
+    ''' <summary>
+    ''' Also a Graphics object, with the same disposal rule as PositionTrackerGraphics.
+    ''' </summary>
+    Private BalanceGraphics As System.Drawing.Graphics
+    ''' <summary>
+    ''' Most button images come in sets of three fields: plain, Highlight and Pressed.
+    ''' </summary>
+    Public imgArrowUp As System.Drawing.Image
+    Public imgArrowUpHighlight As System.Drawing.Image
+    Public imgArrowUpPressed As System.Drawing.Image
+    Public imgArrowDown As System.Drawing.Image
+    Public imgArrowDownHighlight As System.Drawing.Image
+    Public imgArrowDownPressed As System.Drawing.Image
+    Public imgGroupNames As System.Drawing.Image
+    Public imgRandom_active As System.Drawing.Image
+    Public imgRandom_inactive As System.Drawing.Image
+    Public imgRepeat_inactive As System.Drawing.Image
+    Public imgRepeat_track As System.Drawing.Image
+    Public imgRepeat_all As System.Drawing.Image
+    Public imgWinampPlay As System.Drawing.Image
+    Public imgWinampPlayHighlight As System.Drawing.Image
+    Public imgWinampPlayPressed As System.Drawing.Image
+    Public imgWinampPause As System.Drawing.Image
+    Public imgWinampPauseHighlight As System.Drawing.Image
+    Public imgWinampPausePressed As System.Drawing.Image
+    Public imgWinampStop As System.Drawing.Image
+    Public imgWinampStopHighlight As System.Drawing.Image
+    Public imgWinampStopPressed As System.Drawing.Image
+    Public imgWinampFR As System.Drawing.Image
+    Public imgWinampFRHighlight As System.Drawing.Image
+    Public imgWinampFRPressed As System.Drawing.Image
+    Public imgWinampFF As System.Drawing.Image
+    Public imgWinampFFHighlight As System.Drawing.Image
+    Public imgWinampFFPressed As System.Drawing.Image
+    Public imgOpen As System.Drawing.Image
+    Public imgOpenHighlight As System.Drawing.Image
+    Public imgOpenPressed As System.Drawing.Image
+    Public imgArrowMore As System.Drawing.Image
+    Public imgArrowMoreHighlight As System.Drawing.Image
+    Public imgArrowMorePressed As System.Drawing.Image
+    Public imgSelectAll As System.Drawing.Image
+    Public imgSelectAllHighlight As System.Drawing.Image
+    Public imgSelectAllPressed As System.Drawing.Image
+    Public imgSelectNone As System.Drawing.Image
+    Public imgSelectNoneHighlight As System.Drawing.Image
+    Public imgSelectNonePressed As System.Drawing.Image
+    Public imgSelectInvert As System.Drawing.Image
+    Public imgSelectInvertHighlight As System.Drawing.Image
+    Public imgSelectInvertPressed As System.Drawing.Image
+    Public imgNewGroup As System.Drawing.Image
+    Public imgNewGroupHighlight As System.Drawing.Image
+    Public imgNewGroupPressed As System.Drawing.Image
+    Public imgChangeGroup As System.Drawing.Image
+    Public imgChangeGroupHighlight As System.Drawing.Image
+    Public imgChangeGroupPressed As System.Drawing.Image
+    Public imgColors As System.Drawing.Image
+    Public imgColorsHighlight As System.Drawing.Image
+    Public imgColorsPressed As System.Drawing.Image
+    Public imgID3 As System.Drawing.Image
+    Public imgID3Highlight As System.Drawing.Image
+    Public imgID3Pressed As System.Drawing.Image
+    Public imgRightPanelBack As System.Drawing.Image
+    Public imgRightPanelIcon As System.Drawing.Image
+    Public imgArrowTreeview As System.Drawing.Image
+    Public imgArrowRed As System.Drawing.Image
+    Public img5Stars As System.Drawing.Image
+    Public img4Stars As System.Drawing.Image
+    Public img3Stars As System.Drawing.Image
+    Public img2Stars As System.Drawing.Image
+    Public img1Star As System.Drawing.Image
+    Public img0Stars As System.Drawing.Image
+    Public imgDelete As System.Drawing.Image
+    Public imgDeleteHighlight As System.Drawing.Image
+    Public imgDeletePressed As System.Drawing.Image
+    Public imgZoom As System.Drawing.Image
+    Public imgDeleteIcon As System.Drawing.Image
+    Public imgCheck As System.Drawing.Image
+    Public imgUncheck As System.Drawing.Image
+    Public imgBalanceTrack As System.Drawing.Image
+    Public imgFoldersIcon As System.Drawing.Image
+    Public imgGroupsIcon As System.Drawing.Image
+    Public imgTrayPlay As System.Drawing.Image
+    Public imgTrayPause As System.Drawing.Image
+    Public imgInfo As System.Drawing.Image
+    Public imgNewList As System.Drawing.Image
+    Public imgArrowBlue As System.Drawing.Image
+    Public imgTrayCurr As System.Drawing.Image
+    Public imgTrayVolume As System.Drawing.Image
+    Public imgTrayVolumeUp As System.Drawing.Image
+    Public imgTrayVolumeDown As System.Drawing.Image
+    Public imgTrayBalanceLeft As System.Drawing.Image
+    Public imgTrayBalanceRight As System.Drawing.Image
+    Public imgTrayBalanceCenter As System.Drawing.Image
+    Public imgTrayExplorer As System.Drawing.Image
+    Public imgTrayStar As System.Drawing.Image
+    Public imgStartEnq As System.Drawing.Image
+    Public imgStopEnq As System.Drawing.Image
+    Public imgExitIcon As System.Drawing.Image
+    Public imgSortIcon As System.Drawing.Image
+    Public imgSortAscending As System.Drawing.Image
+    Public imgSortDescending As System.Drawing.Image
+    Public imgCenterWindow As System.Drawing.Image
+    Public imgResetSize As System.Drawing.Image
+    Public imgLockIcon As System.Drawing.Image
+    Public imgID3Icon As System.Drawing.Image
+    Public imgHelpIcon As System.Drawing.Image
+    Public imgPathsIcon As System.Drawing.Image
+    Public imgLyricsIcon As System.Drawing.Image
+    Public imgFolderIcon As System.Drawing.Image
+    Public imgSaveIcon As System.Drawing.Image
+    Public imgSaveAsIcon As System.Drawing.Image
+    Public imgUpdateIcon As System.Drawing.Image
+    Public imgClearList As System.Drawing.Image
+    Public imgImportFilesIcon As System.Drawing.Image
+    Public imgImportFolderIcon As System.Drawing.Image
+    Public imgTick As System.Drawing.Image
+    Public imgTrayRandomActive As System.Drawing.Image
+    Public imgTrayRandomInactive As System.Drawing.Image
+    Public imgACCOff As System.Drawing.Image
+    Public imgACCOffHighlight As System.Drawing.Image
+    Public imgACCOffPressed As System.Drawing.Image
+    Public imgACCOn As System.Drawing.Image
+    Public imgACCOnHighlight As System.Drawing.Image
+    Public imgACCOnPressed As System.Drawing.Image
+    Public imgPositionLong As System.Drawing.Image
+    ''' <summary>
+    ''' From here down the images are Private, unlike the Public ones above, so only MainForm code
+    ''' can read or replace them.
+    ''' </summary>
+    Private imgNextTrack As System.Drawing.Image
+    Private imgNextTrackHighlight As System.Drawing.Image
+    Private imgNextTrackPressed As System.Drawing.Image
+    Private imgAuto As System.Drawing.Image
+    Private imgAutoHighlight As System.Drawing.Image
+    Private imgAutoPressed As System.Drawing.Image
+    Private imgAutoOn As System.Drawing.Image
+    Private imgAutoOnHighlight As System.Drawing.Image
+    Private imgAutoOnPressed As System.Drawing.Image
+    Private imgMan As System.Drawing.Image
+    Private imgManHighlight As System.Drawing.Image
+    Private imgManPressed As System.Drawing.Image
+    Private imgManOn As System.Drawing.Image
+    Private imgManOnHighlight As System.Drawing.Image
+    Private imgManOnPressed As System.Drawing.Image
+    Private imgAlbumsStatusBar As System.Drawing.Image
+#End Region
+
+End Class
