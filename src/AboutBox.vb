@@ -37,7 +37,7 @@ Public NotInheritable Class AboutBox
         End Try
 
         ' Get the resources
-        LogoPictureBox.Image = Image.FromFile(Application.StartupPath & "\Graphics\DPC_AboutBox_Logo.png")
+        LogoPictureBox.Image = Image.FromFile(Application.StartupPath & "/Graphics/DPC_AboutBox_Logo.png")
         Icon = New Icon(Application.StartupPath & "\Graphics\icon0.ico")
 
     End Sub

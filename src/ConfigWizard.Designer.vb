@@ -468,7 +468,6 @@ Partial Class ConfigWizard
         '
         'btnAlreadyKnow
         '
-        Me.btnAlreadyKnow.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.btnAlreadyKnow.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.btnAlreadyKnow.Location = New System.Drawing.Point(24, 99)
         Me.btnAlreadyKnow.Name = "btnAlreadyKnow"
@@ -479,7 +478,6 @@ Partial Class ConfigWizard
         '
         'btnFirstTime
         '
-        Me.btnFirstTime.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.btnFirstTime.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.btnFirstTime.Location = New System.Drawing.Point(24, 51)
         Me.btnFirstTime.Name = "btnFirstTime"

@@ -12,7 +12,7 @@ Public Class ConfigWizard
         Me.Icon = New Icon(Application.StartupPath & "\Graphics\icon0.ico")
         lblTitle.Text = "Welcome to " & sProgNameShort
 
-        Dim myBmp As Image = Image.FromFile(Application.StartupPath & "\Graphics\icon0.ico")
+        Dim myBmp As Image = Image.FromFile(Application.StartupPath & "/Graphics/icon0.ico")
 
         pbIcon.Image = myBmp.GetThumbnailImage(pbIcon.Width, pbIcon.Height, Nothing, Nothing)
 

@@ -11,17 +11,17 @@ Public Class DonateForm
         Me.Icon = New Icon(Application.StartupPath & "\Graphics\icon0.ico")
 
         ' Background
-        Me.BackgroundImage = Image.FromFile(Application.StartupPath & "\Graphics\donate_form_back.png")
+        Me.BackgroundImage = Image.FromFile(Application.StartupPath & "/Graphics/donate_form_back.png")
 
         ' Close button
-        imgClose = Image.FromFile(Application.StartupPath & "\Graphics\close.png")
+        imgClose = Image.FromFile(Application.StartupPath & "/Graphics/close.png")
         ' All three images are loaded once, so hover and press only swap references.
-        imgCloseHighlight = Image.FromFile(Application.StartupPath & "\Graphics\close_highlight.png")
-        imgClosePressed = Image.FromFile(Application.StartupPath & "\Graphics\close_pressed.png")
+        imgCloseHighlight = Image.FromFile(Application.StartupPath & "/Graphics/close_highlight.png")
+        imgClosePressed = Image.FromFile(Application.StartupPath & "/Graphics/close_pressed.png")
         pbClose.Image = imgClose
 
         ' Logo
-        pbLogo.Image = Image.FromFile(Application.StartupPath & "\Graphics\DPC_AboutBox_Logo.png")
+        pbLogo.Image = Image.FromFile(Application.StartupPath & "/Graphics/DPC_AboutBox_Logo.png")
 
         If conf_bFirstRun Then
             ' The flag is cleared once the note is shown, so later loads hide it.

@@ -96,7 +96,7 @@ Public Class InstalledApps
         If ofdSelectDialog.ShowDialog = Windows.Forms.DialogResult.Cancel Then Exit Sub
         Dim selectedPath As String = ofdSelectDialog.FileName
         ' Keeps the text after the last backslash, e.g. "C:\Apps\player.exe" gives "player.exe".
-        Dim fileName As String = selectedPath.Remove(0, selectedPath.LastIndexOf("\") + 1)
+        Dim fileName As String = selectedPath.Remove(0, selectedPath.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1)
         lvApplications.Items.Add(fileName)
         scDefaultApps.Add(fileName)
         scDefaultApps.Add(selectedPath)

@@ -290,4 +290,234 @@ Partial Public Class MainForm
     Private imgAlbumsStatusBar As System.Drawing.Image
 #End Region
 
+#Region "Start, Exit And Layout"
+
+    Public Structure tmrFFFRModeStruct
+        Dim Forward As Boolean
+    End Structure
+
+    ''' <summary>
+    ''' The periodic timers: every view rebuild stops them first and starts them again at its end.
+    ''' </summary>
+    Public Sub TurnOnTimers()
+        SetPeriodicTimers(True)
+    End Sub
+
+    Public Sub TurnOffTimers()
+        SetPeriodicTimers(False)
+    End Sub
+
+    Private Sub SetPeriodicTimers(ByVal Enabled As Boolean)
+        For Each tmr As Timer In {FilesCreatedUpdater, FilesDeletedUpdater, FilesRenamedUpdater, FilesCountChangesUpdater, _
+                                  StatusUpdater, InfoUpdater, WinampActivityUpdater, TrayMenuUpdater, VistaStyleUpdater, FormResizeUpdater}
+            tmr.Enabled = Enabled
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' The right panel is SplitContainer2's fixed Panel2, so its width is set through the splitter.
+    ''' </summary>
+    Public Sub ResetRightPanelWidth(ByVal PanelWidth As Integer)
+        SplitContainer2.SplitterDistance = Math.Max(0, SplitContainer2.Width - PanelWidth)
+    End Sub
+
+#End Region
+
+#Region "Import And Monitored Folders"
+
+#End Region
+
+#Region "Browse And Sort"
+
+    ''' <summary>
+    ''' Column 6 of Files holds the times played (see AddItem).
+    ''' </summary>
+    Public Sub ByTimesPlayedToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ByTimesPlayed.Click
+        lvwFilesSorter.SortColumn = 6
+        Files.Sort()
+    End Sub
+
+    Public Sub ByDescending_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiDescending.Click
+        lvwFilesSorter.Order = SortOrder.Descending
+        Files.Sort()
+    End Sub
+
+#End Region
+
+#Region "Select And Remove"
+
+#End Region
+
+#Region "Organise"
+
+    ''' <summary>
+    ''' True when Files has a group with this key.
+    ''' </summary>
+    Public Function FilesContainsGroup(ByVal GroupKey As String) As Boolean
+        Return Files.Groups(GroupKey) IsNot Nothing
+    End Function
+
+    ''' <summary>
+    ''' Rebuilds what lists the groups: the children of the tree's Groups node (Add Group... stays
+    ''' last), the Groups view with each group's files count, and the groups and delete-group menus.
+    ''' </summary>
+    Public Sub UpdateGroupsControls()
+        Dim nodeGroups As TreeNode = TreeView1.Nodes("nodeGroups")
+        For i As Integer = nodeGroups.Nodes.Count - 1 To 0 Step -1
+            If nodeGroups.Nodes(i).Name <> "nodeAddGroup" Then nodeGroups.Nodes.RemoveAt(i)
+        Next
+        lvGroups.Items.Clear()
+        cmsGroupsNames.Items.Clear()
+        cmsDeleteGroup.Items.Clear()
+        For i As Integer = 0 To PlstByGroups.Count - 1
+            Dim GroupName As String = PlstByGroups(i)
+            nodeGroups.Nodes.Insert(i, GroupName, GroupName)
+            lvGroups.Items.Add(GroupName).SubItems.Add(CStr(FilesList.FindAll(Function(f) f.GroupName = GroupName).Count))
+            cmsGroupsNames.Items.Add(GroupName)
+            cmsDeleteGroup.Items.Add(GroupName)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Rebuilds the children of the tree's Colors node: "default" for the font color, then one node
+    ''' per user color, named by its index in PlstByColors as the color groups are; and cmsColors.
+    ''' </summary>
+    Public Sub UpdateColorsControls()
+        Dim nodeColors As TreeNode = TreeView1.Nodes("nodeColors")
+        nodeColors.Nodes.Clear()
+        nodeColors.Nodes.Add("default", "Default").BackColor = Color.FromArgb(conf_iFontColor)
+        For i As Integer = 0 To PlstByColors.Count - 1
+            nodeColors.Nodes.Add(CStr(i), "#" & i).BackColor = PlstByColors(i)
+        Next
+        UpdateCmsColors()
+    End Sub
+
+#End Region
+
+#Region "Lists"
+
+    Public Sub OpenList(ByVal PathToList As String)
+    End Sub
+
+#End Region
+
+#Region "Enqueuing"
+
+    ''' <summary>
+    ''' True when the track passes every kind of restriction. A value that has no entry in its
+    ''' PlstByX list is not restricted.
+    ''' </summary>
+    Public Function CheckItemRestrictions(ByVal FilesListIndex As Integer) As Boolean
+        With FilesList(FilesListIndex)
+            If Not RestrictionAllows(PlstByArtist, PlstByArtistBoolean, .Artist) Then Return False
+            If Not RestrictionAllows(PlstByAlbum, PlstByAlbumBoolean, .Album) Then Return False
+            If Not RestrictionAllows(PlstByGenre, PlstByGenreBoolean, .Genre) Then Return False
+            If Not RestrictionAllows(PlstByYear, PlstByYearBoolean, .Year) Then Return False
+            If Not RestrictionAllows(PlstByFolder, PlstByFolderBoolean, ExtractFolderName(.Path)) Then Return False
+            If Not RestrictionAllows(PlstByGroups, PlstByGroupsBoolean, .GroupName) Then Return False
+            If .Rating < PlstByRatingBoolean.Count AndAlso Not PlstByRatingBoolean(.Rating) Then Return False
+            If .ColorActive Then
+                Return RestrictionAllows(PlstByColors, PlstByColorsBoolean, .ForeColor)
+            End If
+            Return DefaultColorEnqueuing
+        End With
+    End Function
+
+    Private Function RestrictionAllows(Of T)(ByVal Values As List(Of T), ByVal Flags As List(Of Boolean), ByVal Value As T) As Boolean
+        Dim index As Integer = Values.IndexOf(Value)
+        Return index < 0 OrElse Flags(index)
+    End Function
+
+    ''' <summary>
+    ''' Rebuilds the queue from FilesList under the restrictions, in FilesList order. A path already
+    ''' in the queue keeps its Played flag.
+    ''' </summary>
+    Public Sub UpdateEnqueuingLists()
+        Dim OldNames As New List(Of String)(EnqueuingList_Name)
+        Dim OldPlayed As New List(Of Boolean)(EnqueuingList_Played)
+        EnqueuingList_Name.Clear()
+        EnqueuingList_Played.Clear()
+        For i As Integer = 0 To FilesList.Count - 1
+            If CheckItemRestrictions(i) Then
+                Dim OldIndex As Integer = OldNames.IndexOf(FilesList(i).Path)
+                EnqueuingList_Name.Add(FilesList(i).Path)
+                EnqueuingList_Played.Add(OldIndex >= 0 AndAlso OldPlayed(OldIndex))
+            End If
+        Next
+        tsmiEnqueuingFilesCount.Text = CStr(EnqueuingList_Name.Count)
+    End Sub
+
+    Public Sub SetAutoEnqInactive()
+        EnqueuingEnabled = EnqState.Off
+        pbAuto.Image = imgAuto
+        tsmiStartEnqueuing.Enabled = True
+        tsmiStopEnqueuing.Enabled = False
+        tsmiTrayStartEnq.Enabled = True
+        tsmiTrayStopEnq.Enabled = False
+    End Sub
+
+    Public Sub SetManualEnqInactive()
+        EnqueuingEnabled = EnqState.Off
+        pbMan.Image = imgMan
+    End Sub
+
+    Public Sub SetRandomOn()
+        conf_RandomEnq = True
+        btnRandom.Image = imgRandom_active
+        lblRandom.Text = "Random On"
+        tsmiTrayRandom.Image = imgTrayRandomActive
+    End Sub
+
+    Public Sub SetRandomOff()
+        conf_RandomEnq = False
+        btnRandom.Image = imgRandom_inactive
+        lblRandom.Text = "Random Off"
+        tsmiTrayRandom.Image = imgTrayRandomInactive
+    End Sub
+
+    Public Sub SetRepeatNo()
+        SetRepeat(RepeatEnqEnum.no, imgRepeat_inactive, "No-Repeat")
+    End Sub
+
+    Public Sub SetRepeatTrack()
+        SetRepeat(RepeatEnqEnum.track, imgRepeat_track, "Repeat Track")
+    End Sub
+
+    Public Sub SetRepeatAll()
+        SetRepeat(RepeatEnqEnum.all, imgRepeat_all, "Repeat All")
+    End Sub
+
+    Private Sub SetRepeat(ByVal Mode As RepeatEnqEnum, ByVal Img As Image, ByVal Text As String)
+        conf_RepeatEnq = Mode
+        btnRepeat.Image = Img
+        lblRepeat.Text = Text
+        tsmiTrayRepeatDisabled.Checked = (Mode = RepeatEnqEnum.no)
+        tsmiTrayRepeatTrack.Checked = (Mode = RepeatEnqEnum.track)
+        tsmiTrayRepeatAll.Checked = (Mode = RepeatEnqEnum.all)
+    End Sub
+
+#End Region
+
+#Region "Winamp Control"
+
+    Private Sub StatusUpdater_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles StatusUpdater.Tick
+        IsWinampActive = WinAMP_FindWindow() <> 0
+        If IsWinampActive Then
+            WinAMPStatus.Text = "WinAMP " & WinAMP_GetVersion()
+        Else
+            WinAMPStatus.Text = "Couldn't find WinAMP"
+        End If
+        lblStatus.Text = WinAMP_GetStatus()
+    End Sub
+
+#End Region
+
+#Region "Open Tracks"
+
+#End Region
+
+#Region "Windows And Tray"
+
+#End Region
+
 End Class

@@ -815,7 +815,7 @@ Friend Module Methods
     Public Function ExtractPathWOutFileName(ByVal FullPath As String) As String
         ' Cuts at the last backslash: "C:\Music\a.mp3" gives "C:\Music". With no backslash, or one
         ' only at position 0, the input comes back unchanged.
-        Dim ffSlash As Integer = FullPath.LastIndexOf("\")
+        Dim ffSlash As Integer = FullPath.LastIndexOf(IO.Path.DirectorySeparatorChar)
         If ffSlash > 0 Then
             Return FullPath.Remove(ffSlash, FullPath.Length - ffSlash)
         Else
@@ -990,13 +990,13 @@ Friend Module Methods
     ''' "C:\a\song.mp3" gives "song.mp3"; with no backslash the whole string is returned.
     ''' </summary>
     Public Function ExtractFileName(ByVal Path As String) As String
-        Return Path.Remove(0, Path.LastIndexOf("\") + 1)
+        Return Path.Remove(0, Path.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1)
     End Function
     ''' <summary>
     ''' Path must contain a backslash; "C:\a\song.mp3" gives "C:\a".
     ''' </summary>
     Public Function ExtractFileFullPath(ByVal Path As String) As String
-        Return Path.Remove(Path.LastIndexOf("\"), Path.Length - Path.LastIndexOf("\"))
+        Return Path.Remove(Path.LastIndexOf(IO.Path.DirectorySeparatorChar), Path.Length - Path.LastIndexOf(IO.Path.DirectorySeparatorChar))
     End Function
     ''' <summary>
     ''' "song.MP3" gives "MP3". Case is kept, so callers lowercase before comparing with the
@@ -1014,8 +1014,8 @@ Friend Module Methods
     ''' Files in different folders with the same name therefore share one folder group.
     ''' </summary>
     Public Function ExtractFolderName(ByVal Path As String) As String 'returns folder name of the given file path
-        Dim FileFullPath As String = Path.Remove(Path.LastIndexOf("\"), Path.Length - Path.LastIndexOf("\"))
-        Return FileFullPath.Remove(0, FileFullPath.LastIndexOf("\") + 1)
+        Dim FileFullPath As String = Path.Remove(Path.LastIndexOf(IO.Path.DirectorySeparatorChar), Path.Length - Path.LastIndexOf(IO.Path.DirectorySeparatorChar))
+        Return FileFullPath.Remove(0, FileFullPath.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1)
     End Function
 #End Region
     ''' <summary>
@@ -1027,13 +1027,13 @@ Friend Module Methods
         For i As Integer = 0 To MonitoredFolders.Count - 1
             Dim struct As MonitoredFoldersStruct = MonitoredFolders(i)
             Dim s2 As String
-            If Not struct.Path.EndsWith("\") Then
+            If Not struct.Path.EndsWith(IO.Path.DirectorySeparatorChar) Then
                 s2 = MonitoredFolders(i).Path
             Else
                 Dim tmpStruct As MonitoredFoldersStruct = MonitoredFolders(i)
                 s2 = tmpStruct.Path.Remove(MonitoredFolders(i).Path.Length - 1, 1)
             End If
-            If DirPath.EndsWith("\") Then
+            If DirPath.EndsWith(IO.Path.DirectorySeparatorChar) Then
                 s = DirPath.Remove(DirPath.Length - 1, 1)
             Else
                 s = DirPath

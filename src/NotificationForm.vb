@@ -4,9 +4,9 @@ Public Class NotificationForm
     ''' Image.FromFile throws if a graphic is missing, so creating the form fails without all three
     ''' files.
     ''' </summary>
-    Dim ImgClose As Image = Image.FromFile(Application.StartupPath & "\Graphics\close.png")
-    Dim ImgCloseHighlight As Image = Image.FromFile(Application.StartupPath & "\Graphics\close_highlight.png")
-    Dim ImgPressed As Image = Image.FromFile(Application.StartupPath & "\Graphics\close_pressed.png")
+    Dim ImgClose As Image = Image.FromFile(Application.StartupPath & "/Graphics/close.png")
+    Dim ImgCloseHighlight As Image = Image.FromFile(Application.StartupPath & "/Graphics/close_highlight.png")
+    Dim ImgPressed As Image = Image.FromFile(Application.StartupPath & "/Graphics/close_pressed.png")
 
     Dim StoppedWaitTimer As Boolean = False
     Dim StoppedFadeOutTimer As Boolean = False
@@ -22,7 +22,7 @@ Public Class NotificationForm
         tbMsg.BackColor = DarkerCol
         tbMsg.ForeColor = TextCol
 
-        Me.BackgroundImage = Image.FromFile(Application.StartupPath & "\Graphics\notification_back.png")
+        Me.BackgroundImage = Image.FromFile(Application.StartupPath & "/Graphics/notification_back.png")
     End Sub
     Private Sub pbClose_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles pbClose.Click
         FadeOutTimer.Enabled = True

@@ -2,6 +2,7 @@ Option Strict On
 
 Imports System.IO
 
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class PlaylistForm
     Inherits System.Windows.Forms.Form
 
@@ -820,6 +821,24 @@ Partial Public Class PlaylistForm
         Me.ResumeLayout(False)
         Me.PerformLayout()
 
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    Public Sub SavePlaylistAsM3U(ByVal PathToPlaylist As String)
     End Sub
 
 End Class

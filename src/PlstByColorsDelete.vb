@@ -1,0 +1,3 @@
+Public Class PlstByColorsDelete
+
+End Class

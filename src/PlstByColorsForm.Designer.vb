@@ -1,0 +1,49 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class PlstByColorsForm
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.lvColors = New System.Windows.Forms.ListView()
+        '
+        'lvColors
+        '
+        Me.lvColors.CheckBoxes = True
+        Me.lvColors.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.lvColors.Name = "lvColors"
+        Me.lvColors.UseCompatibleStateImageBehavior = False
+        Me.lvColors.View = System.Windows.Forms.View.List
+        Me.SuspendLayout()
+        '
+        'PlstByColorsForm
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(260, 300)
+        Me.Controls.Add(Me.lvColors)
+        Me.Name = "PlstByColorsForm"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "Playlist By Colors"
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents lvColors As System.Windows.Forms.ListView
+End Class

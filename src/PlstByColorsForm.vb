@@ -1,0 +1,3 @@
+Public Class PlstByColorsForm
+
+End Class

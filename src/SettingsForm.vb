@@ -1,0 +1,3 @@
+Public Class SettingsForm
+
+End Class

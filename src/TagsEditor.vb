@@ -1,0 +1,3 @@
+Public Class TagsEditor
+
+End Class

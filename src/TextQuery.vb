@@ -1,0 +1,3 @@
+Public Class TextQuery
+
+End Class

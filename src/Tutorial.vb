@@ -1,0 +1,3 @@
+Public Class Tutorial
+
+End Class

@@ -1,0 +1,3 @@
+Public Class WelcomeBox
+
+End Class
