@@ -346,6 +346,17 @@ Partial Public Class MainForm
 
 #Region "Select And Remove"
 
+    ''' <summary>
+    ''' FilesList indexes of the tracks selected in Files, in the view's order.
+    ''' </summary>
+    Public Function SelectedFilesListIndexes() As List(Of Integer)
+        Dim Indexes As New List(Of Integer)
+        For Each Item As ListViewItem In Files.SelectedItems
+            Indexes.Add(FindIndexByIDInFilesList(CInt(Item.Text)))
+        Next
+        Return Indexes
+    End Function
+
 #End Region
 
 #Region "Organise"
@@ -395,6 +406,15 @@ Partial Public Class MainForm
 #End Region
 
 #Region "Lists"
+
+    ''' <summary>
+    ''' After any change to the list: it is no longer saved, and the Auto queue follows the change.
+    ''' </summary>
+    Public Sub ListChanged()
+        ListSaved = False
+        tsslState.Text = "Not Saved"
+        If EnqueuingEnabled = EnqState.Auto Then UpdateEnqueuingLists()
+    End Sub
 
     Public Sub OpenList(ByVal PathToList As String)
     End Sub
