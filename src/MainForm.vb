@@ -534,6 +534,9 @@ Partial Public Class MainForm
 
 #Region "Open Tracks"
 
+    Public Sub OpenSelectedFiles()
+    End Sub
+
 #End Region
 
 #Region "Windows And Tray"
