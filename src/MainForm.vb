@@ -325,6 +325,206 @@ Partial Public Class MainForm
 
 #Region "Import And Monitored Folders"
 
+    Private Sub tsmiImportFiles_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiImportFiles.Click
+        If dlgImportFilesDialog.ShowDialog() = DialogResult.OK Then ImportWithParams(dlgImportFilesDialog.FileNames)
+    End Sub
+
+    ''' <summary>
+    ''' The folder's files, subfolders included; once imported, the folder is monitored with its
+    ''' subfolders.
+    ''' </summary>
+    Private Sub tsmiImportLocation_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiImportLocation.Click
+        If dlgFolderBrowserDialog.ShowDialog() <> DialogResult.OK Then Exit Sub
+        If ImportWithParams(GetFilesInSubDirectories(dlgFolderBrowserDialog.SelectedPath)) Then
+            AddMonitoredFolder(dlgFolderBrowserDialog.SelectedPath, True)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Asks the import options (ImportParams) for these files and imports them. False when the
+    ''' dialog was cancelled or no group was chosen: then nothing is imported, and the user is told.
+    ''' </summary>
+    Private Function ImportWithParams(ByVal Paths As IEnumerable(Of String)) As Boolean
+        ImportParamsFilesList.Clear()
+        ImportParamsFilesList.AddRange(Paths)
+        If ImportParams.ShowDialog() <> DialogResult.OK OrElse ImportParamsCheckedGroup = "" Then
+            MessageBox.Show("Importing cancelled: no files were imported.", sProgNameShort, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Return False
+        End If
+        ImportFiles()
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Imports the files of ImportParamsFilesList that pass the extension and size filters into
+    ''' ImportParamsCheckedGroup; returns how many were added (listed paths are not added twice).
+    ''' </summary>
+    Public Function ImportFiles() As Integer
+        Dim Count As Integer = 0
+        For i As Integer = 0 To ImportParamsFilesList.Count - 1
+            Dim PathToFile As String = ImportParamsFilesList(i)
+            If ImportFiltersAllow(PathToFile) AndAlso FindIndexByPathInFilesList(PathToFile) < 0 Then
+                AppendFileToList(PathToFile, ImportParamsCheckedGroup)
+                Count += 1
+            End If
+            tsslProgressLabel.Text = ((i + 1) * 100 \ ImportParamsFilesList.Count) & "%"
+            StatusStrip.Refresh()
+        Next
+        If Count > 0 Then ListFilesChanged()
+        Return Count
+    End Function
+
+    ''' <summary>
+    ''' An empty extension list allows every extension (compared without case); the size is compared
+    ''' in the chosen unit (KB, MB, GB).
+    ''' </summary>
+    Private Function ImportFiltersAllow(ByVal PathToFile As String) As Boolean
+        Dim Ext As String = ExtractFileExtension(ExtractFileName(PathToFile))
+        If ImportParamsExtensions.Count > 0 AndAlso Not ImportParamsExtensions.Exists(Function(x) String.Equals(x.Trim, Ext, StringComparison.OrdinalIgnoreCase)) Then Return False
+        Dim Size As Double = New IO.FileInfo(PathToFile).Length / 1024 ^ (ImportParamsSizePrefix + 1)
+        Select Case ImportParamsSizeMode
+            Case ImportSizeMode.LessThan
+                Return Size < ImportParamsSizeValue
+            Case ImportSizeMode.MoreThan
+                Return Size > ImportParamsSizeValue
+        End Select
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' After tracks were added to, removed from or moved in FilesList: the views, the groups, the
+    ''' counts and the saved state follow.
+    ''' </summary>
+    Public Sub ListFilesChanged()
+        UpdateFilesContent()
+        UpdateGroupsControls()
+        FilesCountChangesUpdater_Tick(Me, EventArgs.Empty)
+        ListChanged()
+    End Sub
+
+    ''' <summary>
+    ''' Monitors Folder (with its subfolders when asked) from now on; False when it already is.
+    ''' </summary>
+    Public Function AddMonitoredFolder(ByVal Folder As String, ByVal Subfolders As Boolean) As Boolean
+        If MonitoredFoldersContainsDir(Folder) Then Return False
+        MonitoredFolders.Add(New MonitoredFoldersStruct With {.Path = Folder, .Subfolders = Subfolders})
+        UpdateFSWatchers()
+        ListChanged()
+        Return True
+    End Function
+
+    Private Sub ManageMonitoredFoldersToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ManageMonitoredFoldersToolStripMenuItem.Click
+        MonitoredFoldersForm.ShowDialog()
+    End Sub
+
+    ''' <summary>
+    ''' Moves what the watchers buffered in List into Buffer; True when there is something to apply.
+    ''' </summary>
+    Private Function TakeBuffered(Of T)(ByVal List As List(Of T), ByVal Buffer As List(Of T)) As Boolean
+        Buffer.Clear()
+        Buffer.AddRange(List)
+        List.Clear()
+        Return Buffer.Count > 0
+    End Function
+
+    ''' <summary>
+    ''' New files in monitored folders go to the "[Imported]" group; one already gone is skipped.
+    ''' </summary>
+    Private Sub FilesCreatedUpdater_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles FilesCreatedUpdater.Tick
+        If Not TakeBuffered(FilesCreatedList, FilesCreatedListBuffer) Then Exit Sub
+        Dim Count As Integer = FilesList.Count
+        For Each PathToFile As String In FilesCreatedListBuffer
+            If IO.File.Exists(PathToFile) Then AppendFileToList(PathToFile)
+        Next
+        If FilesList.Count <> Count Then ListFilesChanged()
+    End Sub
+
+    Private Sub FilesDeletedUpdater_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles FilesDeletedUpdater.Tick
+        If Not TakeBuffered(FilesDeletedList, FilesDeletedListBuffer) Then Exit Sub
+        Dim Count As Integer = FilesList.Count
+        For Each PathToFile As String In FilesDeletedListBuffer
+            DeleteFileFromList(PathToFile)
+        Next
+        If FilesList.Count <> Count Then ListFilesChanged()
+    End Sub
+
+    Private Sub FilesRenamedUpdater_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles FilesRenamedUpdater.Tick
+        If Not TakeBuffered(FilesRenamedList, FilesRenamedListBuffer) Then Exit Sub
+        Dim Changed As Boolean = False
+        For Each Renamed As FileRenamedStruct In FilesRenamedListBuffer
+            If FindIndexByPathInFilesList(Renamed.OldPath) >= 0 Then
+                ChangePathInList(Renamed.OldPath, Renamed.NewPath)
+                Changed = True
+            End If
+        Next
+        If Changed Then ListFilesChanged()
+    End Sub
+
+    ''' <summary>
+    ''' tsslFilesCount holds the number of tracks in the list, tsslGroupsCount the number of groups.
+    ''' </summary>
+    Private Sub FilesCountChangesUpdater_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles FilesCountChangesUpdater.Tick
+        If FilesList.Count <> OldFilesItemsCount Then
+            OldFilesItemsCount = FilesList.Count
+            tsslFilesCount.Text = CStr(FilesList.Count)
+        End If
+        If PlstByGroups.Count <> OldGroupsCount Then
+            OldGroupsCount = PlstByGroups.Count
+            tsslGroupsCount.Text = CStr(PlstByGroups.Count)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' The progress bar follows the percentage shown in tsslProgressLabel ("45%").
+    ''' </summary>
+    Private Sub tsslProgressLabel_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles tsslProgressLabel.TextChanged
+        tspbProgressBar.Value = Math.Min(100, CInt(Val(tsslProgressLabel.Text)))
+    End Sub
+
+    ''' <summary>
+    ''' Update List: adds the files of the monitored folders that are not listed yet, reads the tags
+    ''' of the listed files again, then offers to remove the listed files missing on disk.
+    ''' </summary>
+    Private Sub tsmiUpdateList_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiUpdateList.Click
+        UpdateList()
+        MakeSureListedFilesExists()
+    End Sub
+
+    Public Sub UpdateList()
+        For Each Folder As MonitoredFoldersStruct In MonitoredFolders
+            For Each PathToFile As String In If(Folder.Subfolders, GetFilesInSubDirectories(Folder.Path), New List(Of String)(IO.Directory.GetFiles(Folder.Path)))
+                AppendFileToList(PathToFile)
+            Next
+        Next
+        For i As Integer = 0 To FilesList.Count - 1
+            ReadTagsAgain(i)
+        Next
+        ListFilesChanged()
+    End Sub
+
+    ''' <summary>
+    ''' Reads the tags of a listed MP3 file that still exists again, as AppendFileToList does: the
+    ''' ID3v2 tag, else the ID3v1 tag, else none.
+    ''' </summary>
+    Private Sub ReadTagsAgain(ByVal FilesListIndex As Integer)
+        Dim Entry As FilesStruct = FilesList(FilesListIndex)
+        If ExtractFileExtension(Entry.Path).ToLower <> "mp3" OrElse Not IO.File.Exists(Entry.Path) Then Exit Sub
+        Dim Tags As String() = {"", "", "", "", ""}
+        If IdSharp.Tagging.ID3v2.ID3v2Helper.DoesTagExist(Entry.Path) Then
+            Dim Tag As IdSharp.Tagging.ID3v2.IID3v2 = IdSharp.Tagging.ID3v2.ID3v2Helper.CreateID3v2(Entry.Path)
+            Tags = {Tag.Title, Tag.Artist, Tag.Album, Tag.Genre, Tag.Year}
+        ElseIf IdSharp.Tagging.ID3v1.ID3v1Helper.DoesTagExist(Entry.Path) Then
+            Dim Tag As IdSharp.Tagging.ID3v1.IID3v1 = IdSharp.Tagging.ID3v1.ID3v1Helper.CreateID3v1(Entry.Path)
+            Tags = {Tag.Title, Tag.Artist, Tag.Album, IdSharp.Tagging.ID3v1.GenreHelper.GenreByIndex(Tag.GenreIndex), Tag.Year}
+        End If
+        Entry.Title = FixString(If(Tags(0), ""))
+        Entry.Artist = FixString(If(Tags(1), ""))
+        Entry.Album = FixString(If(Tags(2), ""))
+        Entry.Genre = FixString(If(Tags(3), ""))
+        Entry.Year = If(Tags(4), "")
+        FilesList(FilesListIndex) = Entry
+    End Sub
+
 #End Region
 
 #Region "Browse And Sort"

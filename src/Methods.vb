@@ -2158,6 +2158,7 @@ Friend Module Methods
         For i As Integer = 0 To where.Length - 1
             AddSubfolderFSWatch(IO.Directory.GetDirectories(where(i)))
             Dim fs As New IO.FileSystemWatcher(where(i))
+            fs.SynchronizingObject = MainForm
             AddHandler fs.Created, AddressOf FSWatch_NewFileFound
             AddHandler fs.Deleted, AddressOf FSWatch_FileDeleted
             AddHandler fs.Renamed, AddressOf FSWatch_FileRenamed
@@ -2166,25 +2167,32 @@ Friend Module Methods
         Next
     End Sub
     ''' <summary>
-    ''' Each monitored folder gets one watcher, which sees only entries directly in that folder.
+    ''' Each monitored folder gets one watcher, which sees only entries directly in that folder, and
+    ''' with Subfolders one more for each folder below it. The old watchers are disposed, so a
+    ''' folder no longer monitored raises nothing.
     ''' </summary>
     Public Sub UpdateFSWatchers()
+        For Each fs As IO.FileSystemWatcher In FSWatchers
+            fs.Dispose()
+        Next
         FSWatchers.Clear()
         For i As Integer = 0 To MonitoredFolders.Count - 1
             Dim fs As New IO.FileSystemWatcher(MonitoredFolders(i).Path)
+            fs.SynchronizingObject = MainForm
             AddHandler fs.Created, AddressOf FSWatch_NewFileFound
             AddHandler fs.Deleted, AddressOf FSWatch_FileDeleted
             AddHandler fs.Renamed, AddressOf FSWatch_FileRenamed
             fs.EnableRaisingEvents = True
             FSWatchers.Add(fs)
+            If MonitoredFolders(i).Subfolders Then AddSubfolderFSWatch(IO.Directory.GetDirectories(MonitoredFolders(i).Path))
         Next
     End Sub
     ''' <summary>
     ''' Adds PathToFile to the library unless an entry with exactly the same path, case included,
-    ''' already exists. New entries go to the "[Imported]" group, unrated, never played and
-    ''' uncolored.
+    ''' already exists. New entries go to GroupName ("[Imported]" unless given), unrated, never played
+    ''' and uncolored.
     ''' </summary>
-    Public Sub AppendFileToList(ByVal PathToFile As String)
+    Public Sub AppendFileToList(ByVal PathToFile As String, Optional ByVal GroupName As String = ImportedFilesDefaultGrp)
         Dim FileExists As Boolean = False
         For i As Integer = 0 To FilesList.Count - 1
             If FilesList(i).Path = PathToFile Then
@@ -2198,12 +2206,12 @@ Friend Module Methods
             Dim newID As Integer = FindHighestFreeIndex()
             Dim fileName As String = ExtractFileName(PathToFile)
             Dim tmpFilesStruct As New FilesStruct
-            ' The imported group is created on first use, both in the view and in the parallel
+            ' The group is created on first use, both in the view and in the parallel
             ' PlstByGroups lists, enabled for enqueuing, and the group controls are refreshed.
-            If Not PlstByGroups.Contains(ImportedFilesDefaultGrp) Then
-                MainForm.Files.Groups.Add(ImportedFilesDefaultGrp, ImportedFilesDefaultGrp)
+            If Not PlstByGroups.Contains(GroupName) Then
+                MainForm.Files.Groups.Add(GroupName, GroupName)
                 MainForm.tsslGroupsCount.Text = MainForm.Files.Groups.Count
-                PlstByGroups.Add(ImportedFilesDefaultGrp)
+                PlstByGroups.Add(GroupName)
                 PlstByGroupsBoolean.Add(True)
                 If Not PlstByGroupsForm Is Nothing Then
                     PlstByGroupsForm.UpdatePlstByGroupForm()
@@ -2225,7 +2233,7 @@ Friend Module Methods
                     .Rating = 0
                     .PlayedTimes = 0
                     .Path = PathToFile
-                    .GroupName = ImportedFilesDefaultGrp
+                    .GroupName = GroupName
                     .ForeColor = Color.FromArgb(conf_iFontColor)
                     .ColorActive = False
                     .Year = ""
@@ -2275,7 +2283,7 @@ Friend Module Methods
                         .Rating = 0
                         .PlayedTimes = 0
                         .Path = PathToFile
-                        .GroupName = ImportedFilesDefaultGrp
+                        .GroupName = GroupName
                         .ForeColor = Color.FromArgb(conf_iFontColor)
                         .ColorActive = False
                         If tmpID3v2.Year <> "" Then
@@ -2318,7 +2326,7 @@ Friend Module Methods
                         .Rating = 0
                         .PlayedTimes = 0
                         .Path = PathToFile
-                        .GroupName = ImportedFilesDefaultGrp
+                        .GroupName = GroupName
                         .ForeColor = Color.FromArgb(conf_iFontColor)
                         .ColorActive = False
                         If tmpID3v1.Year <> "" Then
@@ -2337,7 +2345,7 @@ Friend Module Methods
                         .Rating = 0
                         .PlayedTimes = 0
                         .Path = PathToFile
-                        .GroupName = ImportedFilesDefaultGrp
+                        .GroupName = GroupName
                         .ForeColor = Color.FromArgb(conf_iFontColor)
                         .ColorActive = False
                         .Year = ""
@@ -2398,7 +2406,8 @@ Friend Module Methods
     End Sub
     ''' <summary>
     ''' The handlers only add paths to the pending lists; they do not touch FilesList or any
-    ''' control.
+    ''' control. The watchers raise them on MainForm's thread (SynchronizingObject), so the
+    ''' updater timers there never meet a list that another thread is filling.
     ''' </summary>
     Public Sub FSWatch_NewFileFound(ByVal sender As Object, ByVal e As IO.FileSystemEventArgs)
         If Not ((IO.File.GetAttributes(e.FullPath) And IO.FileAttributes.Directory) = IO.FileAttributes.Directory) Then
