@@ -492,6 +492,7 @@ Partial Public Class MainForm
 
     Public Sub UpdateList()
         For Each Folder As MonitoredFoldersStruct In MonitoredFolders
+            If Not IO.Directory.Exists(Folder.Path) Then Continue For
             For Each PathToFile As String In If(Folder.Subfolders, GetFilesInSubDirectories(Folder.Path), New List(Of String)(IO.Directory.GetFiles(Folder.Path)))
                 AppendFileToList(PathToFile)
             Next

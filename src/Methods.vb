@@ -2177,6 +2177,8 @@ Friend Module Methods
         Next
         FSWatchers.Clear()
         For i As Integer = 0 To MonitoredFolders.Count - 1
+            ' A monitored folder removed from disk (say, since the list was saved) is not watched.
+            If Not IO.Directory.Exists(MonitoredFolders(i).Path) Then Continue For
             Dim fs As New IO.FileSystemWatcher(MonitoredFolders(i).Path)
             fs.SynchronizingObject = MainForm
             AddHandler fs.Created, AddressOf FSWatch_NewFileFound

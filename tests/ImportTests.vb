@@ -114,8 +114,9 @@ Public Class ImportTests
                  File.Delete(Missing)
                  MakeMp3(Listed, "New Title")
                  Dim Unlisted As String = MakeMp3(Path.Combine(Dir, "unlisted.mp3"))
-                 ' Monitored without a watcher: only Update List looks at the folder here.
+                 ' Monitored without a watcher: only Update List looks at the folders here; one is gone.
                  MonitoredFolders.Add(New MonitoredFoldersStruct With {.Path = Dir, .Subfolders = False})
+                 MonitoredFolders.Add(New MonitoredFoldersStruct With {.Path = Path.Combine(Dir, "gone"), .Subfolders = False})
                  Form.UpdateList()
                  MonitoredFolders.Clear()
                  Assert.Equal("New Title", FilesList(0).Title)
