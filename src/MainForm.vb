@@ -416,7 +416,290 @@ Partial Public Class MainForm
         If EnqueuingEnabled = EnqState.Auto Then UpdateEnqueuingLists()
     End Sub
 
+    ''' <summary>
+    ''' Opens a list file written by SaveList. A file that is not a list is refused with a message
+    ''' and the open list is kept.
+    ''' </summary>
     Public Sub OpenList(ByVal PathToList As String)
+        If Not LoadList(PathToList) Then
+            MessageBox.Show("""" & PathToList & """ is not a list file or is damaged. The open list is kept.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+        End If
+    End Sub
+
+    Private Const ListFileHeader As String = "DPC list 1"
+    Private lblListNameToolTip As New ToolTip
+
+    ''' <summary>
+    ''' The sections after the tracks, each a count and then one value line and one flag line per
+    ''' entry: groups, artists, albums, genres, folders, years, colors (as ARGB numbers) and the
+    ''' monitored folders (the flag is Subfolders).
+    ''' </summary>
+    Private Function ListSections() As List(Of String)()
+        Return {PlstByGroups, PlstByArtist, PlstByAlbum, PlstByGenre, PlstByFolder, PlstByYear, _
+                PlstByColors.ConvertAll(Function(c) CStr(c.ToArgb)), MonitoredFolders.ConvertAll(Function(m) m.Path)}
+    End Function
+
+    Private Function ListSectionFlags() As List(Of Boolean)()
+        Return {PlstByGroupsBoolean, PlstByArtistBoolean, PlstByAlbumBoolean, PlstByGenreBoolean, PlstByFolderBoolean, PlstByYearBoolean, _
+                PlstByColorsBoolean, MonitoredFolders.ConvertAll(Function(m) m.Subfolders)}
+    End Function
+
+    ''' <summary>
+    ''' Writes the list as UTF-8 text, one value a line in the order LoadList reads it, like
+    ''' main.cfg: header, name, default color enqueuing, tracks (12 lines each), sections, ratings.
+    ''' </summary>
+    Public Function SaveList(ByVal PathToList As String) As Boolean
+        Try
+            Using SW As New IO.StreamWriter(PathToList, False, New System.Text.UTF8Encoding(False))
+                SW.WriteLine(ListFileHeader)
+                SW.WriteLine(tsslListName.Text)
+                SW.WriteLine(DefaultColorEnqueuing)
+                SW.WriteLine(FilesList.Count)
+                For Each f As FilesStruct In FilesList
+                    For Each Value As Object In New Object() {f.ID, f.Title, f.Artist, f.Album, f.Genre, f.Rating, f.PlayedTimes, f.Path, f.GroupName, f.ForeColor.ToArgb, f.ColorActive, f.Year}
+                        SW.WriteLine(Value)
+                    Next
+                Next
+                Dim Flags As List(Of Boolean)() = ListSectionFlags()
+                Dim Sections As List(Of String)() = ListSections()
+                For k As Integer = 0 To Sections.Length - 1
+                    SW.WriteLine(Sections(k).Count)
+                    For i As Integer = 0 To Sections(k).Count - 1
+                        SW.WriteLine(Sections(k)(i))
+                        SW.WriteLine(Flags(k)(i))
+                    Next
+                Next
+                SW.WriteLine(PlstByRatingBoolean.Count)
+                PlstByRatingBoolean.ForEach(AddressOf SW.WriteLine)
+            End Using
+        Catch ex As Exception
+            MessageBox.Show("Error while saving the list to """ & PathToList & """" & vbNewLine & ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Return False
+        End Try
+        conf_sLastOpenedPlst = PathToList
+        ListSaved = True
+        tsslState.Text = "Saved"
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' A line of a list file; the end of the file where a value is due means the file is damaged.
+    ''' </summary>
+    Private Function ReadListLine(ByVal SR As IO.StreamReader) As String
+        ReadListLine = SR.ReadLine
+        If ReadListLine Is Nothing Then Throw New IO.EndOfStreamException
+    End Function
+
+    ''' <summary>
+    ''' Reads the whole file into new lists first and replaces the open list only when every value
+    ''' was read; returns False, the open list untouched, for a file that is not a list.
+    ''' </summary>
+    Public Function LoadList(ByVal PathToList As String) As Boolean
+        Dim Name As String
+        Dim DefColor As Boolean
+        Dim NewFiles As New List(Of FilesStruct)
+        Dim Sections(7) As List(Of String)
+        Dim Flags(7) As List(Of Boolean)
+        Dim Ratings As New List(Of Boolean)
+        Dim Colors As List(Of Color)
+        Dim Folders As New List(Of MonitoredFoldersStruct)
+        Try
+            Using SR As New IO.StreamReader(PathToList, System.Text.Encoding.UTF8)
+                If SR.ReadLine <> ListFileHeader Then Return False
+                Name = ReadListLine(SR)
+                DefColor = CBool(ReadListLine(SR))
+                For i As Integer = 1 To CInt(ReadListLine(SR))
+                    Dim f As New FilesStruct
+                    f.ID = CInt(ReadListLine(SR))
+                    f.Title = ReadListLine(SR)
+                    f.Artist = ReadListLine(SR)
+                    f.Album = ReadListLine(SR)
+                    f.Genre = ReadListLine(SR)
+                    f.Rating = CByte(ReadListLine(SR))
+                    f.PlayedTimes = CInt(ReadListLine(SR))
+                    f.Path = ReadListLine(SR)
+                    f.GroupName = ReadListLine(SR)
+                    f.ForeColor = Color.FromArgb(CInt(ReadListLine(SR)))
+                    f.ColorActive = CBool(ReadListLine(SR))
+                    f.Year = ReadListLine(SR)
+                    NewFiles.Add(f)
+                Next
+                For k As Integer = 0 To 7
+                    Sections(k) = New List(Of String)
+                    Flags(k) = New List(Of Boolean)
+                    For i As Integer = 1 To CInt(ReadListLine(SR))
+                        Sections(k).Add(ReadListLine(SR))
+                        Flags(k).Add(CBool(ReadListLine(SR)))
+                    Next
+                Next
+                For i As Integer = 1 To CInt(ReadListLine(SR))
+                    Ratings.Add(CBool(ReadListLine(SR)))
+                Next
+            End Using
+            Colors = Sections(6).ConvertAll(Function(s) Color.FromArgb(CInt(s)))
+            For i As Integer = 0 To Sections(7).Count - 1
+                Folders.Add(New MonitoredFoldersStruct With {.Path = Sections(7)(i), .Subfolders = Flags(7)(i)})
+            Next
+        Catch ex As Exception
+            Return False
+        End Try
+        FilesList.Clear()
+        FilesList.AddRange(NewFiles)
+        Dim OldSections As List(Of String)() = ListSections()
+        Dim OldFlags As List(Of Boolean)() = ListSectionFlags()
+        For k As Integer = 0 To 5
+            OldSections(k).Clear()
+            OldSections(k).AddRange(Sections(k))
+            OldFlags(k).Clear()
+            OldFlags(k).AddRange(Flags(k))
+        Next
+        PlstByColors.Clear()
+        PlstByColors.AddRange(Colors)
+        PlstByColorsBoolean.Clear()
+        PlstByColorsBoolean.AddRange(Flags(6))
+        MonitoredFolders.Clear()
+        MonitoredFolders.AddRange(Folders)
+        PlstByRatingBoolean.Clear()
+        PlstByRatingBoolean.AddRange(Ratings)
+        DefaultColorEnqueuing = DefColor
+        tsslListName.Text = Name
+        UpdateListViews()
+        If EnqueuingEnabled = EnqState.Auto Then UpdateEnqueuingLists()
+        conf_sLastOpenedPlst = PathToList
+        ListSaved = True
+        tsslState.Text = "Saved"
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Rebuilds every view of the list after it was opened or emptied.
+    ''' </summary>
+    Private Sub UpdateListViews()
+        UpdateGroupsControls()
+        UpdateColorsControls()
+        If TreeView1.SelectedNode Is Nothing Then UpdateFilesAll() Else UpdateFilesContent()
+        UpdateRtbPlstByColors()
+        UpdateRtbPlstByGroups()
+        UpdateLvPlstRestrictions()
+        UpdateFSWatchers()
+    End Sub
+
+    ''' <summary>
+    ''' True when the list is saved or the user agrees to lose its changes.
+    ''' </summary>
+    Private Function ListMayBeDiscarded() As Boolean
+        Return ListSaved OrElse MessageBox.Show("The list """ & tsslListName.Text & """ is not saved. Discard its changes?", sProgNameShort, _
+                                                MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes
+    End Function
+
+    ''' <summary>
+    ''' ClearEverything leaves the monitored folders and the tree as they are.
+    ''' </summary>
+    Private Sub EmptyList()
+        ClearEverything()
+        MonitoredFolders.Clear()
+        UpdateListViews()
+    End Sub
+
+    ''' <summary>
+    ''' A new list has no file yet: the first Save List asks for one.
+    ''' </summary>
+    Private Sub tsmiNewList_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiNewList.Click
+        If Not ListMayBeDiscarded() Then Exit Sub
+        EmptyList()
+        conf_sLastOpenedPlst = ""
+    End Sub
+
+    ''' <summary>
+    ''' Empties the list but keeps its name and file, so it now differs from the saved file.
+    ''' </summary>
+    Private Sub tsmiClearList_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiClearList.Click
+        If Not ListMayBeDiscarded() Then Exit Sub
+        Dim Name As String = tsslListName.Text
+        EmptyList()
+        tsslListName.Text = Name
+        ListChanged()
+    End Sub
+
+    Private Sub tsmiOpenList_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiOpenList.Click
+        If ListMayBeDiscarded() AndAlso dlgOpenPlaylistDialog.ShowDialog() = DialogResult.OK Then
+            OpenList(dlgOpenPlaylistDialog.FileName)
+            SaveConfig()
+        End If
+    End Sub
+
+    Private Sub tsmiSaveList_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiSaveList.Click
+        If conf_sLastOpenedPlst = "" Then
+            tsmiSaveListAs_Click(sender, e)
+        ElseIf SaveList(conf_sLastOpenedPlst) Then
+            SaveConfig()
+        End If
+    End Sub
+
+    Private Sub tsmiSaveListAs_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiSaveListAs.Click
+        dlgSavePlaylistDialog.FileName = tsslListName.Text
+        If dlgSavePlaylistDialog.ShowDialog() = DialogResult.OK AndAlso SaveList(dlgSavePlaylistDialog.FileName) Then SaveConfig()
+    End Sub
+
+    ''' <summary>
+    ''' Applies the typed name; an empty one puts the current name back in the box.
+    ''' </summary>
+    Private Sub tsmiPlstNameButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiPlstNameButton.Click
+        Dim Name As String = tstbListName.Text.Trim
+        If Name = "" OrElse Name = tsslListName.Text Then
+            tstbListName.Text = tsslListName.Text
+        Else
+            tsslListName.Text = Name
+            ListChanged()
+        End If
+    End Sub
+
+    Private Sub ToolStripMenuItem3_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripMenuItem3.Click
+        tsmiPlstNameButton_Click(sender, e)
+    End Sub
+
+    ''' <summary>
+    ''' The list's name shows in the status bar, the window title, the Winamp panel and the name box.
+    ''' </summary>
+    Private Sub tsslListName_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles tsslListName.TextChanged
+        Me.Text = tsslListName.Text & " - " & sProgNameShort
+        lblListName.Text = tsslListName.Text
+        tstbListName.Text = tsslListName.Text
+    End Sub
+
+    Private Sub tsslState_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles tsslState.TextChanged
+        tsslState.ForeColor = If(ListSaved, SystemColors.ControlText, Color.Red)
+    End Sub
+
+    ''' <summary>
+    ''' The label is narrow: its tooltip shows the whole name.
+    ''' </summary>
+    Private Sub lblListName_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles lblListName.TextChanged
+        lblListNameToolTip.SetToolTip(lblListName, lblListName.Text)
+    End Sub
+
+    ''' <summary>
+    ''' Clicking the name in the Winamp panel starts renaming in the name box.
+    ''' </summary>
+    Private Sub lblListName_Click(ByVal sender As Object, ByVal e As EventArgs) Handles lblListName.Click
+        tstbListName.Focus()
+        tstbListName.SelectAll()
+    End Sub
+
+    Private Sub lblListName_MouseEnter(ByVal sender As Object, ByVal e As EventArgs) Handles lblListName.MouseEnter
+        lblListName.ForeColor = Color.White
+    End Sub
+
+    Private Sub lblListName_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles lblListName.MouseDown
+        lblListName.ForeColor = Color.Green
+    End Sub
+
+    Private Sub lblListName_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs) Handles lblListName.MouseUp
+        lblListName.ForeColor = Color.White
+    End Sub
+
+    Private Sub lblListName_MouseLeave(ByVal sender As Object, ByVal e As EventArgs) Handles lblListName.MouseLeave
+        lblListName.ForeColor = Color.Lime
     End Sub
 
 #End Region

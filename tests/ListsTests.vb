@@ -1,0 +1,154 @@
+Imports System.IO
+
+Public Class ListsTests
+    ''' <summary>
+    ''' Answers the next message box (a timer on the UI thread ticks inside its modal loop) and
+    ''' collects its caption, so a test sees whether one was shown.
+    ''' </summary>
+    Private Shared Function AnswerNextMessage(ByVal Answer As DialogResult) As List(Of String)
+        Dim Captions As New List(Of String)
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each Box As Form In Application.OpenForms
+                                   If Box.GetType.Name <> "MessageBoxForm" Then Continue For
+                                   t.Stop()
+                                   Captions.Add(Box.Text)
+                                   Box.DialogResult = Answer
+                                   Exit For
+                               Next
+                           End Sub
+        t.Start()
+        Return Captions
+    End Function
+
+    ''' <summary>
+    ''' A list with something in every part, named and saved to a file whose name has spaces and
+    ''' non-ASCII characters.
+    ''' </summary>
+    Private Shared Function SavedSampleList(ByVal Form As MainForm) As String
+        ClearEverything()
+        Dim Folder As String = NewTempFolder()
+        FilesList.Add(New FilesStruct With {.ID = 1, .Title = "Żółć & tea", .Artist = "Björk", .Album = "Début", .Genre = "Pop", .Rating = 4, .PlayedTimes = 7,
+                                            .Path = Path.Combine(Folder, "my songs", "Björk – 01.mp3"), .GroupName = "My Music", .ForeColor = Color.FromArgb(255, 10, 20), .ColorActive = True, .Year = "1993"})
+        FilesList.Add(New FilesStruct With {.ID = 5, .Title = "", .Artist = "", .Album = "", .Genre = "", .Path = "/m/b.ogg", .GroupName = "Old stuff",
+                                            .ForeColor = Color.FromArgb(conf_iFontColor), .Year = ""})
+        PlstByGroups.AddRange({"My Music", "Old stuff"}) : PlstByGroupsBoolean.AddRange({True, False})
+        PlstByColors.Add(Color.FromArgb(255, 10, 20)) : PlstByColorsBoolean.Add(False)
+        DefaultColorEnqueuing = False
+        PlstByArtist.Add("Björk") : PlstByArtistBoolean.Add(False)
+        PlstByYear.Add("1993") : PlstByYearBoolean.Add(True)
+        PlstByRatingBoolean(2) = False
+        MonitoredFolders.Add(New MonitoredFoldersStruct With {.Path = Folder, .Subfolders = True})
+        Form.tstbListName.Text = "Música de fiesta"
+        Form.tsmiPlstNameButton.PerformClick()
+        Dim ListFile As String = Path.Combine(Folder, "lista de música.dpc")
+        Assert.True(Form.SaveList(ListFile))
+        Return ListFile
+    End Function
+
+    <Fact>
+    Public Sub SaveThenNewListThenOpenGivesBackTheWholeList()
+        OnUi(Sub()
+                 Dim Form As MainForm = LoadedMainForm()
+                 Dim ListFile As String = SavedSampleList(Form)
+                 Dim Files As New List(Of FilesStruct)(FilesList)
+                 Dim Folders As New List(Of MonitoredFoldersStruct)(MonitoredFolders)
+                 Assert.True(Form.ListSaved)
+                 Assert.Equal("Saved", Form.tsslState.Text)
+
+                 Form.tsmiNewList.PerformClick()
+                 Assert.Empty(FilesList)
+                 Assert.Empty(PlstByGroups)
+                 Assert.Empty(MonitoredFolders)
+                 Assert.Equal(0, Form.Files.Items.Count)
+                 Assert.Equal("UnnamedList1 - " & sProgNameShort, Form.Text)
+                 Assert.Equal("", conf_sLastOpenedPlst)
+
+                 Form.OpenList(ListFile)
+                 Assert.Equal(Files, FilesList)
+                 Assert.Equal({"My Music", "Old stuff"}, PlstByGroups)
+                 Assert.Equal({True, False}, PlstByGroupsBoolean)
+                 Assert.Equal({Color.FromArgb(255, 10, 20)}, PlstByColors)
+                 Assert.Equal({False}, PlstByColorsBoolean)
+                 Assert.False(DefaultColorEnqueuing)
+                 Assert.Equal({"Björk"}, PlstByArtist)
+                 Assert.Equal({False}, PlstByArtistBoolean)
+                 Assert.Equal({"1993"}, PlstByYear)
+                 Assert.Equal({True, True, False, True, True, True}, PlstByRatingBoolean)
+                 Assert.Equal(Folders, MonitoredFolders)
+                 Assert.Equal("Música de fiesta", Form.tsslListName.Text)
+                 Assert.Equal("Música de fiesta", Form.lblListName.Text)
+                 Assert.Equal(2, Form.Files.Items.Count)
+                 Assert.Equal("Old stuff", Form.TreeView1.Nodes("nodeGroups").Nodes(1).Text)
+                 Assert.Equal(ListFile, conf_sLastOpenedPlst)
+                 Assert.True(Form.ListSaved)
+                 Form.tsmiNewList.PerformClick()
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AFileThatIsNotAListOrIsCutShortIsRefusedAndTheOpenListKept()
+        OnUi(Sub()
+                 Dim Form As MainForm = LoadedMainForm()
+                 Dim ListFile As String = SavedSampleList(Form)
+                 Dim Lines As String() = File.ReadAllLines(ListFile)
+                 Dim Cut As String = ListFile & ".cut"
+                 File.WriteAllLines(Cut, Lines.Take(Lines.Length - 3))
+                 Dim NotAList As String = Path.Combine(Path.GetDirectoryName(ListFile), "notes.txt")
+                 File.WriteAllText(NotAList, "shopping" & vbNewLine & "milk")
+                 For Each Damaged As String In {Cut, NotAList}
+                     Dim Captions As List(Of String) = AnswerNextMessage(DialogResult.OK)
+                     Form.OpenList(Damaged)
+                     Assert.Equal({"Error"}, Captions)
+                     Assert.Equal(2, FilesList.Count)
+                     Assert.Equal("Música de fiesta", Form.tsslListName.Text)
+                     Assert.Equal(ListFile, conf_sLastOpenedPlst)
+                 Next
+                 Form.tsmiNewList.PerformClick()
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub NewAndClearAskFirstWhenTheListIsUnsavedAndClearKeepsNameAndFile()
+        OnUi(Sub()
+                 Dim Form As MainForm = LoadedMainForm()
+                 Dim ListFile As String = SavedSampleList(Form)
+                 Form.ListChanged()
+                 Dim Captions As List(Of String) = AnswerNextMessage(DialogResult.No)
+                 Form.tsmiNewList.PerformClick()
+                 Assert.Single(Captions)
+                 Assert.Equal(2, FilesList.Count)
+
+                 Captions = AnswerNextMessage(DialogResult.Yes)
+                 Form.tsmiClearList.PerformClick()
+                 Assert.Single(Captions)
+                 Assert.Empty(FilesList)
+                 Assert.Equal("Música de fiesta", Form.tsslListName.Text)
+                 Assert.Equal(ListFile, conf_sLastOpenedPlst)
+                 Assert.False(Form.ListSaved)
+
+                 AnswerNextMessage(DialogResult.Yes)
+                 Form.tsmiNewList.PerformClick()
+                 Assert.Equal("", conf_sLastOpenedPlst)
+                 Assert.True(Form.ListSaved)
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RenamingAppliesTheTypedNameEverywhereAndAnEmptyNameIsIgnored()
+        OnUi(Sub()
+                 Dim Form As MainForm = LoadedMainForm()
+                 ClearEverything()
+                 Form.tstbListName.Text = "  Rock ’n’ Roll Ünd Mehr "
+                 Form.ToolStripMenuItem3.PerformClick()
+                 Assert.Equal("Rock ’n’ Roll Ünd Mehr", Form.tsslListName.Text)
+                 Assert.Equal("Rock ’n’ Roll Ünd Mehr - " & sProgNameShort, Form.Text)
+                 Assert.Equal("Rock ’n’ Roll Ünd Mehr", Form.lblListName.Text)
+                 Assert.Equal("Not Saved", Form.tsslState.Text)
+                 Form.tstbListName.Text = " "
+                 Form.tsmiPlstNameButton.PerformClick()
+                 Assert.Equal("Rock ’n’ Roll Ünd Mehr", Form.tstbListName.Text)
+                 ClearEverything()
+             End Sub)
+    End Sub
+End Class
