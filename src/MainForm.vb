@@ -667,7 +667,11 @@ Partial Public Class MainForm
         tstbListName.Text = tsslListName.Text
     End Sub
 
+    ''' <summary>
+    ''' The label and ListSaved go together; the designer's "Saved" makes a fresh empty list saved.
+    ''' </summary>
     Private Sub tsslState_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles tsslState.TextChanged
+        ListSaved = (tsslState.Text = "Saved")
         tsslState.ForeColor = If(ListSaved, SystemColors.ControlText, Color.Red)
     End Sub
 
