@@ -8,6 +8,8 @@ exe=src/bin/Debug/net48/DynamicPlaylistCreator.exe
 make -s -C stubs/windows setup >/dev/null
 stubs/windows/bin/winamp
 export MONO_IOMAP=all
+# Mono's X keyboard input needs a UTF-8 locale.
+export LANG="${LANG:-C.UTF-8}"
 if [ -n "${DISPLAY:-}" ]; then
     exec mono "$exe" "$@"
 else
