@@ -528,13 +528,587 @@ Partial Public Class MainForm
             WinAMPStatus.Text = "Couldn't find WinAMP"
         End If
         lblStatus.Text = WinAMP_GetStatus()
+        Dim Playing As Boolean = (lblStatus.Text = "PLAYING")
+        If tsmiTrayPlayPause.Text <> If(Playing, "Pause", "Play") Then
+            tsmiTrayPlayPause.Text = If(Playing, "Pause", "Play")
+            tsmiTrayPlayPause.Image = If(Playing, imgTrayPause, imgTrayPlay)
+        End If
+        Dim Title As String = WinAMP_GetCurrentTitle()
+        tsmiNowPlaying.Text = If(Title = "", "nothing", Title)
+    End Sub
+
+    ''' <summary>
+    ''' Once a second: time, length, remaining, place in Winamp's playlist, bitrate and sample
+    ''' rate, and the volume and balance unless the user is dragging them.
+    ''' </summary>
+    Private Sub InfoUpdater_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles InfoUpdater.Tick
+        TrackLenght = Math.Max(0, WinAMP_GetLength())
+        If Not Scrolling Then TrackPos = Math.Max(0, WinAMP_GetPosition())
+        lblTime.Text = HHMMSS(TrackPos \ 1000)
+        lblTotal.Text = HHMMSS(TrackLenght)
+        lblRemaining.Text = "-" & HHMMSS(TrackLenght - TrackPos \ 1000)
+        lblTrackPos.Text = If(IsWinampActive, (WinAMP_GetListPos() + 1) & "/" & WinAMP_GetListLength(), "n/p")
+        lblKBPS.Text = CStr(WinAMP_GetBitrate())
+        lblKHZ.Text = CStr(WinAMP_GetSampleRate())
+        If Not Scrolling Then DrawPositionTracker(If(TrackLenght > 0, TrackPos / (TrackLenght * 1000), 0))
+        If IsWinampActive And Not VolumeScrolling Then ShowVolume(WinAMP_GetVolume())
+        If IsWinampActive And Not BalanceScrolling Then ShowBalance(WinAMP_GetPanning())
+    End Sub
+
+    ''' <summary>
+    ''' pbPosition shows the played part of the track, drawn through PositionTrackerGraphics into
+    ''' a picture of the box's size that it keeps.
+    ''' </summary>
+    Private Sub DrawPositionTracker(ByVal Fraction As Double)
+        If PositionTrackerGraphics Is Nothing Then
+            pbPosition.Image = New Bitmap(pbPosition.Width, pbPosition.Height)
+            PositionTrackerGraphics = Graphics.FromImage(pbPosition.Image)
+        End If
+        PositionTrackerGraphics.Clear(Color.Transparent)
+        PositionTrackerGraphics.DrawImage(imgPositionLong, 0, 0, pbPosition.Width, pbPosition.Height)
+        PositionTrackerGraphics.DrawRectangle(Pens.SteelBlue, 0, 4, pbPosition.Width - 1, pbPosition.Height - 9)
+        PositionTrackerGraphics.FillRectangle(Brushes.SteelBlue, 0, 4, CInt(Math.Min(1, Fraction) * pbPosition.Width), pbPosition.Height - 8)
+        pbPosition.Invalidate()
+    End Sub
+
+    Private Sub ShowVolume(ByVal Volume As Integer)
+        pbVolume.Value = Math.Max(0, Math.Min(255, Volume))
+        lblVolume.Text = CInt(pbVolume.Value / 255 * 100) & "%"
+    End Sub
+
+    Private Sub SetVolume(ByVal Volume As Integer)
+        WinAMP_SetVolume(Volume)
+        ShowVolume(Volume)
+    End Sub
+
+    ''' <summary>
+    ''' The balance mark on pbBalance (BalanceGraphics) and lblBalance: L, C-L, C, C-R or R.
+    ''' </summary>
+    Private Sub ShowBalance(ByVal Panning As Integer)
+        Panning = Math.Max(-127, Math.Min(127, Panning))
+        Dim X As Integer = CInt((Panning + 127) / 254 * (pbBalance.Width - 5))
+        BalanceGraphics.Clear(WinampPanel.BackColor)
+        BalanceGraphics.DrawLine(Pens.SteelBlue, 0, pbBalance.Height \ 2, pbBalance.Width, pbBalance.Height \ 2)
+        BalanceGraphics.DrawImage(imgBalanceTrack, X, 0, 5, pbBalance.Height)
+        BalanceGraphics.FillRectangle(Brushes.SteelBlue, X, 2, 5, pbBalance.Height - 4)
+        Select Case Panning
+            Case Is < -63 : lblBalance.Text = "L"
+            Case Is < -8 : lblBalance.Text = "C-L"
+            Case Is <= 8 : lblBalance.Text = "C"
+            Case Is <= 63 : lblBalance.Text = "C-R"
+            Case Else : lblBalance.Text = "R"
+        End Select
+    End Sub
+
+    Private Sub SetBalance(ByVal Panning As Integer)
+        WinAMP_SetPanning(Panning)
+        ShowBalance(Panning)
+    End Sub
+
+    Private Sub pbPlay_Click(ByVal sender As Object, ByVal e As EventArgs) Handles pbPlay.Click
+        WinAMP_Play()
+    End Sub
+
+    Private Sub pbPlay_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles pbPlay.MouseDown
+        pbPlay.Image = imgWinampPlayPressed
+    End Sub
+
+    Private Sub pbPlay_MouseEnter(ByVal sender As Object, ByVal e As EventArgs) Handles pbPlay.MouseEnter
+        pbPlay.Image = imgWinampPlayHighlight
+    End Sub
+
+    Private Sub pbPlay_MouseLeave(ByVal sender As Object, ByVal e As EventArgs) Handles pbPlay.MouseLeave
+        pbPlay.Image = imgWinampPlay
+    End Sub
+
+    Private Sub pbPlay_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs) Handles pbPlay.MouseUp
+        pbPlay.Image = imgWinampPlayHighlight
+    End Sub
+
+    Private Sub pbPause_Click(ByVal sender As Object, ByVal e As EventArgs) Handles pbPause.Click
+        WinAMP_Pause()
+    End Sub
+
+    Private Sub pbPause_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles pbPause.MouseDown
+        pbPause.Image = imgWinampPausePressed
+    End Sub
+
+    Private Sub pbPause_MouseEnter(ByVal sender As Object, ByVal e As EventArgs) Handles pbPause.MouseEnter
+        pbPause.Image = imgWinampPauseHighlight
+    End Sub
+
+    Private Sub pbPause_MouseLeave(ByVal sender As Object, ByVal e As EventArgs) Handles pbPause.MouseLeave
+        pbPause.Image = imgWinampPause
+    End Sub
+
+    Private Sub pbPause_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs) Handles pbPause.MouseUp
+        pbPause.Image = imgWinampPauseHighlight
+    End Sub
+
+    Private Sub pbStop_Click(ByVal sender As Object, ByVal e As EventArgs) Handles pbStop.Click
+        WinAMP_Stop()
+    End Sub
+
+    Private Sub pbStop_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles pbStop.MouseDown
+        pbStop.Image = imgWinampStopPressed
+    End Sub
+
+    Private Sub pbStop_MouseEnter(ByVal sender As Object, ByVal e As EventArgs) Handles pbStop.MouseEnter
+        pbStop.Image = imgWinampStopHighlight
+    End Sub
+
+    Private Sub pbStop_MouseLeave(ByVal sender As Object, ByVal e As EventArgs) Handles pbStop.MouseLeave
+        pbStop.Image = imgWinampStop
+    End Sub
+
+    Private Sub pbStop_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs) Handles pbStop.MouseUp
+        pbStop.Image = imgWinampStopHighlight
+    End Sub
+
+    Private Sub tsmiTrayPlayPause_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiTrayPlayPause.Click
+        WinAMP_PlayPause()
+    End Sub
+
+    Private Sub tsmiTrayStop_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiTrayStop.Click
+        WinAMP_Stop()
+    End Sub
+
+    ''' <summary>
+    ''' Holding pbFF or pbFR runs tmrFFFR; tmrFFFRCount counts its jumps, so that a click that
+    ''' ended before the first tick still jumps once.
+    ''' </summary>
+    Private Sub StartFFFR(ByVal Forward As Boolean)
+        tmrFFFRMode.Forward = Forward
+        tmrFFFRCount = 0
+        tmrFFFR.Enabled = True
+    End Sub
+
+    ''' <summary>
+    ''' With acceleration on, every 4 jumps of one press make the jump one jump length longer.
+    ''' </summary>
+    Private Sub tmrFFFR_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles tmrFFFR.Tick
+        WinAMP_FFFR(tmrFFFRMode.Forward, If(conf_ACC_ON, 1 + Math.Floor(tmrFFFRCount / 4), 1))
+        tmrFFFRCount += 1
+    End Sub
+
+    Private Sub pbFF_Click(ByVal sender As Object, ByVal e As EventArgs) Handles pbFF.Click
+        If tmrFFFRCount = 0 Then WinAMP_FFFR(True)
+    End Sub
+
+    Private Sub pbFF_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles pbFF.MouseDown
+        pbFF.Image = imgWinampFFPressed
+        StartFFFR(True)
+    End Sub
+
+    Private Sub pbFF_MouseEnter(ByVal sender As Object, ByVal e As EventArgs) Handles pbFF.MouseEnter
+        pbFF.Image = imgWinampFFHighlight
+    End Sub
+
+    Private Sub pbFF_MouseLeave(ByVal sender As Object, ByVal e As EventArgs) Handles pbFF.MouseLeave
+        pbFF.Image = imgWinampFF
+    End Sub
+
+    Private Sub pbFF_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs) Handles pbFF.MouseUp
+        pbFF.Image = imgWinampFFHighlight
+        tmrFFFR.Enabled = False
+    End Sub
+
+    Private Sub pbFR_Click(ByVal sender As Object, ByVal e As EventArgs) Handles pbFR.Click
+        If tmrFFFRCount = 0 Then WinAMP_FFFR(False)
+    End Sub
+
+    Private Sub pbFR_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles pbFR.MouseDown
+        pbFR.Image = imgWinampFRPressed
+        StartFFFR(False)
+    End Sub
+
+    Private Sub pbFR_MouseEnter(ByVal sender As Object, ByVal e As EventArgs) Handles pbFR.MouseEnter
+        pbFR.Image = imgWinampFRHighlight
+    End Sub
+
+    Private Sub pbFR_MouseLeave(ByVal sender As Object, ByVal e As EventArgs) Handles pbFR.MouseLeave
+        pbFR.Image = imgWinampFR
+    End Sub
+
+    Private Sub pbFR_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs) Handles pbFR.MouseUp
+        pbFR.Image = imgWinampFRHighlight
+        tmrFFFR.Enabled = False
+    End Sub
+
+    Private Sub pbACC_Click(ByVal sender As Object, ByVal e As EventArgs) Handles pbACC.Click
+        conf_ACC_ON = Not conf_ACC_ON
+        pbACC.Image = If(conf_ACC_ON, imgACCOnHighlight, imgACCOffHighlight)
+    End Sub
+
+    Private Sub pbACC_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles pbACC.MouseDown
+        pbACC.Image = If(conf_ACC_ON, imgACCOnPressed, imgACCOffPressed)
+    End Sub
+
+    Private Sub pbACC_MouseEnter(ByVal sender As Object, ByVal e As EventArgs) Handles pbACC.MouseEnter
+        pbACC.Image = If(conf_ACC_ON, imgACCOnHighlight, imgACCOffHighlight)
+    End Sub
+
+    Private Sub pbACC_MouseLeave(ByVal sender As Object, ByVal e As EventArgs) Handles pbACC.MouseLeave
+        pbACC.Image = If(conf_ACC_ON, imgACCOn, imgACCOff)
+    End Sub
+
+    Private Sub pbACC_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs) Handles pbACC.MouseUp
+        pbACC.Image = If(conf_ACC_ON, imgACCOnHighlight, imgACCOffHighlight)
+    End Sub
+
+    ''' <summary>
+    ''' The interval is kept within the menu's range, 50 ms to 5 s, and shown as MainForm_Load
+    ''' shows it.
+    ''' </summary>
+    Private Sub SetFFFRInterval(ByVal Ms As Double)
+        conf_FFFRInterval = CInt(Math.Max(50, Math.Min(5000, Ms)))
+        tmrFFFR.Interval = conf_FFFRInterval
+        lblFFFRInterval.Text = If(conf_FFFRInterval >= 1000, (conf_FFFRInterval / 1000).ToString & "s", conf_FFFRInterval & "ms")
+    End Sub
+
+    ''' <summary>
+    ''' The jump length is kept within the menu's range, 0.1 s to 360 s.
+    ''' </summary>
+    Private Sub SetFFFRJumpLen(ByVal Seconds As Double)
+        conf_FFFRJumpLen = Math.Max(0.1, Math.Min(360, Seconds))
+        lblFFFRJumpLen.Text = conf_FFFRJumpLen.ToString & "s"
+    End Sub
+
+    ''' <summary>
+    ''' The interval menu's items read "50ms" or "1,5s".
+    ''' </summary>
+    Private Sub MsToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MsToolStripMenuItem.Click, _
+            MsToolStripMenuItem1.Click, MsToolStripMenuItem2.Click, MsToolStripMenuItem3.Click, MsToolStripMenuItem4.Click, _
+            MsToolStripMenuItem5.Click, MsToolStripMenuItem6.Click, MsToolStripMenuItem7.Click, MsToolStripMenuItem8.Click, _
+            MsToolStripMenuItem9.Click, MsToolStripMenuItem10.Click, MsToolStripMenuItem11.Click, MsToolStripMenuItem12.Click, _
+            MsToolStripMenuItem13.Click, MsToolStripMenuItem14.Click, MsToolStripMenuItem15.Click, SToolStripMenuItem17.Click, _
+            SToolStripMenuItem18.Click, SToolStripMenuItem19.Click, SToolStripMenuItem20.Click
+        Dim Text As String = CType(sender, ToolStripMenuItem).Text.Replace(",", ".")
+        SetFFFRInterval(If(Text.EndsWith("ms"), Val(Text), Val(Text) * 1000))
+    End Sub
+
+    ''' <summary>
+    ''' The jump length menu's items read "0,25s" or "2s".
+    ''' </summary>
+    Private Sub SToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles SToolStripMenuItem.Click, _
+            SToolStripMenuItem1.Click, SToolStripMenuItem2.Click, SToolStripMenuItem3.Click, SToolStripMenuItem4.Click, _
+            SToolStripMenuItem5.Click, SToolStripMenuItem6.Click, SToolStripMenuItem7.Click, SToolStripMenuItem8.Click, _
+            SToolStripMenuItem9.Click, SToolStripMenuItem10.Click, SToolStripMenuItem11.Click, SToolStripMenuItem12.Click, _
+            SToolStripMenuItem13.Click, SToolStripMenuItem14.Click, SToolStripMenuItem15.Click, SToolStripMenuItem16.Click, _
+            SToolStripMenuItem21.Click, SToolStripMenuItem22.Click, SToolStripMenuItem23.Click, SToolStripMenuItem24.Click, _
+            SToolStripMenuItem25.Click
+        SetFFFRJumpLen(Val(CType(sender, ToolStripMenuItem).Text.Replace(",", ".")))
+    End Sub
+
+    ''' <summary>
+    ''' A typed value must be a whole number (IsNumber); anything else is refused, left selected
+    ''' in its box, with a note.
+    ''' </summary>
+    Private Function TypedNumberAccepted(ByVal Box As ToolStripTextBox) As Boolean
+        If Box.Text <> "" AndAlso IsNumber(Box.Text) Then Return True
+        Box.SelectAll()
+        Notify("""" & Box.Text & """ is not a whole number.")
+        Return False
+    End Function
+
+    Private Sub tsmiApplyInterval_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiApplyInterval.Click
+        If TypedNumberAccepted(tstbInterval) Then SetFFFRInterval(Val(tstbInterval.Text))
+    End Sub
+
+    Private Sub tsmiApplyJumpLen_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiApplyJumpLen.Click
+        If TypedNumberAccepted(tstbJumpLen) Then SetFFFRJumpLen(Val(tstbJumpLen.Text))
+    End Sub
+
+    Private Sub lblFFFRInterval_Click(ByVal sender As Object, ByVal e As EventArgs) Handles lblFFFRInterval.Click, lblI.Click
+        cmsFFFRInterval.Show(CType(sender, Control), New Point(0, CType(sender, Control).Height))
+    End Sub
+
+    Private Sub lblFFFRJumpLen_Click(ByVal sender As Object, ByVal e As EventArgs) Handles lblFFFRJumpLen.Click, lblL.Click
+        cmsFFFRJumpLen.Show(CType(sender, Control), New Point(0, CType(sender, Control).Height))
+    End Sub
+
+    ''' <summary>
+    ''' Pressing on pbPosition starts a seek (Scrolling): the time follows the mouse and Winamp
+    ''' jumps there when the button is released.
+    ''' </summary>
+    Private Sub pbPosition_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles pbPosition.MouseDown
+        TrackLenght = WinAMP_GetLength()
+        Scrolling = TrackLenght > 0
+        pbPosition_MouseMove(sender, e)
+    End Sub
+
+    Private Sub pbPosition_MouseMove(ByVal sender As Object, ByVal e As MouseEventArgs) Handles pbPosition.MouseMove
+        If Not Scrolling Then Exit Sub
+        Dim Fraction As Double = Math.Max(0, Math.Min(1, e.X / pbPosition.Width))
+        TrackPos = CInt(Fraction * TrackLenght * 1000)
+        lblTime.Text = HHMMSS(TrackPos \ 1000)
+        DrawPositionTracker(Fraction)
+    End Sub
+
+    Private Sub pbPosition_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs) Handles pbPosition.MouseUp
+        If Scrolling Then WinAMP_JumpTo(TrackPos)
+        Scrolling = False
+    End Sub
+
+    Private Sub pbVolume_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles pbVolume.MouseDown
+        VolumeScrolling = True
+        pbVolume_MouseMove(sender, e)
+    End Sub
+
+    Private Sub pbVolume_MouseMove(ByVal sender As Object, ByVal e As MouseEventArgs) Handles pbVolume.MouseMove
+        If VolumeScrolling Then SetVolume(CInt(Math.Max(0, Math.Min(1, e.X / pbVolume.Width)) * 255))
+    End Sub
+
+    Private Sub pbVolume_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs) Handles pbVolume.MouseUp
+        VolumeScrolling = False
+    End Sub
+
+    Private Sub pbBalance_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles pbBalance.MouseDown
+        BalanceScrolling = True
+        pbBalance_MouseMove(sender, e)
+    End Sub
+
+    Private Sub pbBalance_MouseMove(ByVal sender As Object, ByVal e As MouseEventArgs) Handles pbBalance.MouseMove
+        If BalanceScrolling Then SetBalance(CInt(Math.Max(0, Math.Min(1, e.X / pbBalance.Width)) * 254) - 127)
+    End Sub
+
+    Private Sub pbBalance_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs) Handles pbBalance.MouseUp
+        BalanceScrolling = False
+    End Sub
+
+    Private Sub tsmiTrayVolumeUp_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiTrayVolumeUp.Click
+        SetVolume(Math.Min(255, WinAMP_GetVolume() + 25))
+    End Sub
+
+    Private Sub tsmiTrayVolumeDown_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiTrayVolumeDown.Click
+        SetVolume(Math.Max(0, WinAMP_GetVolume() - 25))
+    End Sub
+
+    Private Sub tsmiTrayBalanceLeft_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiTrayBalanceLeft.Click
+        SetBalance(Math.Max(-127, WinAMP_GetPanning() - 32))
+    End Sub
+
+    Private Sub tsmiTrayBalanceRight_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiTrayBalanceRight.Click
+        SetBalance(Math.Min(127, WinAMP_GetPanning() + 32))
+    End Sub
+
+    Private Sub tsmiTrayBalanceCenter_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiTrayBalanceCenter.Click
+        SetBalance(0)
+    End Sub
+
+    ''' <summary>
+    ''' The FilesList index of the track Winamp plays (LastPlayedSongPath), -1 when it is not listed.
+    ''' </summary>
+    Private Function CurrentTrackIndex() As Integer
+        Return FilesList.FindIndex(Function(f) f.Path = LastPlayedSongPath)
+    End Function
+
+    ''' <summary>
+    ''' Selects the current track in Files, switching to All Files when the view does not show it.
+    ''' </summary>
+    Private Sub SelectCurrentTrack()
+        Dim Index As Integer = CurrentTrackIndex()
+        If Index < 0 Then Exit Sub
+        Dim ID As String = FormatID(FilesList(Index).ID)
+        If FindItemIndexInFiles(ID) < 0 Then
+            TreeView1.SelectedNode = TreeView1.Nodes("nodeAllFiles")
+            If FindItemIndexInFiles(ID) < 0 Then UpdateFilesContent()
+        End If
+        Dim Row As Integer = FindItemIndexInFiles(ID)
+        If Row < 0 Then Exit Sub
+        Files.SelectedItems.Clear()
+        Files.Items(Row).Selected = True
+        Files.Items(Row).EnsureVisible()
+        Files.Focus()
+    End Sub
+
+    Private Sub tsmiNowPlaying_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiNowPlaying.Click
+        SelectCurrentTrack()
+    End Sub
+
+    Private Sub tsmiTrayRating0_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiTrayRating0.Click, _
+            tsmiTrayRating1.Click, tsmiTrayRating2.Click, tsmiTrayRating3.Click, tsmiTrayRating4.Click, tsmiTrayRating5.Click
+        Dim Index As Integer = CurrentTrackIndex()
+        If Index < 0 Then Exit Sub
+        Dim Track As FilesStruct = FilesList(Index)
+        Track.Rating = CByte(Array.IndexOf({tsmiTrayRating0, tsmiTrayRating1, tsmiTrayRating2, tsmiTrayRating3, tsmiTrayRating4, tsmiTrayRating5}, sender))
+        FilesList(Index) = Track
+        Dim Row As Integer = FindItemIndexInFiles(FormatID(Track.ID))
+        If Row >= 0 Then Files.Items(Row).SubItems(4).Text = GetStarsFromRating(Track.Rating)
+        ListChanged()
     End Sub
 
 #End Region
 
 #Region "Open Tracks"
 
+    ''' <summary>
+    ''' Opens the selected tracks with the application chosen in InstalledApps while
+    ''' applications.cfg still lists it, all in one run; otherwise, and always for pictures, each
+    ''' with the system's default program.
+    ''' </summary>
     Public Sub OpenSelectedFiles()
+        Dim AppPath As String = InstalledApps.sSelectedAppPath
+        Dim UseApp As Boolean = AppPath <> "" AndAlso GetDefaultApps().Contains(AppPath)
+        Dim ForApp As New List(Of String)
+        For Each PathToFile As String In SelectedExistingPaths()
+            If UseApp And Not ArrayContains(GraphicsOpenableExt, ExtractFileExtension(PathToFile).ToLower) Then
+                ForApp.Add(PathToFile)
+            Else
+                ShellOpen(PathToFile)
+            End If
+        Next
+        If ForApp.Count > 0 Then RunProgram(AppPath, """" & String.Join(""" """, ForApp) & """")
+    End Sub
+
+    ''' <summary>
+    ''' Tells the user something without stopping the program: the pop-up at the bottom right.
+    ''' </summary>
+    Private Sub Notify(ByVal Message As String)
+        NotificationForm.tbMsg.Text = Message
+        NotificationForm.ShowWithFadeInAndWait(5000)
+    End Sub
+
+    ''' <summary>
+    ''' Paths of the selected tracks whose files exist; the missing ones are reported.
+    ''' </summary>
+    Private Function SelectedExistingPaths() As List(Of String)
+        Dim Paths As New List(Of String)
+        Dim Missing As New List(Of String)
+        For Each Index As Integer In SelectedFilesListIndexes()
+            If IO.File.Exists(FilesList(Index).Path) Then Paths.Add(FilesList(Index).Path) Else Missing.Add(FilesList(Index).Path)
+        Next
+        If Missing.Count > 0 Then Notify("File(s) not found:" & vbNewLine & String.Join(vbNewLine, Missing))
+        Return Paths
+    End Function
+
+    ''' <summary>
+    ''' A program that cannot be started is reported, not thrown.
+    ''' </summary>
+    Private Sub RunProgram(ByVal FileName As String, ByVal Arguments As String)
+        Try
+            Process.Start(FileName, Arguments)
+        Catch ex As Exception
+            Notify("Couldn't run " & FileName & ": " & ex.Message)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Opens a file or folder with the system's default program. Mono's shell execute does not
+    ''' open documents, so there the desktop's opener, xdg-open, is run with it.
+    ''' </summary>
+    Private Sub ShellOpen(ByVal PathToOpen As String)
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            RunProgram("xdg-open", """" & PathToOpen & """")
+        Else
+            RunProgram(PathToOpen, "")
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' InstalledApps picks the application ("OK, execute files"), and the selected tracks open
+    ''' with it.
+    ''' </summary>
+    Private Sub OpenSelectedFilesWith()
+        If Files.SelectedItems.Count = 0 Then Exit Sub
+        InstalledApps.ShowDialog()
+        If InstalledApps.sSelectedAppPath <> "" Then OpenSelectedFiles()
+    End Sub
+
+    Private Sub PlaySelectedFilesWithWinamp()
+        Dim Paths As List(Of String) = SelectedExistingPaths()
+        If Paths.Count = 0 Then Exit Sub
+        Try
+            WinAMP_PlayFiles(Paths)
+            LastPlayedSongPath = Paths(0)
+        Catch ex As Exception
+            Notify("Couldn't start Winamp (""" & PathToWinamp & """): " & ex.Message)
+        End Try
+    End Sub
+
+    Private Sub pbOpenFile_Click(ByVal sender As Object, ByVal e As EventArgs) Handles pbOpenFile.Click
+        OpenSelectedFiles()
+    End Sub
+
+    Private Sub pbOpenFile_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles pbOpenFile.MouseDown
+        pbOpenFile.Image = imgOpenPressed
+    End Sub
+
+    Private Sub pbOpenFile_MouseEnter(ByVal sender As Object, ByVal e As EventArgs) Handles pbOpenFile.MouseEnter
+        pbOpenFile.Image = imgOpenHighlight
+    End Sub
+
+    Private Sub pbOpenFile_MouseLeave(ByVal sender As Object, ByVal e As EventArgs) Handles pbOpenFile.MouseLeave
+        pbOpenFile.Image = imgOpen
+    End Sub
+
+    Private Sub pbOpenFile_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs) Handles pbOpenFile.MouseUp
+        pbOpenFile.Image = imgOpenHighlight
+    End Sub
+
+    Private Sub pbOpenWith_Click(ByVal sender As Object, ByVal e As EventArgs) Handles pbOpenWith.Click
+        cmsOpenWith.Show(pbOpenWith, New Point(0, pbOpenWith.Height))
+    End Sub
+
+    Private Sub pbOpenWith_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles pbOpenWith.MouseDown
+        pbOpenWith.Image = imgArrowMorePressed
+    End Sub
+
+    Private Sub pbOpenWith_MouseEnter(ByVal sender As Object, ByVal e As EventArgs) Handles pbOpenWith.MouseEnter
+        pbOpenWith.Image = imgArrowMoreHighlight
+    End Sub
+
+    Private Sub pbOpenWith_MouseLeave(ByVal sender As Object, ByVal e As EventArgs) Handles pbOpenWith.MouseLeave
+        pbOpenWith.Image = imgArrowMore
+    End Sub
+
+    Private Sub pbOpenWith_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs) Handles pbOpenWith.MouseUp
+        pbOpenWith.Image = imgArrowMoreHighlight
+    End Sub
+
+    Private Sub tsmiOpen_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiOpen.Click, tsmiOpenMenuOpen.Click
+        OpenSelectedFiles()
+    End Sub
+
+    Private Sub tsmiOpenMenuOpenWith_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiOpenMenuOpenWith.Click, _
+            ChooseYouDefaultApplicationToolStripMenuItem.Click
+        OpenSelectedFilesWith()
+    End Sub
+
+    Private Sub tsmiPlayWithWinamp_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiPlayWithWinamp.Click, tsmiOpenMenuPlayWinamp.Click
+        PlaySelectedFilesWithWinamp()
+    End Sub
+
+    Private Sub tsmiShowFolder_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiShowFolder.Click
+        For Each Folder As String In SelectedExistingPaths().ConvertAll(AddressOf ExtractFileFullPath).Distinct()
+            ShellOpen(Folder)
+        Next
+    End Sub
+
+    Private Sub tsmiTrayShowCurrInExplorer_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiTrayShowCurrInExplorer.Click
+        If IO.File.Exists(LastPlayedSongPath) Then ShellOpen(ExtractFileFullPath(LastPlayedSongPath))
+    End Sub
+
+    Private Sub tsmiTrayShowCurrTrack_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiTrayShowCurrTrack.Click
+        Show()
+        If WindowState = FormWindowState.Minimized Then WindowState = FormWindowState.Normal
+        Activate()
+        SelectCurrentTrack()
+    End Sub
+
+    ''' <summary>
+    ''' The shell's properties window of each selected file (the "properties" verb).
+    ''' </summary>
+    Private Sub tsmiProperties_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiProperties.Click
+        For Each PathToFile As String In SelectedExistingPaths()
+            Dim Info As New SHELLEXECUTEINFO
+            Info.cbSize = System.Runtime.InteropServices.Marshal.SizeOf(Info)
+            Info.fMask = Win32Shell.SEE_MASK_INVOKEIDLIST
+            Info.lpVerb = "properties"
+            Info.lpFile = PathToFile
+            Info.nShow = Win32Shell.SW_SHOW
+            Win32Shell.ShellExecuteEx(Info)
+        Next
     End Sub
 
 #End Region

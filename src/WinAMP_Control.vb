@@ -90,6 +90,36 @@ Module WinAMP_Control
         Command(BUTTON_STOP)
     End Sub
 
+    ''' <summary>
+    ''' Pauses when playing, plays otherwise (resumes when paused).
+    ''' </summary>
+    Public Sub WinAMP_PlayPause()
+        If WinAMP_GetStatus() = "PLAYING" Then WinAMP_Pause() Else WinAMP_Play()
+    End Sub
+
+    ''' <summary>
+    ''' Fast forward (or rewind) by conf_FFFRJumpLen seconds, Times over; a rewind stops at the
+    ''' track's start.
+    ''' </summary>
+    Public Sub WinAMP_FFFR(ByVal Forward As Boolean, Optional ByVal Times As Double = 1)
+        Dim Position As Integer = WinAMP_GetPosition()
+        If Position < 0 Then Exit Sub
+        Dim Jump As Integer = CInt(conf_FFFRJumpLen * Times * 1000)
+        WinAMP_JumpTo(Math.Max(0, If(Forward, Position + Jump, Position - Jump)))
+    End Sub
+
+    ''' <summary>
+    ''' The current track as the window title names it ("N. Track - Winamp" gives "Track"), ""
+    ''' when Winamp is not running or has no track.
+    ''' </summary>
+    Public Function WinAMP_GetCurrentTitle() As String
+        Dim Title As String = WinAMP_GetWindowTitle()
+        If Not Title.EndsWith(" - Winamp") Then Return ""
+        Title = Title.Substring(0, Title.Length - " - Winamp".Length)
+        Dim Dot As Integer = Title.IndexOf(". ")
+        Return If(Dot >= 0, Title.Substring(Dot + 2), Title)
+    End Function
+
     Public Sub WinAMP_Next()
         Command(BUTTON_NEXT)
     End Sub
