@@ -384,9 +384,10 @@ Partial Public Class MainForm
             Dim GroupName As String = PlstByGroups(i)
             nodeGroups.Nodes.Insert(i, GroupName, GroupName)
             lvGroups.Items.Add(GroupName).SubItems.Add(CStr(FilesList.FindAll(Function(f) f.GroupName = GroupName).Count))
-            cmsGroupsNames.Items.Add(GroupName)
-            cmsDeleteGroup.Items.Add(GroupName)
+            cmsGroupsNames.Items.Add(GroupName, Nothing, AddressOf GroupNameClicked)
+            cmsDeleteGroup.Items.Add(GroupName, Nothing, AddressOf DeleteGroupClicked)
         Next
+        tsslGroupsCount.Text = CStr(PlstByGroups.Count)
     End Sub
 
     ''' <summary>
@@ -401,6 +402,369 @@ Partial Public Class MainForm
             nodeColors.Nodes.Add(CStr(i), "#" & i).BackColor = PlstByColors(i)
         Next
         UpdateCmsColors()
+    End Sub
+
+    ''' <summary>
+    ''' True when the tree's selected node is this node or one of its children.
+    ''' </summary>
+    Private Function TreeShows(ByVal NodeName As String) As Boolean
+        Dim Node As TreeNode = TreeView1.SelectedNode
+        Return Node IsNot Nothing AndAlso (Node.Name = NodeName OrElse (Node.Parent IsNot Nothing AndAlso Node.Parent.Name = NodeName))
+    End Function
+
+    ''' <summary>
+    ''' Moves a listed track into the view's group with this key, or out of the view when the view
+    ''' has no such group.
+    ''' </summary>
+    Private Sub RegroupItem(ByVal Item As ListViewItem, ByVal GroupKey As String)
+        If FilesContainsGroup(GroupKey) Then
+            Item.Group = Files.Groups(GroupKey)
+        Else
+            Item.Remove()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Asks for a name and adds the group; a name already used is refused.
+    ''' </summary>
+    Public Sub AddGroup()
+        Dim GroupName As String = TextQuery.AskText("New Group", "Name of the new group:")
+        If Not AddGroupNamed(GroupName) AndAlso GroupName <> "" Then
+            MessageBox.Show("A group named """ & GroupName & """ already exists.", "New Group", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Adds an empty group, enabled for enqueuing. Groups are keyed by name, so an empty name or one
+    ''' already used adds nothing and gives False.
+    ''' </summary>
+    Public Function AddGroupNamed(ByVal GroupName As String) As Boolean
+        If GroupName = "" OrElse PlstByGroups.Contains(GroupName) Then Return False
+        PlstByGroups.Add(GroupName)
+        PlstByGroupsBoolean.Add(True)
+        If Not FilesContainsGroup(GroupName) Then Files.Groups.Add(GroupName, GroupName)
+        PlstByGroupsForm.UpdatePlstByGroupForm()
+        UpdateRtbPlstByGroups()
+        UpdateLvPlstRestrictions()
+        UpdateGroupsControls()
+        ListChanged()
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Puts the tracks into the group. Views grouped by group name (all files, one group) move or
+    ''' drop their rows.
+    ''' </summary>
+    Public Sub MoveTracksToGroup(ByVal Indexes As List(Of Integer), ByVal GroupName As String)
+        Dim ByGroups As Boolean = TreeShows("nodeGroups") OrElse TreeView1.SelectedNode Is TreeView1.Nodes("nodeAllFiles")
+        For Each Index As Integer In Indexes
+            Dim Track As FilesStruct = FilesList(Index)
+            Track.GroupName = GroupName
+            FilesList(Index) = Track
+            Dim ItemIndex As Integer = FindItemIndexInFiles(FormatID(Track.ID))
+            If ByGroups AndAlso ItemIndex >= 0 Then RegroupItem(Files.Items(ItemIndex), GroupName)
+        Next
+        UpdateGroupsControls()
+        ListChanged()
+    End Sub
+
+    ''' <summary>
+    ''' Removes the group; its tracks go to the imported files' group (created again if needed).
+    ''' </summary>
+    Public Sub DeleteGroup(ByVal GroupName As String)
+        Dim Index As Integer = PlstByGroups.IndexOf(GroupName)
+        If Index < 0 Then Exit Sub
+        PlstByGroups.RemoveAt(Index)
+        PlstByGroupsBoolean.RemoveAt(Index)
+        Dim Tracks As New List(Of Integer)
+        For i As Integer = 0 To FilesList.Count - 1
+            If FilesList(i).GroupName = GroupName Then Tracks.Add(i)
+        Next
+        If Tracks.Count > 0 Then
+            AddGroupNamed(ImportedFilesDefaultGrp)
+            MoveTracksToGroup(Tracks, ImportedFilesDefaultGrp)
+        End If
+        If FilesContainsGroup(GroupName) Then Files.Groups.Remove(Files.Groups(GroupName))
+        PlstByGroupsForm.UpdatePlstByGroupForm()
+        UpdateRtbPlstByGroups()
+        UpdateLvPlstRestrictions()
+        UpdateGroupsControls()
+        ListChanged()
+    End Sub
+
+    ''' <summary>
+    ''' An item of cmsDeleteGroup. The imported files' group takes the tracks of deleted groups, so
+    ''' it can be deleted only while empty; a group with tracks is deleted after a confirmation.
+    ''' </summary>
+    Private Sub DeleteGroupClicked(ByVal sender As Object, ByVal e As EventArgs)
+        Dim GroupName As String = CType(sender, ToolStripItem).Text
+        Dim Count As Integer = FilesList.FindAll(Function(f) f.GroupName = GroupName).Count
+        CanDeleteGroup = Count = 0 OrElse GroupName <> ImportedFilesDefaultGrp
+        If Not CanDeleteGroup Then
+            MessageBox.Show("The group " & ImportedFilesDefaultGrp & " takes the tracks of deleted groups: it can be deleted only when it is empty.", "Delete Group", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Exit Sub
+        End If
+        CanContinueDeletingGroup = Count = 0 OrElse MessageBox.Show("The " & Count & " track(s) of the group """ & GroupName & """ will be moved to the group " & ImportedFilesDefaultGrp & "." & vbNewLine & "Delete the group?", "Delete Group", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes
+        If CanContinueDeletingGroup Then DeleteGroup(GroupName)
+    End Sub
+
+    ''' <summary>
+    ''' An item of cmsGroupsNames: selects the listed tracks of that group.
+    ''' </summary>
+    Private Sub GroupNameClicked(ByVal sender As Object, ByVal e As EventArgs)
+        Dim GroupName As String = CType(sender, ToolStripItem).Text
+        For Each Item As ListViewItem In Files.Items
+            Item.Selected = FilesList(FindIndexByIDInFilesList(CInt(Item.Text))).GroupName = GroupName
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Moves the selected tracks to the group chosen in AskGroupForm.
+    ''' </summary>
+    Private Sub ChangeGroupOfSelected()
+        Dim Indexes As List(Of Integer) = SelectedFilesListIndexes()
+        If Indexes.Count = 0 Then Exit Sub
+        AskGroupForm.lvGroup.Items.Clear()
+        For Each GroupName As String In PlstByGroups
+            AskGroupForm.lvGroup.Items.Add(GroupName)
+        Next
+        If AskGroupForm.ShowDialog() = Windows.Forms.DialogResult.OK AndAlso AskGroupForm.lvGroup.SelectedItems.Count > 0 Then
+            MoveTracksToGroup(Indexes, AskGroupForm.lvGroup.SelectedItems(0).Text)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Adds the color (once: PlstByColors holds distinct colors), enabled for enqueuing, and paints
+    ''' the selected tracks with it.
+    ''' </summary>
+    Public Sub AddUserColor(ByVal NewColor As Color)
+        ' A plain ARGB color, so that it equals the menu item's BackColor whatever the dialog gave.
+        NewColor = Color.FromArgb(NewColor.ToArgb)
+        If Not PlstByColors.Contains(NewColor) Then
+            PlstByColors.Add(NewColor)
+            PlstByColorsBoolean.Add(True)
+            UpdateRtbPlstByColors()
+            UpdateLvPlstRestrictions()
+            UpdateColorsControls()
+        End If
+        ' The user colors are the last items of cmsColors, in PlstByColors order.
+        ColorClicked(cmsColors.Items(cmsColors.Items.Count - PlstByColors.Count + PlstByColors.IndexOf(NewColor)), EventArgs.Empty)
+    End Sub
+
+    ''' <summary>
+    ''' Deletes the user colors at these PlstByColors indexes; their tracks go back to the default
+    ''' color.
+    ''' </summary>
+    Public Sub DeleteUserColors(ByVal Indexes As List(Of Integer))
+        Indexes.Sort()
+        For i As Integer = Indexes.Count - 1 To 0 Step -1
+            For t As Integer = 0 To FilesList.Count - 1
+                If FilesList(t).ColorActive AndAlso FilesList(t).ForeColor = PlstByColors(Indexes(i)) Then
+                    Dim Track As FilesStruct = FilesList(t)
+                    Track.ColorActive = False
+                    Track.ForeColor = Color.FromArgb(conf_iFontColor)
+                    FilesList(t) = Track
+                End If
+            Next
+            PlstByColors.RemoveAt(Indexes(i))
+            PlstByColorsBoolean.RemoveAt(Indexes(i))
+        Next
+        Dim ShowsColors As Boolean = TreeShows("nodeColors")
+        UpdateRtbPlstByColors()
+        UpdateLvPlstRestrictions()
+        UpdateColorsControls()
+        If ShowsColors Then
+            ' The color groups are keyed by index, which the deletion shifted: list them again.
+            TreeView1.SelectedNode = TreeView1.Nodes("nodeColors")
+            UpdateFilesColors()
+        Else
+            For Each Item As ListViewItem In Files.Items
+                If Not FilesList(FindIndexByIDInFilesList(CInt(Item.Text))).ColorActive Then Item.ForeColor = Color.FromArgb(conf_iFontColor)
+            Next
+        End If
+        ListChanged()
+    End Sub
+
+    ''' <summary>
+    ''' Sets the rating of the selected tracks; a view grouped by rating moves their rows.
+    ''' </summary>
+    Public Sub SetRatingOfSelected(ByVal Rating As Byte)
+        Dim ByRating As Boolean = TreeShows("nodeRatings")
+        For i As Integer = Files.SelectedItems.Count - 1 To 0 Step -1
+            Dim Item As ListViewItem = Files.SelectedItems(i)
+            Dim Index As Integer = FindIndexByIDInFilesList(CInt(Item.Text))
+            Dim Track As FilesStruct = FilesList(Index)
+            Track.Rating = Rating
+            FilesList(Index) = Track
+            Item.SubItems(4).Text = GetStarsFromRating(Rating)
+            If ByRating Then RegroupItem(Item, CStr(Rating))
+        Next
+        ListChanged()
+    End Sub
+
+    Private Sub EditTagsOfSelected()
+        Dim Indexes As List(Of Integer) = SelectedFilesListIndexes()
+        If Indexes.Count = 0 Then Exit Sub
+        TagsEditor.LoadTracks(Indexes)
+        TagsEditor.ShowDialog()
+    End Sub
+
+    Private Sub pbGroupNew_Click(ByVal sender As Object, ByVal e As EventArgs) Handles pbGroupNew.Click
+        pbGroupNew.Image = imgNewGroup
+        AddGroup()
+    End Sub
+
+    Private Sub pbGroupNew_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles pbGroupNew.MouseDown
+        pbGroupNew.Image = imgNewGroupPressed
+    End Sub
+
+    Private Sub pbGroupNew_MouseEnter(ByVal sender As Object, ByVal e As EventArgs) Handles pbGroupNew.MouseEnter
+        pbGroupNew.Image = imgNewGroupHighlight
+    End Sub
+
+    Private Sub pbGroupNew_MouseLeave(ByVal sender As Object, ByVal e As EventArgs) Handles pbGroupNew.MouseLeave
+        pbGroupNew.Image = imgNewGroup
+    End Sub
+
+    Private Sub pbGroupChange_Click(ByVal sender As Object, ByVal e As EventArgs) Handles pbGroupChange.Click
+        pbGroupChange.Image = imgChangeGroup
+        ChangeGroupOfSelected()
+    End Sub
+
+    Private Sub pbGroupChange_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles pbGroupChange.MouseDown
+        pbGroupChange.Image = imgChangeGroupPressed
+    End Sub
+
+    Private Sub pbGroupChange_MouseEnter(ByVal sender As Object, ByVal e As EventArgs) Handles pbGroupChange.MouseEnter
+        pbGroupChange.Image = imgChangeGroupHighlight
+    End Sub
+
+    Private Sub pbGroupChange_MouseLeave(ByVal sender As Object, ByVal e As EventArgs) Handles pbGroupChange.MouseLeave
+        pbGroupChange.Image = imgChangeGroup
+    End Sub
+
+    Private Sub tsmiChangeGroup_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiChangeGroup.Click
+        ChangeGroupOfSelected()
+    End Sub
+
+    Private Sub tssbGroupsNames_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tssbGroupsNames.Click
+        tssbGroupsNames.ShowDropDown()
+    End Sub
+
+    Private Sub tssbDeleteGroup_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tssbDeleteGroup.Click
+        tssbDeleteGroup.ShowDropDown()
+    End Sub
+
+    Private Sub pbColors_Click(ByVal sender As Object, ByVal e As EventArgs) Handles pbColors.Click
+        cmsColors.Show(pbColors, 0, pbColors.Height)
+    End Sub
+
+    Private Sub pbColors_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles pbColors.MouseDown
+        pbColors.Image = imgColorsPressed
+    End Sub
+
+    Private Sub pbColors_MouseEnter(ByVal sender As Object, ByVal e As EventArgs) Handles pbColors.MouseEnter
+        pbColors.Image = imgColorsHighlight
+    End Sub
+
+    Private Sub pbColors_MouseLeave(ByVal sender As Object, ByVal e As EventArgs) Handles pbColors.MouseLeave
+        pbColors.Image = imgColors
+    End Sub
+
+    Private Sub pbColors_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs) Handles pbColors.MouseUp
+        pbColors.Image = imgColorsHighlight
+    End Sub
+
+    Private Sub NewUserDefinedColorToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles NewUserDefinedColorToolStripMenuItem1.Click
+        If ColorDialog.ShowDialog() = Windows.Forms.DialogResult.OK Then AddUserColor(ColorDialog.Color)
+    End Sub
+
+    Private Sub DeleteColorToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles DeleteColorToolStripMenuItem1.Click
+        PlstByColorsDelete.UpdateLvColors()
+        If PlstByColorsDelete.ShowDialog() = Windows.Forms.DialogResult.OK Then DeleteUserColors(PlstByColorsDelete.CheckedColorIndexes())
+    End Sub
+
+    Private Sub lblResetColor_Click(ByVal sender As Object, ByVal e As EventArgs) Handles lblResetColor.Click
+        DefaultColorClicked(sender, e)
+    End Sub
+
+    ''' <summary>
+    ''' The label has no images: its text colour shows hover and press.
+    ''' </summary>
+    Private Sub lblResetColor_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles lblResetColor.MouseDown
+        lblResetColor.ForeColor = Color.Navy
+    End Sub
+
+    Private Sub lblResetColor_MouseEnter(ByVal sender As Object, ByVal e As EventArgs) Handles lblResetColor.MouseEnter
+        lblResetColor.ForeColor = Color.DeepSkyBlue
+    End Sub
+
+    Private Sub lblResetColor_MouseLeave(ByVal sender As Object, ByVal e As EventArgs) Handles lblResetColor.MouseLeave
+        lblResetColor.ForeColor = Color.SteelBlue
+    End Sub
+
+    Private Sub lblResetColor_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs) Handles lblResetColor.MouseUp
+        lblResetColor.ForeColor = Color.DeepSkyBlue
+    End Sub
+
+    Private Sub tsmi0Stars_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmi0Stars.Click
+        SetRatingOfSelected(0)
+    End Sub
+
+    Private Sub tsmi1Star_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmi1Star.Click
+        SetRatingOfSelected(1)
+    End Sub
+
+    Private Sub tsmi2Stars_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmi2Stars.Click
+        SetRatingOfSelected(2)
+    End Sub
+
+    Private Sub tsmi3Stars_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmi3Stars.Click
+        SetRatingOfSelected(3)
+    End Sub
+
+    Private Sub tsmi4Stars_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmi4Stars.Click
+        SetRatingOfSelected(4)
+    End Sub
+
+    Private Sub tsmi5Stars_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmi5Stars.Click
+        SetRatingOfSelected(5)
+    End Sub
+
+    Private Sub ResetTimesPlayedPropertyToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ResetTimesPlayedPropertyToolStripMenuItem.Click
+        For Each Item As ListViewItem In Files.SelectedItems
+            Dim Index As Integer = FindIndexByIDInFilesList(CInt(Item.Text))
+            Dim Track As FilesStruct = FilesList(Index)
+            Track.PlayedTimes = 0
+            FilesList(Index) = Track
+            Item.SubItems(6).Text = "0"
+        Next
+        ListChanged()
+    End Sub
+
+    Private Sub pbID3_Click(ByVal sender As Object, ByVal e As EventArgs) Handles pbID3.Click
+        pbID3.Image = imgID3
+        EditTagsOfSelected()
+    End Sub
+
+    Private Sub pbID3_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles pbID3.MouseDown
+        pbID3.Image = imgID3Pressed
+    End Sub
+
+    Private Sub pbID3_MouseEnter(ByVal sender As Object, ByVal e As EventArgs) Handles pbID3.MouseEnter
+        pbID3.Image = imgID3Highlight
+    End Sub
+
+    Private Sub pbID3_MouseLeave(ByVal sender As Object, ByVal e As EventArgs) Handles pbID3.MouseLeave
+        pbID3.Image = imgID3
+    End Sub
+
+    Private Sub tsmiEditTags_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiEditTags.Click
+        EditTagsOfSelected()
+    End Sub
+
+    Private Sub tsmiMainMenuEditTags_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiMainMenuEditTags.Click
+        EditTagsOfSelected()
     End Sub
 
 #End Region

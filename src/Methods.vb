@@ -689,9 +689,7 @@ Friend Module Methods
                 End If
             Next
         End With
-        If EnqueuingEnabled = EnqState.Auto Then
-            MainForm.UpdateEnqueuingLists()
-        End If
+        MainForm.ListChanged()
     End Sub
     Public Sub ColorClicked(ByVal sender As Object, ByVal e As EventArgs)
         Dim a As Integer = 0
@@ -731,9 +729,7 @@ Friend Module Methods
                 End If
             Next
         End With
-        If EnqueuingEnabled = EnqState.Auto Then
-            MainForm.UpdateEnqueuingLists()
-        End If
+        MainForm.ListChanged()
     End Sub
     ''' <summary>
     ''' An empty string gives True. Signs, spaces and decimal points give False. Char.IsDigit also
