@@ -401,6 +401,10 @@ Partial Public Class MainForm
         For i As Integer = 0 To PlstByColors.Count - 1
             nodeColors.Nodes.Add(CStr(i), "#" & i).BackColor = PlstByColors(i)
         Next
+        ' Inverted channels keep each label readable on its own colour, as in cmsColors.
+        For Each Node As TreeNode In nodeColors.Nodes
+            Node.ForeColor = Color.FromArgb(255 - Node.BackColor.R, 255 - Node.BackColor.G, 255 - Node.BackColor.B)
+        Next
         UpdateCmsColors()
     End Sub
 
@@ -766,6 +770,7 @@ Partial Public Class MainForm
     Private Sub tsmiMainMenuEditTags_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiMainMenuEditTags.Click
         EditTagsOfSelected()
     End Sub
+
 
 #End Region
 

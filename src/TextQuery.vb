@@ -8,6 +8,7 @@ Public Class TextQuery
         Me.Text = Title & " - " & sProgNameShort
         lblQuestion.Text = Question
         tbText.Text = ""
+        ActiveControl = tbText
         If ShowDialog() = Windows.Forms.DialogResult.OK Then Return tbText.Text.Trim
         Return ""
     End Function
