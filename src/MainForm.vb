@@ -333,13 +333,284 @@ Partial Public Class MainForm
     ''' Column 6 of Files holds the times played (see AddItem).
     ''' </summary>
     Public Sub ByTimesPlayedToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ByTimesPlayed.Click
-        lvwFilesSorter.SortColumn = 6
-        Files.Sort()
+        SortFiles(6, lvwFilesSorter.Order)
     End Sub
 
     Public Sub ByDescending_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiDescending.Click
-        lvwFilesSorter.Order = SortOrder.Descending
+        SortFiles(lvwFilesSorter.SortColumn, SortOrder.Descending)
+    End Sub
+
+    ''' <summary>
+    ''' Sorts Files by a column (0 ID, 1 name, 2 album, 3 genre, 4 rating, 5 extension, 6 times
+    ''' played, as AddItem fills them) in an order; SaveConfig keeps both.
+    ''' </summary>
+    Public Sub SortFiles(ByVal Column As Integer, ByVal Order As SortOrder)
+        lvwFilesSorter.SortColumn = Column
+        lvwFilesSorter.Order = Order
+        Files.ListViewItemSorter = lvwFilesSorter
         Files.Sort()
+    End Sub
+
+    Private Sub ByIndex_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ByIndex.Click
+        SortFiles(0, lvwFilesSorter.Order)
+    End Sub
+
+    Private Sub ByName_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ByName.Click
+        SortFiles(1, lvwFilesSorter.Order)
+    End Sub
+
+    Private Sub ByAlbum_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ByAlbum.Click
+        SortFiles(2, lvwFilesSorter.Order)
+    End Sub
+
+    Private Sub ByGenre_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ByGenre.Click
+        SortFiles(3, lvwFilesSorter.Order)
+    End Sub
+
+    Private Sub ByRating_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ByRating.Click
+        SortFiles(4, lvwFilesSorter.Order)
+    End Sub
+
+    Private Sub ByExtension_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ByExtension.Click
+        SortFiles(5, lvwFilesSorter.Order)
+    End Sub
+
+    Private Sub tsmiAscending_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiAscending.Click
+        SortFiles(lvwFilesSorter.SortColumn, SortOrder.Ascending)
+    End Sub
+
+    ''' <summary>
+    ''' The menu's checks show the sort in use, whatever set it (a header click, Most Played, the
+    ''' saved configuration).
+    ''' </summary>
+    Private Sub tsmiSortTracks_DropDownOpening(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiSortTracks.DropDownOpening
+        Dim ByColumn As ToolStripMenuItem() = {ByIndex, ByName, ByAlbum, ByGenre, ByRating, ByExtension, ByTimesPlayed}
+        For i As Integer = 0 To ByColumn.Length - 1
+            ByColumn(i).Checked = (i = lvwFilesSorter.SortColumn)
+        Next
+        tsmiAscending.Checked = (lvwFilesSorter.Order <> SortOrder.Descending)
+        tsmiDescending.Checked = (lvwFilesSorter.Order = SortOrder.Descending)
+    End Sub
+
+    ''' <summary>
+    ''' A click on the sorted column's header reverses the order; on another header it sorts by
+    ''' that column in the same order.
+    ''' </summary>
+    Private Sub Files_ColumnClick(ByVal sender As Object, ByVal e As ColumnClickEventArgs) Handles Files.ColumnClick
+        SortFiles(e.Column, NextSortOrder(lvwFilesSorter, e.Column))
+    End Sub
+
+    Private Sub lvAlbums_ColumnClick(ByVal sender As Object, ByVal e As ColumnClickEventArgs) Handles lvAlbums.ColumnClick
+        lvwLvAlbumsSorter.Order = NextSortOrder(lvwLvAlbumsSorter, e.Column)
+        lvwLvAlbumsSorter.SortColumn = e.Column
+        lvAlbums.ListViewItemSorter = lvwLvAlbumsSorter
+        lvAlbums.Sort()
+    End Sub
+
+    Private Function NextSortOrder(ByVal Sorter As FilesSorterClass, ByVal Column As Integer) As SortOrder
+        If Sorter.Order = SortOrder.None Then Return SortOrder.Ascending
+        If Column <> Sorter.SortColumn Then Return Sorter.Order
+        Return If(Sorter.Order = SortOrder.Ascending, SortOrder.Descending, SortOrder.Ascending)
+    End Function
+
+    ''' <summary>
+    ''' The tree is the main navigation: each node lists its tracks (UpdateFilesContent).
+    ''' </summary>
+    Private Sub TreeView1_AfterSelect(ByVal sender As Object, ByVal e As TreeViewEventArgs) Handles TreeView1.AfterSelect
+        UpdateFilesContent()
+    End Sub
+
+    Private Sub TreeView1_BeforeExpand(ByVal sender As Object, ByVal e As TreeViewCancelEventArgs) Handles TreeView1.BeforeExpand
+        UpdateTreeCategories()
+    End Sub
+
+    ''' <summary>
+    ''' Fills the children of the tree's categories with the values found in FilesList, sorted, an
+    ''' empty value shown as "Unknown" (UpdateFilesByArtist and its siblings map it back to "").
+    ''' Children whose value remains keep their node, so a selected child stays selected.
+    ''' </summary>
+    Public Sub UpdateTreeCategories()
+        FillCategoryNode("nodeArtists", Function(f) f.Artist)
+        FillCategoryNode("nodeAlbums", Function(f) f.Album)
+        FillCategoryNode("nodeGenres", Function(f) f.Genre)
+        FillCategoryNode("nodeYears", Function(f) f.Year)
+        FillCategoryNode("nodeExt", Function(f) ExtractFileExtension(f.Path))
+        FillCategoryNode("nodeFolders", Function(f) ExtractFolderName(f.Path))
+    End Sub
+
+    Private Sub FillCategoryNode(ByVal NodeName As String, ByVal Value As Func(Of FilesStruct, String))
+        Dim Category As TreeNode = TreeView1.Nodes(NodeName)
+        Dim Values As List(Of String) = FilesList.Select(Value).Distinct().ToList()
+        Values.Sort()
+        Values = Values.Select(Function(v) If(v = "", "Unknown", v)).Distinct().ToList()
+        For i As Integer = Category.Nodes.Count - 1 To 0 Step -1
+            If Not Values.Contains(Category.Nodes(i).Text) Then Category.Nodes.RemoveAt(i)
+        Next
+        For i As Integer = 0 To Values.Count - 1
+            If i >= Category.Nodes.Count OrElse Category.Nodes(i).Text <> Values(i) Then Category.Nodes.Insert(i, Values(i), Values(i))
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' The count changes with the list: the tree's categories and the groups' counts follow. The
+    ''' designer sets the labels before the tree exists, hence IsHandleCreated.
+    ''' </summary>
+    Private Sub tsslFilesCount_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles tsslFilesCount.TextChanged
+        If Not IsHandleCreated Then Exit Sub
+        UpdateTreeCategories()
+        For Each Item As ListViewItem In lvGroups.Items
+            Item.SubItems(1).Text = CStr(FilesList.FindAll(Function(f) f.GroupName = Item.Text).Count)
+        Next
+    End Sub
+
+    Private Sub tsslGroupsCount_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles tsslGroupsCount.TextChanged
+        If IsHandleCreated Then UpdateGroupsControls()
+    End Sub
+
+    Private Sub lvAlbums_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles lvAlbums.SelectedIndexChanged
+        If lvAlbums.SelectedIndices.Count > 0 Then LvAlbumsSelectedIndex = lvAlbums.SelectedIndices(0)
+    End Sub
+
+    ''' <summary>
+    ''' Shows the album's tracks by selecting its node under Albums.
+    ''' </summary>
+    Private Sub lvAlbums_DoubleClick(ByVal sender As Object, ByVal e As EventArgs) Handles lvAlbums.DoubleClick
+        If lvAlbums.SelectedItems.Count = 0 Then Exit Sub
+        Dim Album As String = lvAlbums.SelectedItems(0).SubItems(1).Text
+        UpdateTreeCategories()
+        For Each Node As TreeNode In TreeView1.Nodes("nodeAlbums").Nodes
+            If Node.Text = If(Album = "", "Unknown", Album) Then TreeView1.SelectedNode = Node
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Typing restarts SearchActivator, so the list is filtered (SearchFilterMatches, in AddItem)
+    ''' once the user pauses.
+    ''' </summary>
+    Private Sub tbSearch_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles tbSearch.TextChanged
+        SearchActivator.Stop()
+        SearchActivator.Start()
+    End Sub
+
+    Private Sub SearchActivator_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles SearchActivator.Tick
+        SearchActivator.Stop()
+        UpdateFilesContent()
+    End Sub
+
+    Private Sub pbSearchIcon_Click(ByVal sender As Object, ByVal e As EventArgs) Handles pbSearchIcon.Click
+        SearchActivator.Stop()
+        UpdateFilesContent()
+        tbSearch.Focus()
+    End Sub
+
+    ''' <summary>
+    ''' The search box (and its icon inside it) lights up under the mouse and while it has focus.
+    ''' </summary>
+    Private Sub SetSearchLook(ByVal Lit As Boolean)
+        tbSearch.BackColor = If(Lit, LighterCol, Color.FromArgb(15, 15, 20))
+        tbSearch.ForeColor = If(Lit, TextCol, Color.SteelBlue)
+        pbSearchIcon.BackColor = tbSearch.BackColor
+    End Sub
+
+    Private Sub tbSearch_Enter(ByVal sender As Object, ByVal e As EventArgs) Handles tbSearch.Enter
+        SetSearchLook(True)
+    End Sub
+
+    Private Sub tbSearch_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles tbSearch.Leave
+        SetSearchLook(False)
+    End Sub
+
+    Private Sub tbSearch_MouseEnter(ByVal sender As Object, ByVal e As EventArgs) Handles tbSearch.MouseEnter
+        SetSearchLook(True)
+    End Sub
+
+    Private Sub tbSearch_MouseLeave(ByVal sender As Object, ByVal e As EventArgs) Handles tbSearch.MouseLeave
+        SetSearchLook(tbSearch.Focused)
+    End Sub
+
+    Private Sub Files_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Files.SelectedIndexChanged
+        ShowTrackInfo()
+    End Sub
+
+    ''' <summary>
+    ''' With one track selected the right panel shows its tags, read from the file through IdSharp
+    ''' (ID3v2, else ID3v1; the list's values when the file has no tag or cannot be read), and its
+    ''' details in rtbInfo; otherwise the help text.
+    ''' </summary>
+    Public Sub ShowTrackInfo()
+        lblHelpHeader.Visible = (Files.SelectedItems.Count <> 1)
+        If Files.SelectedItems.Count <> 1 Then Exit Sub
+        Dim Index As Integer = FindIndexByIDInFilesList(CInt(Files.SelectedItems(0).Text))
+        If Index < 0 Then Exit Sub
+        Dim Track As FilesStruct = FilesList(Index)
+        Dim Tags As String() = {Track.Title, Track.Artist, Track.Album, Track.Genre, Track.Year}
+        Dim TagName As String = "none"
+        idsID3v1 = Nothing
+        idsID3v2 = Nothing
+        Try
+            If IdSharp.Tagging.ID3v2.ID3v2Helper.DoesTagExist(Track.Path) Then
+                idsID3v2 = IdSharp.Tagging.ID3v2.ID3v2Helper.CreateID3v2(Track.Path)
+                Tags = {idsID3v2.Title, idsID3v2.Artist, idsID3v2.Album, idsID3v2.Genre, idsID3v2.Year}
+                TagName = "ID3v2"
+            ElseIf IdSharp.Tagging.ID3v1.ID3v1Helper.DoesTagExist(Track.Path) Then
+                idsID3v1 = IdSharp.Tagging.ID3v1.ID3v1Helper.CreateID3v1(Track.Path)
+                Tags = {idsID3v1.Title, idsID3v1.Artist, idsID3v1.Album, IdSharp.Tagging.ID3v1.GenreHelper.GenreByIndex(idsID3v1.GenreIndex), idsID3v1.Year}
+                TagName = "ID3v1"
+            End If
+        Catch ex As Exception
+            ' Not a file TagLib reads, or gone from disk: the list's values stay.
+        End Try
+        lblTitle.Text = Tags(0)
+        lblArtist.Text = Tags(1)
+        lblAlbum.Text = Tags(2)
+        lblGenre.Text = Tags(3)
+        lblYear.Text = Tags(4)
+        lblPlayedTimes.Text = "Played " & Track.PlayedTimes & " times"
+        lblGroups.Text = Track.GroupName
+        rtbInfo.Text = "ID: " & FormatID(Track.ID) & vbLf & "Rating: " & GetStarsFromRating(Track.Rating) & vbLf & "Tag: " & TagName & vbLf & _
+                       "File: " & ExtractFileName(Track.Path) & vbLf & "Folder: " & ExtractPathWOutFileName(Track.Path) & vbLf & _
+                       If(IO.File.Exists(Track.Path), "Size: " & (New IO.FileInfo(Track.Path).Length \ 1024) & " KB", "Missing from disk")
+    End Sub
+
+    Private Sub Files_DoubleClick(ByVal sender As Object, ByVal e As EventArgs) Handles Files.DoubleClick
+        OpenSelectedFiles()
+    End Sub
+
+    ''' <summary>
+    ''' The right button on a track that is not selected selects it alone, so cmsFiles (the list's
+    ''' context menu) acts on it; on empty space the selection stays.
+    ''' </summary>
+    Private Sub Files_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles Files.MouseDown
+        Dim Item As ListViewItem = Files.GetItemAt(e.X, e.Y)
+        If e.Button = MouseButtons.Right AndAlso Item IsNot Nothing AndAlso Not Item.Selected Then
+            SelectFilesWhere(Function(i) i Is Item)
+        End If
+    End Sub
+
+    Private Sub Files_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs) Handles Files.MouseUp
+        If e.Button = MouseButtons.Right AndAlso Not cmsFiles.Visible Then cmsFiles.Show(Files, e.Location)
+    End Sub
+
+    ''' <summary>
+    ''' Selects the track Winamp plays (LastPlayedSongPath), listing all files when the current
+    ''' view does not hold it.
+    ''' </summary>
+    Private Sub tsmiMainMenuSelectCurr_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiMainMenuSelectCurr.Click
+        Dim Index As Integer = FindIndexByPathInFilesList(LastPlayedSongPath)
+        If Index < 0 Then Exit Sub
+        Dim ID As String = FormatID(FilesList(Index).ID)
+        If FindItemIndexInFiles(ID) < 0 Then TreeView1.SelectedNode = TreeView1.Nodes("nodeAllFiles")
+        SelectFilesWhere(Function(Item) Item.Text = ID)
+        If FindItemIndexInFiles(ID) >= 0 Then Files.Items(FindItemIndexInFiles(ID)).EnsureVisible()
+        Files.Focus()
+    End Sub
+
+    Private Sub tsmiShowPaths_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiShowPaths.Click
+        If PathsForm.Visible Then
+            PathsForm.Close()
+        Else
+            PathsForm.Show()
+        End If
     End Sub
 
 #End Region
@@ -356,6 +627,390 @@ Partial Public Class MainForm
         Next
         Return Indexes
     End Function
+
+    ''' <summary>
+    ''' Selects exactly the rows of Files that pass the rule.
+    ''' </summary>
+    Public Sub SelectFilesWhere(ByVal Rule As Func(Of ListViewItem, Boolean))
+        Files.BeginUpdate()
+        For Each Item As ListViewItem In Files.Items
+            Item.Selected = Rule(Item)
+        Next
+        Files.EndUpdate()
+    End Sub
+
+    ''' <summary>
+    ''' Moves the selection one row up (-1) or down (+1) in Files; with nothing selected, down
+    ''' starts at the first row and up at the last.
+    ''' </summary>
+    Private Sub MoveSelection(ByVal Direction As Integer)
+        If Files.Items.Count = 0 Then Exit Sub
+        Dim Index As Integer
+        If Files.SelectedIndices.Count = 0 Then
+            Index = If(Direction > 0, 0, Files.Items.Count - 1)
+        Else
+            Index = Math.Max(0, Math.Min(Files.Items.Count - 1, Files.SelectedIndices(If(Direction > 0, Files.SelectedIndices.Count - 1, 0)) + Direction))
+        End If
+        SelectFilesWhere(Function(Item) Item.Index = Index)
+        Files.Items(Index).EnsureVisible()
+    End Sub
+
+    ''' <summary>
+    ''' Removes the selected tracks from FilesList and the views (the other tracks keep their IDs);
+    ''' FromDisk also deletes the files, first noting them in FilesDeletedPermInDPC so that the
+    ''' folder watcher does not report them. A file that cannot be deleted stays listed.
+    ''' </summary>
+    Public Sub DeleteSelectedTracks(ByVal FromDisk As Boolean)
+        Dim Paths As New List(Of String)
+        For Each Index As Integer In SelectedFilesListIndexes()
+            Paths.Add(FilesList(Index).Path)
+        Next
+        If Paths.Count = 0 Then Exit Sub
+        Files.BeginUpdate()
+        For Each PathToFile As String In Paths
+            If FromDisk Then
+                FilesDeletedPermInDPC.Add(PathToFile)
+                Try
+                    IO.File.Delete(PathToFile)
+                Catch ex As Exception
+                    FilesDeletedPermInDPC.Remove(PathToFile)
+                    MessageBox.Show("Couldn't delete " & PathToFile & vbNewLine & vbNewLine & ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    Continue For
+                End Try
+            End If
+            DeleteFileFromList(PathToFile)
+        Next
+        Files.EndUpdate()
+        tsslFilesCount.Text = CStr(FilesList.Count)
+        ListChanged()
+    End Sub
+
+    Private Sub DeleteAllButSelected()
+        SelectFilesWhere(Function(Item) Not Item.Selected)
+        DeleteSelectedTracks(False)
+    End Sub
+
+    Private Sub DeletePermanentlyAsked()
+        If Files.SelectedItems.Count = 0 Then Exit Sub
+        If MessageBox.Show("Delete the " & Files.SelectedItems.Count & " selected file(s) from the disk? This cannot be undone.", "Delete Permanently", _
+                           MessageBoxButtons.YesNo, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button2) = DialogResult.Yes Then
+            DeleteSelectedTracks(True)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' True while a '...Where' item waits for the user to pick a tree node; the tree turns light
+    ''' yellow meanwhile. Escape, or focus leaving the tree, drops it.
+    ''' </summary>
+    Private SelectionPending As Boolean
+
+    Private Sub SetSelectionPending(ByVal Pending As Boolean)
+        SelectionPending = Pending
+        TreeView1.BackColor = If(Pending, Color.LightYellow, Color.FromArgb(240, 240, 250))
+        If Pending Then TreeView1.Focus()
+    End Sub
+
+    Private Sub StartSelectionMenusAction(ByVal Action As SelectionMenusActionEnum)
+        SelectionMenusAction = Action
+        SetSelectionPending(True)
+    End Sub
+
+    ''' <summary>
+    ''' The rule a track passes to be listed under the node, as UpdateFilesContent lists it; a top
+    ''' node of the tree holds every track; Nothing for nodes that list no tracks (restrictions,
+    ''' Add Group...).
+    ''' </summary>
+    Friend Function NodeFilter(ByVal Node As TreeNode) As Func(Of FilesStruct, Boolean)
+        Dim Value As String = If(Node.Text = "Unknown", "", Node.Text)
+        If Node.Parent Is Nothing Then Return If(Node.Name = "nodePlstRestr", Nothing, Function(f As FilesStruct) True)
+        Select Case Node.Parent.Name
+            Case "nodeAllFiles"
+                Return Function(f)
+                           Dim Ext As String = ExtractFileExtension(f.Path).ToLower
+                           Dim Kinds As Boolean() = {ArrayContains(AudioExtList, Ext), ArrayContains(VideoExtList, Ext), ArrayContains(GraphicsExtList, Ext)}
+                           Dim Kind As Integer = Array.IndexOf({"nodeAudio", "nodeVideo", "nodeGraphics"}, Node.Name)
+                           Return If(Kind >= 0, Kinds(Kind), Not Kinds.Contains(True))
+                       End Function
+            Case "nodeArtists" : Return Function(f) f.Artist = Value
+            Case "nodeAlbums" : Return Function(f) f.Album = Value
+            Case "nodeGenres" : Return Function(f) f.Genre = Value
+            Case "nodeYears" : Return Function(f) f.Year = Value
+            Case "nodeExt" : Return Function(f) ExtractFileExtension(f.Path) = Value
+            Case "nodeFolders" : Return Function(f) ExtractFolderName(f.Path) = Node.Text
+            Case "nodeRatings" : Return Function(f) f.Rating = 5 - Node.Index
+            Case "nodeColors"
+                If Node.Name = "default" Then Return Function(f) Not f.ColorActive
+                Return Function(f) f.ColorActive AndAlso f.ForeColor.ToArgb = Node.BackColor.ToArgb
+            Case "nodeGroups"
+                If Node.Name = "nodeAddGroup" Then Return Nothing
+                Return Function(f) f.GroupName = Node.Text
+        End Select
+        Return Nothing
+    End Function
+
+    ''' <summary>
+    ''' Ends a pending '...Where' action on the picked node: among the tracks listed in Files it
+    ''' selects those under the node (smaSelect), or all others (smaSelectBut), and the delete
+    ''' actions then remove that selection from the list.
+    ''' </summary>
+    Public Sub ApplySelectionMenusAction(ByVal Node As TreeNode)
+        SetSelectionPending(False)
+        Dim Filter As Func(Of FilesStruct, Boolean) = NodeFilter(Node)
+        If Filter Is Nothing Then Exit Sub
+        Dim Inverse As Boolean = (SelectionMenusAction = SelectionMenusActionEnum.smaSelectBut Or SelectionMenusAction = SelectionMenusActionEnum.smaDeleteBut)
+        SelectFilesWhere(Function(Item) Filter(FilesList(FindIndexByIDInFilesList(CInt(Item.Text)))) Xor Inverse)
+        If SelectionMenusAction = SelectionMenusActionEnum.smaDelete Or SelectionMenusAction = SelectionMenusActionEnum.smaDeleteBut Then
+            DeleteSelectedTracks(False)
+        End If
+        Files.Focus()
+    End Sub
+
+    ''' <summary>
+    ''' While an action is pending, picking a node applies it and the view stays as it is.
+    ''' </summary>
+    Private Sub TreeView1_BeforeSelect(ByVal sender As Object, ByVal e As TreeViewCancelEventArgs) Handles TreeView1.BeforeSelect
+        If SelectionPending AndAlso e.Node IsNot Nothing Then
+            e.Cancel = True
+            ApplySelectionMenusAction(e.Node)
+        End If
+    End Sub
+
+    Private Sub TreeView1_NodeMouseClick(ByVal sender As Object, ByVal e As TreeNodeMouseClickEventArgs) Handles TreeView1.NodeMouseClick
+        ' The node already selected raises no BeforeSelect.
+        If SelectionPending AndAlso e.Node Is TreeView1.SelectedNode Then ApplySelectionMenusAction(e.Node)
+    End Sub
+
+    Private Sub TreeView1_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles TreeView1.KeyDown
+        If e.KeyCode = Keys.Escape Then SetSelectionPending(False)
+    End Sub
+
+    Private Sub TreeView1_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles TreeView1.Leave
+        SetSelectionPending(False)
+    End Sub
+
+    Private Sub tsmiSelectWhere_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiSelectWhere.Click
+        StartSelectionMenusAction(SelectionMenusActionEnum.smaSelect)
+    End Sub
+
+    Private Sub tsmiSelectButWhere_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiSelectButWhere.Click
+        StartSelectionMenusAction(SelectionMenusActionEnum.smaSelectBut)
+    End Sub
+
+    Private Sub tsmiDeleteMenuDeleteWhere_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiDeleteMenuDeleteWhere.Click
+        StartSelectionMenusAction(SelectionMenusActionEnum.smaDelete)
+    End Sub
+
+    Private Sub tsmiDeleteMenuDeleteButWhere_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiDeleteMenuDeleteButWhere.Click
+        StartSelectionMenusAction(SelectionMenusActionEnum.smaDeleteBut)
+    End Sub
+
+    Private Sub tsmiSelectAll_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiSelectAll.Click
+        SelectFilesWhere(Function(Item) True)
+    End Sub
+
+    Private Sub tsmiMainMenuSelectAll_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiMainMenuSelectAll.Click
+        SelectFilesWhere(Function(Item) True)
+    End Sub
+
+    Private Sub tsmiInvertSelection_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiInvertSelection.Click
+        SelectFilesWhere(Function(Item) Not Item.Selected)
+    End Sub
+
+    Private Sub tsmiDelete_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiDelete.Click
+        DeleteSelectedTracks(False)
+    End Sub
+
+    Private Sub tsmiDeleteMenuDelete_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiDeleteMenuDelete.Click
+        DeleteSelectedTracks(False)
+    End Sub
+
+    ''' <summary>
+    ''' The Delete key: in the search box it stays the box's own key.
+    ''' </summary>
+    Private Sub tsmiMainMenuDeleteSelected_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiMainMenuDeleteSelected.Click
+        If tbSearch.Focused Then Exit Sub
+        DeleteSelectedTracks(False)
+    End Sub
+
+    Private Sub tsmiDeleteBut_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiDeleteBut.Click
+        DeleteAllButSelected()
+    End Sub
+
+    Private Sub tsmiDeleteMenuDeleteButSel_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiDeleteMenuDeleteButSel.Click
+        DeleteAllButSelected()
+    End Sub
+
+    Private Sub tsmiMainMenuDeleteAllButSelected_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiMainMenuDeleteAllButSelected.Click
+        DeleteAllButSelected()
+    End Sub
+
+    Private Sub tsmiDeletePermanently_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiDeletePermanently.Click
+        DeletePermanentlyAsked()
+    End Sub
+
+    Private Sub tsmiDeleteMenuDeletePerm_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiDeleteMenuDeletePerm.Click
+        DeletePermanentlyAsked()
+    End Sub
+
+    Private Sub pbDelete_Click(ByVal sender As Object, ByVal e As EventArgs) Handles pbDelete.Click
+        DeleteSelectedTracks(False)
+    End Sub
+
+    Private Sub pbDelete_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles pbDelete.MouseDown
+        pbDelete.Image = imgDeletePressed
+    End Sub
+
+    Private Sub pbDelete_MouseEnter(ByVal sender As Object, ByVal e As EventArgs) Handles pbDelete.MouseEnter
+        pbDelete.Image = imgDeleteHighlight
+    End Sub
+
+    Private Sub pbDelete_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs) Handles pbDelete.MouseUp
+        pbDelete.Image = imgDeleteHighlight
+    End Sub
+
+    Private Sub pbDelete_MouseLeave(ByVal sender As Object, ByVal e As EventArgs) Handles pbDelete.MouseLeave
+        pbDelete.Image = imgDelete
+    End Sub
+
+    Private Sub pbDeleteAllBut_Click(ByVal sender As Object, ByVal e As EventArgs) Handles pbDeleteAllBut.Click
+        cmsDelete.Show(pbDeleteAllBut, 0, pbDeleteAllBut.Height)
+    End Sub
+
+    Private Sub pbDeleteAllBut_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles pbDeleteAllBut.MouseDown
+        pbDeleteAllBut.Image = imgArrowMorePressed
+    End Sub
+
+    Private Sub pbDeleteAllBut_MouseEnter(ByVal sender As Object, ByVal e As EventArgs) Handles pbDeleteAllBut.MouseEnter
+        pbDeleteAllBut.Image = imgArrowMoreHighlight
+    End Sub
+
+    Private Sub pbDeleteAllBut_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs) Handles pbDeleteAllBut.MouseUp
+        pbDeleteAllBut.Image = imgArrowMoreHighlight
+    End Sub
+
+    Private Sub pbDeleteAllBut_MouseLeave(ByVal sender As Object, ByVal e As EventArgs) Handles pbDeleteAllBut.MouseLeave
+        pbDeleteAllBut.Image = imgArrowMore
+    End Sub
+
+    Private Sub pbMoveUp_Click(ByVal sender As Object, ByVal e As EventArgs) Handles pbMoveUp.Click
+        MoveSelection(-1)
+    End Sub
+
+    Private Sub pbMoveUp_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles pbMoveUp.MouseDown
+        pbMoveUp.Image = imgArrowUpPressed
+    End Sub
+
+    Private Sub pbMoveUp_MouseEnter(ByVal sender As Object, ByVal e As EventArgs) Handles pbMoveUp.MouseEnter
+        pbMoveUp.Image = imgArrowUpHighlight
+    End Sub
+
+    Private Sub pbMoveUp_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs) Handles pbMoveUp.MouseUp
+        pbMoveUp.Image = imgArrowUpHighlight
+    End Sub
+
+    Private Sub pbMoveUp_MouseLeave(ByVal sender As Object, ByVal e As EventArgs) Handles pbMoveUp.MouseLeave
+        pbMoveUp.Image = imgArrowUp
+    End Sub
+
+    Private Sub pbMoveDown_Click(ByVal sender As Object, ByVal e As EventArgs) Handles pbMoveDown.Click
+        MoveSelection(1)
+    End Sub
+
+    Private Sub pbMoveDown_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles pbMoveDown.MouseDown
+        pbMoveDown.Image = imgArrowDownPressed
+    End Sub
+
+    Private Sub pbMoveDown_MouseEnter(ByVal sender As Object, ByVal e As EventArgs) Handles pbMoveDown.MouseEnter
+        pbMoveDown.Image = imgArrowDownHighlight
+    End Sub
+
+    Private Sub pbMoveDown_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs) Handles pbMoveDown.MouseUp
+        pbMoveDown.Image = imgArrowDownHighlight
+    End Sub
+
+    Private Sub pbMoveDown_MouseLeave(ByVal sender As Object, ByVal e As EventArgs) Handles pbMoveDown.MouseLeave
+        pbMoveDown.Image = imgArrowDown
+    End Sub
+
+    Private Sub pbSelectAll_Click(ByVal sender As Object, ByVal e As EventArgs) Handles pbSelectAll.Click
+        SelectFilesWhere(Function(Item) True)
+    End Sub
+
+    Private Sub pbSelectAll_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles pbSelectAll.MouseDown
+        pbSelectAll.Image = imgSelectAllPressed
+    End Sub
+
+    Private Sub pbSelectAll_MouseEnter(ByVal sender As Object, ByVal e As EventArgs) Handles pbSelectAll.MouseEnter
+        pbSelectAll.Image = imgSelectAllHighlight
+    End Sub
+
+    Private Sub pbSelectAll_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs) Handles pbSelectAll.MouseUp
+        pbSelectAll.Image = imgSelectAllHighlight
+    End Sub
+
+    Private Sub pbSelectAll_MouseLeave(ByVal sender As Object, ByVal e As EventArgs) Handles pbSelectAll.MouseLeave
+        pbSelectAll.Image = imgSelectAll
+    End Sub
+
+    Private Sub pbSelectNone_Click(ByVal sender As Object, ByVal e As EventArgs) Handles pbSelectNone.Click
+        SelectFilesWhere(Function(Item) False)
+    End Sub
+
+    Private Sub pbSelectNone_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles pbSelectNone.MouseDown
+        pbSelectNone.Image = imgSelectNonePressed
+    End Sub
+
+    Private Sub pbSelectNone_MouseEnter(ByVal sender As Object, ByVal e As EventArgs) Handles pbSelectNone.MouseEnter
+        pbSelectNone.Image = imgSelectNoneHighlight
+    End Sub
+
+    Private Sub pbSelectNone_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs) Handles pbSelectNone.MouseUp
+        pbSelectNone.Image = imgSelectNoneHighlight
+    End Sub
+
+    Private Sub pbSelectNone_MouseLeave(ByVal sender As Object, ByVal e As EventArgs) Handles pbSelectNone.MouseLeave
+        pbSelectNone.Image = imgSelectNone
+    End Sub
+
+    Private Sub pbSelectInvert_Click(ByVal sender As Object, ByVal e As EventArgs) Handles pbSelectInvert.Click
+        SelectFilesWhere(Function(Item) Not Item.Selected)
+    End Sub
+
+    Private Sub pbSelectInvert_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles pbSelectInvert.MouseDown
+        pbSelectInvert.Image = imgSelectInvertPressed
+    End Sub
+
+    Private Sub pbSelectInvert_MouseEnter(ByVal sender As Object, ByVal e As EventArgs) Handles pbSelectInvert.MouseEnter
+        pbSelectInvert.Image = imgSelectInvertHighlight
+    End Sub
+
+    Private Sub pbSelectInvert_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs) Handles pbSelectInvert.MouseUp
+        pbSelectInvert.Image = imgSelectInvertHighlight
+    End Sub
+
+    Private Sub pbSelectInvert_MouseLeave(ByVal sender As Object, ByVal e As EventArgs) Handles pbSelectInvert.MouseLeave
+        pbSelectInvert.Image = imgSelectInvert
+    End Sub
+
+    Private Sub pbSelectMore_Click(ByVal sender As Object, ByVal e As EventArgs) Handles pbSelectMore.Click
+        cmsSelect.Show(pbSelectMore, 0, pbSelectMore.Height)
+    End Sub
+
+    Private Sub pbSelectMore_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles pbSelectMore.MouseDown
+        pbSelectMore.Image = imgArrowMorePressed
+    End Sub
+
+    Private Sub pbSelectMore_MouseEnter(ByVal sender As Object, ByVal e As EventArgs) Handles pbSelectMore.MouseEnter
+        pbSelectMore.Image = imgArrowMoreHighlight
+    End Sub
+
+    Private Sub pbSelectMore_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs) Handles pbSelectMore.MouseUp
+        pbSelectMore.Image = imgArrowMoreHighlight
+    End Sub
+
+    Private Sub pbSelectMore_MouseLeave(ByVal sender As Object, ByVal e As EventArgs) Handles pbSelectMore.MouseLeave
+        pbSelectMore.Image = imgArrowMore
+    End Sub
 
 #End Region
 

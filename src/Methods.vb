@@ -1051,13 +1051,15 @@ Friend Module Methods
             HideWaitForm()
             Exit Sub
         End If
-        ' Entering the most-played view saves the current sort column and order, then sorts by
-        ' times played, descending, through the menu handlers. Leaving that view restores the
-        ' saved sort.
+        ' Entering the most-played view saves the current sort column and order (not again while
+        ' the view is refreshed, e.g. by a search), then sorts by times played, descending, through
+        ' the menu handlers; it lists all files. Leaving that view restores the saved sort.
         If MainForm.TreeView1.SelectedNode.Name = "nodeMostPlayed" Then
+            If Not SortingMostPlayed Then
+                SortingBeforeMostPlayedColumn = lvwFilesSorter.SortColumn
+                SortingBeforeMostPlayedOrder = lvwFilesSorter.Order
+            End If
             SortingMostPlayed = True
-            SortingBeforeMostPlayedColumn = lvwFilesSorter.SortColumn
-            SortingBeforeMostPlayedOrder = lvwFilesSorter.Order
             ShowFiles()
             MainForm.ByTimesPlayedToolStripMenuItem_Click(MainForm, New EventArgs)
             MainForm.ByDescending_Click(MainForm, New EventArgs)
@@ -1069,7 +1071,7 @@ Friend Module Methods
             End If
         End If
         Select Case MainForm.TreeView1.SelectedNode.Name
-            Case "nodeAllFiles"
+            Case "nodeAllFiles", "nodeMostPlayed"
                 ShowFiles()
                 UpdateFilesAll()
             Case "nodeAudio"
@@ -1154,6 +1156,7 @@ Friend Module Methods
                             ShowFiles()
                             UpdateFilesByFolder(MainForm.TreeView1.SelectedNode.Text)
                         Case "nodeExt"
+                            ShowFiles()
                             UpdateFilesByExt(MainForm.TreeView1.SelectedNode.Text)
                         Case "nodeRatings"
                             ShowFiles()
