@@ -417,7 +417,21 @@ Partial Public Class MainForm
     ''' The tree is the main navigation: each node lists its tracks (UpdateFilesContent).
     ''' </summary>
     Private Sub TreeView1_AfterSelect(ByVal sender As Object, ByVal e As TreeViewEventArgs) Handles TreeView1.AfterSelect
+        ListFiles()
+    End Sub
+
+    ''' <summary>
+    ''' Lists the selected node's tracks (UpdateFilesContent); the right panel follows, and the
+    ''' focus goes back from the wait window to the tree or the search box the user works in.
+    ''' </summary>
+    Private Sub ListFiles()
+        Dim HadFocus As Control = If(tbSearch.Focused, tbSearch, If(TreeView1.Focused, CType(TreeView1, Control), Nothing))
         UpdateFilesContent()
+        ShowTrackInfo()
+        If HadFocus IsNot Nothing Then
+            Activate()
+            HadFocus.Focus()
+        End If
     End Sub
 
     Private Sub TreeView1_BeforeExpand(ByVal sender As Object, ByVal e As TreeViewCancelEventArgs) Handles TreeView1.BeforeExpand
@@ -430,12 +444,14 @@ Partial Public Class MainForm
     ''' Children whose value remains keep their node, so a selected child stays selected.
     ''' </summary>
     Public Sub UpdateTreeCategories()
+        TreeView1.BeginUpdate()
         FillCategoryNode("nodeArtists", Function(f) f.Artist)
         FillCategoryNode("nodeAlbums", Function(f) f.Album)
         FillCategoryNode("nodeGenres", Function(f) f.Genre)
         FillCategoryNode("nodeYears", Function(f) f.Year)
         FillCategoryNode("nodeExt", Function(f) ExtractFileExtension(f.Path))
         FillCategoryNode("nodeFolders", Function(f) ExtractFolderName(f.Path))
+        TreeView1.EndUpdate()
     End Sub
 
     Private Sub FillCategoryNode(ByVal NodeName As String, ByVal Value As Func(Of FilesStruct, String))
@@ -494,13 +510,13 @@ Partial Public Class MainForm
 
     Private Sub SearchActivator_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles SearchActivator.Tick
         SearchActivator.Stop()
-        UpdateFilesContent()
+        ListFiles()
     End Sub
 
     Private Sub pbSearchIcon_Click(ByVal sender As Object, ByVal e As EventArgs) Handles pbSearchIcon.Click
         SearchActivator.Stop()
-        UpdateFilesContent()
         tbSearch.Focus()
+        ListFiles()
     End Sub
 
     ''' <summary>
@@ -808,8 +824,15 @@ Partial Public Class MainForm
         SelectFilesWhere(Function(Item) True)
     End Sub
 
+    ''' <summary>
+    ''' Ctrl+A; in the search box it selects the box's text.
+    ''' </summary>
     Private Sub tsmiMainMenuSelectAll_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiMainMenuSelectAll.Click
-        SelectFilesWhere(Function(Item) True)
+        If tbSearch.Focused Then
+            tbSearch.SelectAll()
+        Else
+            SelectFilesWhere(Function(Item) True)
+        End If
     End Sub
 
     Private Sub tsmiInvertSelection_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiInvertSelection.Click
@@ -825,11 +848,15 @@ Partial Public Class MainForm
     End Sub
 
     ''' <summary>
-    ''' The Delete key: in the search box it stays the box's own key.
+    ''' The Delete key. The shortcut takes the key from the search box, so there it deletes text.
     ''' </summary>
     Private Sub tsmiMainMenuDeleteSelected_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiMainMenuDeleteSelected.Click
-        If tbSearch.Focused Then Exit Sub
-        DeleteSelectedTracks(False)
+        If tbSearch.Focused Then
+            If tbSearch.SelectionLength = 0 AndAlso tbSearch.SelectionStart < tbSearch.TextLength Then tbSearch.SelectionLength = 1
+            tbSearch.SelectedText = ""
+        Else
+            DeleteSelectedTracks(False)
+        End If
     End Sub
 
     Private Sub tsmiDeleteBut_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiDeleteBut.Click

@@ -47,6 +47,17 @@ Public Class SelectTests
                  Assert.Equal(5, FilesList.Count)
                  Assert.True(Form.ListSaved)
                  Form.Files.Items(1).Selected = True
+                 Form.Activate()
+                 Form.tbSearch.Text = "abc"
+                 Form.tbSearch.Focus()
+                 Form.tbSearch.SelectionStart = 0
+                 Form.tsmiMainMenuDeleteSelected.PerformClick()
+                 Assert.Equal("bc", Form.tbSearch.Text)
+                 Assert.Equal(5, FilesList.Count)
+                 Form.tbSearch.Text = ""
+                 Form.SearchActivator.Stop()
+                 Form.Files.Focus()
+                 Form.Files.Items(1).Selected = True
                  Form.Files.Items(2).Selected = True
                  Form.tsmiMainMenuDeleteSelected.PerformClick()
                  Assert.Equal("1,4,5", Listed(Form))
