@@ -553,7 +553,7 @@ Partial Public Class MainForm
     ''' (ID3v2, else ID3v1; the list's values when the file has no tag or cannot be read), and its
     ''' details in rtbInfo; otherwise the help text.
     ''' </summary>
-    Public Sub ShowTrackInfo()
+    Private Sub ShowTrackInfo()
         lblHelpHeader.Visible = (Files.SelectedItems.Count <> 1)
         If Files.SelectedItems.Count <> 1 Then Exit Sub
         Dim Index As Integer = FindIndexByIDInFilesList(CInt(Files.SelectedItems(0).Text))
@@ -647,7 +647,7 @@ Partial Public Class MainForm
     ''' <summary>
     ''' Selects exactly the rows of Files that pass the rule.
     ''' </summary>
-    Public Sub SelectFilesWhere(ByVal Rule As Func(Of ListViewItem, Boolean))
+    Private Sub SelectFilesWhere(ByVal Rule As Func(Of ListViewItem, Boolean))
         Files.BeginUpdate()
         For Each Item As ListViewItem In Files.Items
             Item.Selected = Rule(Item)
@@ -736,7 +736,7 @@ Partial Public Class MainForm
     ''' node of the tree holds every track; Nothing for nodes that list no tracks (restrictions,
     ''' Add Group...).
     ''' </summary>
-    Friend Function NodeFilter(ByVal Node As TreeNode) As Func(Of FilesStruct, Boolean)
+    Private Function NodeFilter(ByVal Node As TreeNode) As Func(Of FilesStruct, Boolean)
         Dim Value As String = If(Node.Text = "Unknown", "", Node.Text)
         If Node.Parent Is Nothing Then Return If(Node.Name = "nodePlstRestr", Nothing, Function(f As FilesStruct) True)
         Select Case Node.Parent.Name
@@ -769,7 +769,7 @@ Partial Public Class MainForm
     ''' selects those under the node (smaSelect), or all others (smaSelectBut), and the delete
     ''' actions then remove that selection from the list.
     ''' </summary>
-    Public Sub ApplySelectionMenusAction(ByVal Node As TreeNode)
+    Private Sub ApplySelectionMenusAction(ByVal Node As TreeNode)
         SetSelectionPending(False)
         Dim Filter As Func(Of FilesStruct, Boolean) = NodeFilter(Node)
         If Filter Is Nothing Then Exit Sub

@@ -193,4 +193,20 @@ Public Class BrowseTests
                  Assert.True(Form.lblHelpHeader.Visible)
              End Sub)
     End Sub
+    <Fact>
+    Public Sub SelectCurrentShowsAndSelectsWinampsTrackAndShowPathsTogglesThePathsWindow()
+        OnUi(Sub()
+                 Dim Form As MainForm = LoadedLibrary()
+                 Pick(Form, "nodeArtists", "Abba")
+                 LastPlayedSongPath = FilesList(2).Path
+                 Form.tsmiMainMenuSelectCurr.PerformClick()
+                 Assert.Equal("nodeAllFiles", Form.TreeView1.SelectedNode.Name)
+                 Assert.Equal("3", Selected(Form))
+                 Form.tsmiShowPaths.PerformClick()
+                 Assert.True(DynamicPlaylistCreator.My.MyProject.Forms.PathsForm.Visible)
+                 Assert.True(Form.tsmiShowPaths.Checked)
+                 Form.tsmiShowPaths.PerformClick()
+                 Assert.False(Form.tsmiShowPaths.Checked)
+             End Sub)
+    End Sub
 End Class
