@@ -838,7 +838,531 @@ Partial Public Class PlaylistForm
         End Try
     End Sub
 
-    Public Sub SavePlaylistAsM3U(ByVal PathToPlaylist As String)
+#Region "Window"
+
+    Private MovingForm As Boolean = False
+    Private MovingX As Integer = 0
+    Private MovingY As Integer = 0
+    ''' <summary>
+    ''' The border picture being dragged, Nothing when the window is not being resized.
+    ''' </summary>
+    Private ResizingBy As PictureBox = Nothing
+    Private ResizeStart As Point
+    Private ResizeStartBounds As Rectangle
+    Private Seeking As Boolean = False
+    Private handleLvPlst As IntPtr
+    ''' <summary>
+    ''' Each picture button's plain, highlight and pressed images.
+    ''' </summary>
+    Private ButtonImages As New Dictionary(Of PictureBox, Image())
+
+    Private Sub LoadButtonImages(ByVal Button As PictureBox, ByVal Name As String)
+        Dim Folder As String = Application.StartupPath & "/Graphics/"
+        ButtonImages(Button) = {Image.FromFile(Folder & Name & ".png"), Image.FromFile(Folder & Name & "_highlight.png"), _
+                                Image.FromFile(Folder & Name & "_pressed.png")}
+        Button.Image = ButtonImages(Button)(0)
     End Sub
+
+    Private Sub PlaylistForm_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
+        Icon = New Icon(Application.StartupPath & "\Graphics\icon0.ico")
+        LoadButtonImages(pbClose, "close")
+        LoadButtonImages(pbAddMedia, "open")
+        LoadButtonImages(pbRemove, "delete")
+        LoadButtonImages(pbMore, "arrow_more")
+        LoadButtonImages(pbUp, "arrow_up")
+        LoadButtonImages(pbDown, "arrow_down")
+        LoadButtonImages(pbAll, "select_all")
+        LoadButtonImages(pbNone, "select_none")
+        LoadButtonImages(pbInv, "select_invert")
+        LoadButtonImages(pbPlay, "winamp_play")
+        LoadButtonImages(pbPause, "winamp_pause")
+        LoadButtonImages(pbStop, "winamp_stop")
+        LoadButtonImages(pbFF, "winamp_ff")
+        LoadButtonImages(pbFR, "winamp_fr")
+        pnlTopWinamp.BackgroundImage = Image.FromFile(Application.StartupPath & "/Graphics/winamp_control_back.png")
+        pnlToolsBack.BackgroundImage = Image.FromFile(Application.StartupPath & "/Graphics/bottom_panel_back.png")
+        pbPosBack.BackgroundImage = Image.FromFile(Application.StartupPath & "/Graphics/position_back_long.png")
+        pbPosBack.BackgroundImageLayout = ImageLayout.Stretch
+
+        BackColor = DarkerCol
+        lvPlst.BackColor = LighterCol
+        lvPlst.ForeColor = TextCol
+        lvPlst.HideSelection = False
+        lblTitle.Text = "Manual Playlist Manager - " & sProgNameShort
+
+        ' The borders follow the window's edges: anchored at the designer's size, then sized from
+        ' the configuration (MainForm may have resized the window before its first Load).
+        Size = New Size(416, 500)
+        pbBottom.Width = Width - 4
+        pbLeft.Anchor = AnchorStyles.Top Or AnchorStyles.Bottom Or AnchorStyles.Left
+        pbRight.Anchor = AnchorStyles.Top Or AnchorStyles.Bottom Or AnchorStyles.Right
+        pbBottom.Anchor = AnchorStyles.Bottom Or AnchorStyles.Left Or AnchorStyles.Right
+        pbRightTop.Anchor = AnchorStyles.Top Or AnchorStyles.Right
+        pbLeftBottom.Anchor = AnchorStyles.Bottom Or AnchorStyles.Left
+        pbRightBottom.Anchor = AnchorStyles.Bottom Or AnchorStyles.Right
+        lvPlst.Anchor = AnchorStyles.Top Or AnchorStyles.Bottom Or AnchorStyles.Left Or AnchorStyles.Right
+        pnlTopTitle.Anchor = AnchorStyles.Top Or AnchorStyles.Left Or AnchorStyles.Right
+        pbClose.Anchor = AnchorStyles.Top Or AnchorStyles.Right
+        lblStatus.Anchor = AnchorStyles.Bottom Or AnchorStyles.Left
+        lblPos.Anchor = AnchorStyles.Bottom Or AnchorStyles.Right
+        pnlToolsBackCenter.Anchor = AnchorStyles.Top ' stays centred
+        StartPosition = FormStartPosition.Manual
+        Bounds = New Rectangle(conf_iPlstWndPosX, conf_iPlstWndPosY, conf_iPlstWndWidth, conf_iPlstWndHeight)
+        lvPlst.Columns(0).Width = conf_iPlstWndCol0Width
+        lvPlst.Columns(1).Width = conf_iPlstWndCol1Width
+        lvPlst.Columns(2).Width = conf_iPlstWndCol2Width
+        lvPlst.Columns(3).Width = conf_iPlstWndCol3Width
+    End Sub
+
+    Private Sub tmrVistaStyleUpdater_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles tmrVistaStyleUpdater.Tick
+        ' A recreated handle does not keep the style set on the old one.
+        If Visible AndAlso handleLvPlst <> lvPlst.Handle Then
+            handleLvPlst = lvPlst.Handle
+            UpdateListViewStyles((lvPlst))
+        End If
+    End Sub
+
+    Private Sub pnlTopTitle_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles pnlTopTitle.MouseDown, lblTitle.MouseDown
+        MovingForm = True
+        MovingX = MousePosition.X - Left
+        MovingY = MousePosition.Y - Top
+    End Sub
+
+    Private Sub pnlTopTitle_MouseMove(ByVal sender As Object, ByVal e As MouseEventArgs) Handles pnlTopTitle.MouseMove, lblTitle.MouseMove
+        If MovingForm Then Location = New Point(MousePosition.X - MovingX, MousePosition.Y - MovingY)
+    End Sub
+
+    Private Sub pnlTopTitle_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs) Handles pnlTopTitle.MouseUp, lblTitle.MouseUp
+        MovingForm = False
+    End Sub
+
+    Private Sub pbBorder_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles pbLeft.MouseDown, pbRight.MouseDown, _
+            pbBottom.MouseDown, pbLeftTop.MouseDown, pbRightTop.MouseDown, pbLeftBottom.MouseDown, pbRightBottom.MouseDown
+        ResizingBy = CType(sender, PictureBox)
+        ResizeStart = MousePosition
+        ResizeStartBounds = Bounds
+    End Sub
+
+    ''' <summary>
+    ''' The border's name tells which edges it moves: pbLeft..., pbRight..., ...Top, ...Bottom.
+    ''' A left or top edge moves the window so that the opposite edge stays put.
+    ''' </summary>
+    Private Sub pbBorder_MouseMove(ByVal sender As Object, ByVal e As MouseEventArgs) Handles pbLeft.MouseMove, pbRight.MouseMove, _
+            pbBottom.MouseMove, pbLeftTop.MouseMove, pbRightTop.MouseMove, pbLeftBottom.MouseMove, pbRightBottom.MouseMove
+        If ResizingBy Is Nothing Then Exit Sub
+        Dim B As Rectangle = ResizeStartBounds
+        Dim dX As Integer = MousePosition.X - ResizeStart.X
+        Dim dY As Integer = MousePosition.Y - ResizeStart.Y
+        If ResizingBy.Name.StartsWith("pbLeft") Then
+            B.Width = Math.Max(MinimumSize.Width, B.Width - dX)
+            B.X = ResizeStartBounds.Right - B.Width
+        ElseIf ResizingBy.Name.StartsWith("pbRight") Then
+            B.Width = Math.Max(MinimumSize.Width, B.Width + dX)
+        End If
+        If ResizingBy.Name.EndsWith("Top") Then
+            B.Height = Math.Max(MinimumSize.Height, B.Height - dY)
+            B.Y = ResizeStartBounds.Bottom - B.Height
+        ElseIf ResizingBy.Name.EndsWith("Bottom") Then
+            B.Height = Math.Max(MinimumSize.Height, B.Height + dY)
+        End If
+        Bounds = B
+    End Sub
+
+    Private Sub pbBorder_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs) Handles pbLeft.MouseUp, pbRight.MouseUp, _
+            pbBottom.MouseUp, pbLeftTop.MouseUp, pbRightTop.MouseUp, pbLeftBottom.MouseUp, pbRightBottom.MouseUp
+        ResizingBy = Nothing
+    End Sub
+
+    Private Sub PictureButton_MouseEnter(ByVal sender As Object, ByVal e As EventArgs) Handles pbClose.MouseEnter, pbAddMedia.MouseEnter, _
+            pbRemove.MouseEnter, pbMore.MouseEnter, pbUp.MouseEnter, pbDown.MouseEnter, pbAll.MouseEnter, pbNone.MouseEnter, pbInv.MouseEnter, _
+            pbPlay.MouseEnter, pbPause.MouseEnter, pbStop.MouseEnter, pbFF.MouseEnter, pbFR.MouseEnter
+        CType(sender, PictureBox).Image = ButtonImages(CType(sender, PictureBox))(1)
+    End Sub
+
+    Private Sub PictureButton_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles pbClose.MouseDown, pbAddMedia.MouseDown, _
+            pbRemove.MouseDown, pbMore.MouseDown, pbUp.MouseDown, pbDown.MouseDown, pbAll.MouseDown, pbNone.MouseDown, pbInv.MouseDown, _
+            pbPlay.MouseDown, pbPause.MouseDown, pbStop.MouseDown, pbFF.MouseDown, pbFR.MouseDown
+        CType(sender, PictureBox).Image = ButtonImages(CType(sender, PictureBox))(2)
+    End Sub
+
+    ''' <summary>
+    ''' The cursor is still over the button on release, so this returns to the hover image.
+    ''' </summary>
+    Private Sub PictureButton_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs) Handles pbAddMedia.MouseUp, _
+            pbRemove.MouseUp, pbMore.MouseUp, pbUp.MouseUp, pbDown.MouseUp, pbAll.MouseUp, pbNone.MouseUp, pbInv.MouseUp, _
+            pbPlay.MouseUp, pbPause.MouseUp, pbStop.MouseUp, pbFF.MouseUp, pbFR.MouseUp
+        CType(sender, PictureBox).Image = ButtonImages(CType(sender, PictureBox))(1)
+    End Sub
+
+    Private Sub PictureButton_MouseLeave(ByVal sender As Object, ByVal e As EventArgs) Handles pbClose.MouseLeave, pbAddMedia.MouseLeave, _
+            pbRemove.MouseLeave, pbMore.MouseLeave, pbUp.MouseLeave, pbDown.MouseLeave, pbAll.MouseLeave, pbNone.MouseLeave, pbInv.MouseLeave, _
+            pbPlay.MouseLeave, pbPause.MouseLeave, pbStop.MouseLeave, pbFF.MouseLeave, pbFR.MouseLeave
+        CType(sender, PictureBox).Image = ButtonImages(CType(sender, PictureBox))(0)
+    End Sub
+
+    ''' <summary>
+    ''' Hidden, not closed: MainForm's menu tick and main.cfg read Visible.
+    ''' </summary>
+    Private Sub pbClose_Click(ByVal sender As Object, ByVal e As EventArgs) Handles pbClose.Click
+        Hide()
+    End Sub
+
+#End Region
+
+#Region "Entries"
+
+    ''' <summary>
+    ''' Appends one entry per file: ID, "Artist - Title" and album from the library when the file is
+    ''' listed there (else the file name), and the full path in column 3, which Manual enqueuing reads.
+    ''' </summary>
+    Friend Sub AddFiles(ByVal Paths As IEnumerable(Of String))
+        For Each FilePath As String In Paths
+            Dim Item As New ListViewItem({"", ExtractFileName(FilePath), "", FilePath})
+            Dim Index As Integer = FindIndexByPathInFilesList(FilePath)
+            If Index >= 0 Then
+                With FilesList(Index)
+                    Item.Text = FormatID(.ID)
+                    If .Artist <> "" OrElse .Title <> "" Then Item.SubItems(1).Text = .Artist & " - " & .Title
+                    Item.SubItems(2).Text = .Album
+                End With
+            End If
+            Item.ToolTipText = FilePath
+            lvPlst.Items.Add(Item)
+        Next
+    End Sub
+
+    Private Function Entries() As List(Of ListViewItem)
+        Return lvPlst.Items.Cast(Of ListViewItem)().ToList()
+    End Function
+
+    Private Sub ReplaceEntries(ByVal Items As IEnumerable(Of ListViewItem))
+        Dim NewOrder As ListViewItem() = Items.ToArray()
+        lvPlst.BeginUpdate()
+        lvPlst.Items.Clear()
+        lvPlst.Items.AddRange(NewOrder)
+        lvPlst.EndUpdate()
+    End Sub
+
+    Private Sub pbAddMedia_Click(ByVal sender As Object, ByVal e As EventArgs) Handles pbAddMedia.Click
+        cmsAddMedia.Show(pbAddMedia, New Point(0, 0), ToolStripDropDownDirection.AboveRight)
+    End Sub
+
+    Private Sub tsmiAddInternal_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiAddInternal.Click
+        AddFiles(MainForm.SelectedFilesListIndexes().Select(Function(i) FilesList(i).Path))
+    End Sub
+
+    Private Sub tsmiAddExternal_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiAddExternal.Click
+        If ofdNotListedFiles.ShowDialog() = DialogResult.OK Then AddFiles(ofdNotListedFiles.FileNames)
+    End Sub
+
+    Private Sub tsmiImportFolder_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiImportFolder.Click
+        If fbdImportFolder.ShowDialog() = DialogResult.OK Then AddFiles(GetFilesInSubDirectories(fbdImportFolder.SelectedPath).OrderBy(Function(f) f))
+    End Sub
+
+    Private Sub pbRemove_Click(ByVal sender As Object, ByVal e As EventArgs) Handles pbRemove.Click
+        For Each Item As ListViewItem In lvPlst.SelectedItems.Cast(Of ListViewItem)().ToList()
+            Item.Remove()
+        Next
+    End Sub
+
+    Private Sub tsmiRemove_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiRemove.Click
+        pbRemove_Click(sender, e)
+    End Sub
+
+    ''' <summary>
+    ''' Moves each selected entry one place up (or down), nearest the end first; an entry at the end,
+    ''' or behind a selected one that could not move, stays.
+    ''' </summary>
+    Friend Sub MoveSelected(ByVal Down As Boolean)
+        Dim Indexes As List(Of Integer) = lvPlst.SelectedIndices.Cast(Of Integer)().ToList()
+        If Down Then Indexes.Reverse()
+        For Each Index As Integer In Indexes
+            Dim Target As Integer = If(Down, Index + 1, Index - 1)
+            If Target < 0 OrElse Target >= lvPlst.Items.Count OrElse lvPlst.Items(Target).Selected Then Continue For
+            Dim Item As ListViewItem = lvPlst.Items(Index)
+            lvPlst.Items.RemoveAt(Index)
+            lvPlst.Items.Insert(Target, Item)
+            Item.Selected = True
+        Next
+    End Sub
+
+    Private Sub pbUp_Click(ByVal sender As Object, ByVal e As EventArgs) Handles pbUp.Click
+        MoveSelected(False)
+    End Sub
+
+    Private Sub pbDown_Click(ByVal sender As Object, ByVal e As EventArgs) Handles pbDown.Click
+        MoveSelected(True)
+    End Sub
+
+    Private Sub MoveSelectedToEnd(ByVal Bottom As Boolean)
+        Dim Selected As List(Of ListViewItem) = lvPlst.SelectedItems.Cast(Of ListViewItem)().ToList()
+        Dim Others As List(Of ListViewItem) = Entries().Where(Function(Item) Not Item.Selected).ToList()
+        ReplaceEntries(If(Bottom, Others.Concat(Selected), Selected.Concat(Others)))
+        For Each Item As ListViewItem In Selected
+            Item.Selected = True
+        Next
+    End Sub
+
+    Private Sub tsmiMoveToTop_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiMoveToTop.Click
+        MoveSelectedToEnd(False)
+    End Sub
+
+    Private Sub tsmiMoveToBottom_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiMoveToBottom.Click
+        MoveSelectedToEnd(True)
+    End Sub
+
+    Private Sub pbAll_Click(ByVal sender As Object, ByVal e As EventArgs) Handles pbAll.Click
+        For Each Item As ListViewItem In lvPlst.Items
+            Item.Selected = True
+        Next
+    End Sub
+
+    Private Sub pbNone_Click(ByVal sender As Object, ByVal e As EventArgs) Handles pbNone.Click
+        lvPlst.SelectedItems.Clear()
+    End Sub
+
+    Private Sub pbInv_Click(ByVal sender As Object, ByVal e As EventArgs) Handles pbInv.Click
+        For Each Item As ListViewItem In lvPlst.Items
+            Item.Selected = Not Item.Selected
+        Next
+    End Sub
+
+    Private Sub pbMore_Click(ByVal sender As Object, ByVal e As EventArgs) Handles pbMore.Click
+        cmsMore.Show(pbMore, New Point(0, 0), ToolStripDropDownDirection.AboveRight)
+    End Sub
+
+    Private Sub tsmiClrPlst_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiClrPlst.Click
+        lvPlst.Items.Clear()
+    End Sub
+
+    ''' <summary>
+    ''' A stable sort on the text Key gives, ignoring case; IDs are zero-padded, so they sort as text.
+    ''' </summary>
+    Private Sub SortEntries(ByVal Key As Func(Of ListViewItem, String), ByVal Descending As Boolean)
+        If Descending Then
+            ReplaceEntries(Entries().OrderByDescending(Key, StringComparer.CurrentCultureIgnoreCase))
+        Else
+            ReplaceEntries(Entries().OrderBy(Key, StringComparer.CurrentCultureIgnoreCase))
+        End If
+    End Sub
+
+    Private Sub IDToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles IDToolStripMenuItem.Click
+        SortEntries(Function(Item) Item.Text, False)
+    End Sub
+
+    Private Sub AuthorToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AuthorToolStripMenuItem.Click
+        SortEntries(Function(Item) Item.SubItems(1).Text, False)
+    End Sub
+
+    Private Sub AlbumToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AlbumToolStripMenuItem.Click
+        SortEntries(Function(Item) Item.SubItems(2).Text, False)
+    End Sub
+
+    Private Sub FolderToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FolderToolStripMenuItem.Click
+        SortEntries(Function(Item) ExtractPathWOutFileName(Item.SubItems(3).Text), False)
+    End Sub
+
+    Private Sub IDToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles IDToolStripMenuItem1.Click
+        SortEntries(Function(Item) Item.Text, True)
+    End Sub
+
+    Private Sub AuthorToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AuthorToolStripMenuItem1.Click
+        SortEntries(Function(Item) Item.SubItems(1).Text, True)
+    End Sub
+
+    Private Sub AlbumToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AlbumToolStripMenuItem1.Click
+        SortEntries(Function(Item) Item.SubItems(2).Text, True)
+    End Sub
+
+    Private Sub FolderToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FolderToolStripMenuItem1.Click
+        SortEntries(Function(Item) ExtractPathWOutFileName(Item.SubItems(3).Text), True)
+    End Sub
+
+    Private Sub tsmiRand_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiRand.Click
+        Dim Generator As New Random
+        ReplaceEntries(Entries().OrderBy(Function(Item) Generator.Next()))
+    End Sub
+
+    Private Sub tsmiRev_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiRev.Click
+        ReplaceEntries(Entries().AsEnumerable().Reverse())
+    End Sub
+
+#End Region
+
+#Region "Playlist Files"
+
+    Private Sub tsmiOpenPlst_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiOpenPlst.Click
+        If ofdOpenPlst.ShowDialog() = DialogResult.OK Then OpenPlaylist(ofdOpenPlst.FileName)
+    End Sub
+
+    ''' <summary>
+    ''' Replaces the list with a PLS (by the extension .pls: its FileN= lines, by N, whatever numbers
+    ''' are missing) or an M3U (every line that is neither empty nor a # comment). Relative paths are
+    ''' taken from the playlist's folder; backslashes count as folder separators.
+    ''' </summary>
+    Friend Sub OpenPlaylist(ByVal PathToPlaylist As String)
+        Dim Lines As String() = IO.File.ReadAllLines(PathToPlaylist)
+        Dim Files As New List(Of String)
+        If IO.Path.GetExtension(PathToPlaylist).ToLower() = ".pls" Then
+            Dim Numbered As New SortedDictionary(Of Integer, String)
+            For Each Line As String In Lines
+                Dim Eq As Integer = Line.IndexOf("="c)
+                Dim Number As Integer
+                If Line.StartsWith("File", StringComparison.OrdinalIgnoreCase) AndAlso Eq > 4 AndAlso _
+                    Integer.TryParse(Line.Substring(4, Eq - 4), Number) Then Numbered(Number) = Line.Substring(Eq + 1).Trim()
+            Next
+            Files.AddRange(Numbered.Values)
+        Else
+            Files.AddRange(Lines.Select(Function(Line) Line.Trim()).Where(Function(Line) Line <> "" AndAlso Not Line.StartsWith("#")))
+        End If
+        Dim Folder As String = IO.Path.GetDirectoryName(IO.Path.GetFullPath(PathToPlaylist))
+        lvPlst.Items.Clear()
+        AddFiles(Files.Select(Function(f) IO.Path.GetFullPath(IO.Path.Combine(Folder, f.Replace("\"c, IO.Path.DirectorySeparatorChar)))))
+    End Sub
+
+    Private Sub AsM3UM3u8ToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AsM3UM3u8ToolStripMenuItem.Click
+        If sfdSavePlstM3U.ShowDialog() = DialogResult.OK Then SavePlaylistAsM3U(sfdSavePlstM3U.FileName)
+    End Sub
+
+    Private Sub AsPLSToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AsPLSToolStripMenuItem.Click
+        If sfdSavePlstPLS.ShowDialog() = DialogResult.OK Then SavePlaylistAsPLS(sfdSavePlstPLS.FileName)
+    End Sub
+
+    ''' <summary>
+    ''' Extended M3U in UTF-8: #EXTM3U, then per entry #EXTINF:-1,Artist - Title and its full path.
+    ''' </summary>
+    Public Sub SavePlaylistAsM3U(ByVal PathToPlaylist As String)
+        Dim Lines As New List(Of String) From {"#EXTM3U"}
+        For Each Item As ListViewItem In lvPlst.Items
+            Lines.Add("#EXTINF:-1," & Item.SubItems(1).Text)
+            Lines.Add(Item.SubItems(3).Text)
+        Next
+        IO.File.WriteAllLines(PathToPlaylist, Lines)
+    End Sub
+
+    Friend Sub SavePlaylistAsPLS(ByVal PathToPlaylist As String)
+        Dim Lines As New List(Of String) From {"[playlist]"}
+        For i As Integer = 1 To lvPlst.Items.Count
+            Lines.Add("File" & CStr(i) & "=" & lvPlst.Items(i - 1).SubItems(3).Text)
+            Lines.Add("Title" & CStr(i) & "=" & lvPlst.Items(i - 1).SubItems(1).Text)
+            Lines.Add("Length" & CStr(i) & "=-1")
+        Next
+        Lines.Add("NumberOfEntries=" & CStr(lvPlst.Items.Count))
+        Lines.Add("Version=2")
+        IO.File.WriteAllLines(PathToPlaylist, Lines)
+    End Sub
+
+#End Region
+
+#Region "Playing"
+
+    Private Sub PlaySelected()
+        If lvPlst.SelectedItems.Count > 0 Then WinAMP_PlayFiles(lvPlst.SelectedItems.Cast(Of ListViewItem)().Select(Function(Item) Item.SubItems(3).Text).ToList())
+    End Sub
+
+    Private Sub lvPlst_DoubleClick(ByVal sender As Object, ByVal e As EventArgs) Handles lvPlst.DoubleClick
+        PlaySelected()
+    End Sub
+
+    Private Sub tsmiPlay_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiPlay.Click
+        PlaySelected()
+    End Sub
+
+    Private Sub pbPlay_Click(ByVal sender As Object, ByVal e As EventArgs) Handles pbPlay.Click
+        WinAMP_Play()
+    End Sub
+
+    Private Sub pbPause_Click(ByVal sender As Object, ByVal e As EventArgs) Handles pbPause.Click
+        WinAMP_Pause()
+    End Sub
+
+    Private Sub pbStop_Click(ByVal sender As Object, ByVal e As EventArgs) Handles pbStop.Click
+        WinAMP_Stop()
+    End Sub
+
+    Private Sub pbFF_Click(ByVal sender As Object, ByVal e As EventArgs) Handles pbFF.Click
+        WinAMP_Forward5s()
+    End Sub
+
+    Private Sub pbFR_Click(ByVal sender As Object, ByVal e As EventArgs) Handles pbFR.Click
+        WinAMP_Back5s()
+    End Sub
+
+    ''' <summary>
+    ''' Shows Position of Length (seconds) in lblPos and as a filled part of pbPosBack.
+    ''' </summary>
+    Private Sub ShowPosition(ByVal Position As Integer, ByVal Length As Integer)
+        lblPos.Text = HHMMSS(Position) & " / " & HHMMSS(Length) & "  -" & HHMMSS(Length - Position)
+        Dim Bar As New Bitmap(pbPosBack.Width, pbPosBack.Height)
+        Using g As Graphics = Graphics.FromImage(Bar)
+            If Length > 0 Then g.FillRectangle(New SolidBrush(lblPos.ForeColor), 0, 0, CInt(Bar.Width * Math.Min(Position, Length) / Length), Bar.Height)
+        End Using
+        If pbPosBack.Image IsNot Nothing Then pbPosBack.Image.Dispose()
+        pbPosBack.Image = Bar
+    End Sub
+
+    ''' <summary>
+    ''' The fraction of the bar at X, as seconds of the current track.
+    ''' </summary>
+    Private Function SecondsAt(ByVal X As Integer) As Double
+        Return Math.Max(0, Math.Min(1, X / pbPosBack.Width)) * WinAMP_GetLength()
+    End Function
+
+    Private Sub pbPosBack_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles pbPosBack.MouseDown
+        Seeking = True
+        ShowPosition(CInt(SecondsAt(e.X)), WinAMP_GetLength())
+    End Sub
+
+    Private Sub pbPosBack_MouseMove(ByVal sender As Object, ByVal e As MouseEventArgs) Handles pbPosBack.MouseMove
+        If Seeking Then ShowPosition(CInt(SecondsAt(e.X)), WinAMP_GetLength())
+    End Sub
+
+    Private Sub pbPosBack_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs) Handles pbPosBack.MouseUp
+        If Seeking Then WinAMP_JumpTo(CInt(SecondsAt(e.X) * 1000))
+        Seeking = False
+    End Sub
+
+    Private Sub PosUpdater_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles PosUpdater.Tick
+        If Visible AndAlso Not Seeking Then ShowPosition(WinAMP_GetPosition() \ 1000, WinAMP_GetLength())
+    End Sub
+
+    Private Sub InfoUpdater_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles InfoUpdater.Tick
+        If Not Visible Then Exit Sub
+        Dim Title As String = WinAMP_GetWindowTitle()
+        If Title.EndsWith(" - Winamp") Then Title = Title.Substring(0, Title.Length - 9)
+        lblStatus.Text = If(Title = "", "", WinAMP_GetStatus() & ": " & Title)
+    End Sub
+
+#End Region
+
+#Region "Entry In DPC"
+
+    Private Sub tsmiSelectInDPC_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiSelectInDPC.Click
+        If lvPlst.SelectedItems.Count = 0 Then Exit Sub
+        Dim Index As Integer = FindIndexByPathInFilesList(lvPlst.SelectedItems(0).SubItems(3).Text)
+        If Index < 0 Then Exit Sub
+        Dim ItemIndex As Integer = FindItemIndexInFiles(FormatID(FilesList(Index).ID))
+        If ItemIndex < 0 Then Exit Sub
+        With MainForm.Files
+            .SelectedItems.Clear()
+            .Items(ItemIndex).Selected = True
+            .Items(ItemIndex).EnsureVisible()
+            .Focus()
+        End With
+        MainForm.Activate()
+    End Sub
+
+    Private Sub tsmiProperties_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiProperties.Click
+        If lvPlst.SelectedItems.Count = 0 Then Exit Sub
+        Dim Info As New SHELLEXECUTEINFO
+        Info.cbSize = Runtime.InteropServices.Marshal.SizeOf(Info)
+        Info.lpVerb = "properties"
+        Info.lpFile = lvPlst.SelectedItems(0).SubItems(3).Text
+        Info.nShow = Win32Shell.SW_SHOW
+        Info.fMask = Win32Shell.SEE_MASK_INVOKEIDLIST
+        Win32Shell.ShellExecuteEx(Info)
+    End Sub
+
+#End Region
 
 End Class
