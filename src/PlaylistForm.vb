@@ -885,8 +885,9 @@ Partial Public Class PlaylistForm
         pbPosBack.BackgroundImageLayout = ImageLayout.Stretch
 
         BackColor = DarkerCol
-        lvPlst.BackColor = LighterCol
-        lvPlst.ForeColor = TextCol
+        ' The list looks like the main window's (a selection without focus keeps the text colour).
+        lvPlst.BackColor = MainForm.Files.BackColor
+        lvPlst.ForeColor = Color.FromArgb(conf_iFontColor)
         lvPlst.HideSelection = False
         lblTitle.Text = "Manual Playlist Manager - " & sProgNameShort
 
@@ -906,6 +907,9 @@ Partial Public Class PlaylistForm
         lblStatus.Anchor = AnchorStyles.Bottom Or AnchorStyles.Left
         lblPos.Anchor = AnchorStyles.Bottom Or AnchorStyles.Right
         pnlToolsBackCenter.Anchor = AnchorStyles.Top ' stays centred
+        For Each Corner As PictureBox In {pbLeftTop, pbRightTop, pbLeftBottom, pbRightBottom}
+            Corner.BringToFront() ' under Mono the edges and panels they overlap took their clicks
+        Next
         StartPosition = FormStartPosition.Manual
         Bounds = New Rectangle(conf_iPlstWndPosX, conf_iPlstWndPosY, conf_iPlstWndWidth, conf_iPlstWndHeight)
         lvPlst.Columns(0).Width = conf_iPlstWndCol0Width

@@ -40,6 +40,15 @@ Public Class PlaylistTests
     End Sub
 
     <Fact>
+    Public Sub TheWindowTakesItsPlaceSizeAndColumnWidthsFromTheConfiguration()
+        WithPlaylist({}, Sub(Form)
+                             Assert.Equal(New Rectangle(conf_iPlstWndPosX, conf_iPlstWndPosY, conf_iPlstWndWidth, conf_iPlstWndHeight), Form.Bounds)
+                             Assert.Equal({conf_iPlstWndCol0Width, conf_iPlstWndCol1Width, conf_iPlstWndCol2Width, conf_iPlstWndCol3Width},
+                                          Form.lvPlst.Columns.Cast(Of ColumnHeader)().Select(Function(c) c.Width))
+                         End Sub)
+    End Sub
+
+    <Fact>
     Public Sub AddingTwoSelectedDpcTracksAndAnExternalFileListsThree()
         Dim External As String = MakeMp3(Path.Combine(NewTempFolder(), "outside.mp3"))
         WithPlaylist({}, Sub(Form)
