@@ -1306,10 +1306,10 @@ Partial Public Class PlaylistForm
     End Sub
 
     ''' <summary>
-    ''' The fraction of the bar at X, as seconds of the current track.
+    ''' The fraction of the bar at X, as seconds of the current track (0 when its length is unknown).
     ''' </summary>
     Private Function SecondsAt(ByVal X As Integer) As Double
-        Return Math.Max(0, Math.Min(1, X / pbPosBack.Width)) * WinAMP_GetLength()
+        Return Math.Max(0, Math.Max(0, Math.Min(1, X / pbPosBack.Width)) * WinAMP_GetLength())
     End Function
 
     Private Sub pbPosBack_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles pbPosBack.MouseDown
