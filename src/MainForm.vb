@@ -453,6 +453,7 @@ Partial Public Class MainForm
     ''' in the queue keeps its Played flag.
     ''' </summary>
     Public Sub UpdateEnqueuingLists()
+        UpdateRestrictionValues()
         Dim OldNames As New List(Of String)(EnqueuingList_Name)
         Dim OldPlayed As New List(Of Boolean)(EnqueuingList_Played)
         EnqueuingList_Name.Clear()
@@ -514,6 +515,486 @@ Partial Public Class MainForm
         tsmiTrayRepeatDisabled.Checked = (Mode = RepeatEnqEnum.no)
         tsmiTrayRepeatTrack.Checked = (Mode = RepeatEnqEnum.track)
         tsmiTrayRepeatAll.Checked = (Mode = RepeatEnqEnum.all)
+    End Sub
+
+    ''' <summary>
+    ''' Next entry of the manual playlist window to enqueue in Manual mode.
+    ''' </summary>
+    Private ManualEnqIndex As Integer
+    Private EnqRandom As New Random
+
+    ''' <summary>
+    ''' Fills the value lists of the restrictions from FilesList: a new value is enabled, a value
+    ''' still in use keeps its flag, a value no track has any more is dropped. Folders are matched
+    ''' by ExtractFolderName, as CheckItemRestrictions and the folders view do.
+    ''' </summary>
+    Public Sub UpdateRestrictionValues()
+        UpdateRestrictionValues(PlstByArtist, PlstByArtistBoolean, Function(f) f.Artist)
+        UpdateRestrictionValues(PlstByAlbum, PlstByAlbumBoolean, Function(f) f.Album)
+        UpdateRestrictionValues(PlstByGenre, PlstByGenreBoolean, Function(f) f.Genre)
+        UpdateRestrictionValues(PlstByYear, PlstByYearBoolean, Function(f) f.Year)
+        UpdateRestrictionValues(PlstByFolder, PlstByFolderBoolean, Function(f) ExtractFolderName(f.Path))
+    End Sub
+
+    Private Sub UpdateRestrictionValues(ByVal Values As List(Of String), ByVal Flags As List(Of Boolean), ByVal ValueOf As Func(Of FilesStruct, String))
+        Dim OldValues As New List(Of String)(Values)
+        Dim OldFlags As New List(Of Boolean)(Flags)
+        Values.Clear()
+        Flags.Clear()
+        For Each f As FilesStruct In FilesList
+            Dim Value As String = ValueOf(f)
+            If Not Values.Contains(Value) Then
+                Dim OldIndex As Integer = OldValues.IndexOf(Value)
+                Values.Add(Value)
+                Flags.Add(OldIndex < 0 OrElse OldFlags(OldIndex))
+            End If
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Sets the flag a Playlist Restrictions row stands for (its group tells the kind, its text the
+    ''' value). False when the flag already had that value.
+    ''' </summary>
+    Private Function SetRestrictionFlag(ByVal Item As ListViewItem, ByVal Value As Boolean) As Boolean
+        Dim Flags As List(Of Boolean) = Nothing
+        Dim Index As Integer = -1
+        Select Case Item.Group.Name
+            Case "artist" : Flags = PlstByArtistBoolean : Index = PlstByArtist.IndexOf(Item.Text)
+            Case "album" : Flags = PlstByAlbumBoolean : Index = PlstByAlbum.IndexOf(Item.Text)
+            Case "genre" : Flags = PlstByGenreBoolean : Index = PlstByGenre.IndexOf(Item.Text)
+            Case "year" : Flags = PlstByYearBoolean : Index = PlstByYear.IndexOf(Item.Text)
+            Case "folder" : Flags = PlstByFolderBoolean : Index = PlstByFolder.IndexOf(Item.Text)
+            Case "groups" : Flags = PlstByGroupsBoolean : Index = PlstByGroups.IndexOf(Item.Text)
+            ' "Unclasified" gives 0, "N Stars" gives N.
+            Case "rating" : Flags = PlstByRatingBoolean : Index = CInt(Val(Item.Text))
+            Case "colors"
+                If Not Item.Text.Contains("#") Then
+                    If DefaultColorEnqueuing = Value Then Return False
+                    DefaultColorEnqueuing = Value
+                    Return True
+                End If
+                Flags = PlstByColorsBoolean : Index = CInt(Item.Text.Split("#"c)(1))
+        End Select
+        If Index < 0 OrElse Flags(Index) = Value Then Return False
+        Flags(Index) = Value
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' After restriction flags changed: the state boxes, the two restriction windows, the view (all
+    ''' but the list the user checked in) and the queue with its count follow.
+    ''' </summary>
+    Public Sub RestrictionsChanged(Optional ByVal CheckedIn As ListView = Nothing)
+        UpdateRtbPlstByColors()
+        UpdateRtbPlstByGroups()
+        If PlstByColorsForm.Visible AndAlso CheckedIn IsNot PlstByColorsForm.lvColors Then PlstByColorsForm.UpdatePlstByColorsForm()
+        If PlstByGroupsForm.Visible AndAlso CheckedIn IsNot PlstByGroupsForm.lvGroups Then PlstByGroupsForm.UpdatePlstByGroupForm()
+        If CheckedIn IsNot lvPlstRestrictions Then
+            LvPlstRestrictionsUpdating = True
+            UpdateLvPlstRestrictions()
+            LvPlstRestrictionsUpdating = False
+        End If
+        ListChanged()
+        If EnqueuingEnabled <> EnqState.Auto Then UpdateEnqueuingLists()
+    End Sub
+
+    Private Sub SetAllFlags(ByVal Flags As List(Of Boolean), ByVal Value As Boolean)
+        For i As Integer = 0 To Flags.Count - 1
+            Flags(i) = Value
+        Next
+        If Flags Is PlstByColorsBoolean Then DefaultColorEnqueuing = Value
+        RestrictionsChanged()
+    End Sub
+
+    ''' <summary>
+    ''' Checks or unchecks rows of the Playlist Restrictions view and their flags.
+    ''' </summary>
+    Private Sub SetRestrictionItems(ByVal Items As IEnumerable, ByVal Value As Boolean)
+        LvPlstRestrictionsUpdating = True
+        For Each Item As ListViewItem In Items
+            SetRestrictionFlag(Item, Value)
+            Item.Checked = Value
+        Next
+        LvPlstRestrictionsUpdating = False
+        RestrictionsChanged(lvPlstRestrictions)
+    End Sub
+
+    Private Sub lvPlstRestrictions_ItemChecked(ByVal sender As Object, ByVal e As ItemCheckedEventArgs) Handles lvPlstRestrictions.ItemChecked
+        If LvPlstRestrictionsUpdating OrElse Not SetRestrictionFlag(e.Item, e.Item.Checked) Then Exit Sub
+        RestrictionsChanged(lvPlstRestrictions)
+    End Sub
+
+    Private Sub tsmiPlstRestrCheckSelected_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiPlstRestrCheckSelected.Click
+        SetRestrictionItems(lvPlstRestrictions.SelectedItems, True)
+    End Sub
+
+    Private Sub tsmiPlstRestrUncheckSelected_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiPlstRestrUncheckSelected.Click
+        SetRestrictionItems(lvPlstRestrictions.SelectedItems, False)
+    End Sub
+
+    Private Sub CheckEverytingToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles CheckEverytingToolStripMenuItem.Click
+        SetRestrictionItems(lvPlstRestrictions.Items, True)
+    End Sub
+
+    Private Sub UncheckEverythingToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles UncheckEverythingToolStripMenuItem.Click
+        SetRestrictionItems(lvPlstRestrictions.Items, False)
+    End Sub
+
+    Private Sub ClearAllRestrictionsEnqEverythingToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ClearAllRestrictionsEnqEverythingToolStripMenuItem.Click
+        For Each Flags As List(Of Boolean) In {PlstByArtistBoolean, PlstByAlbumBoolean, PlstByGenreBoolean, PlstByYearBoolean, PlstByFolderBoolean, PlstByGroupsBoolean, PlstByRatingBoolean}
+            For i As Integer = 0 To Flags.Count - 1
+                Flags(i) = True
+            Next
+        Next
+        SetAllFlags(PlstByColorsBoolean, True)
+    End Sub
+
+    Private Sub tsmiPlstRestrCheckArtists_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiPlstRestrCheckArtists.Click
+        SetAllFlags(PlstByArtistBoolean, True)
+    End Sub
+
+    Private Sub tsmiPlstRestrUncheckArtists_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiPlstRestrUncheckArtists.Click
+        SetAllFlags(PlstByArtistBoolean, False)
+    End Sub
+
+    Private Sub tsmiPlstRestrCheckAlbums_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiPlstRestrCheckAlbums.Click
+        SetAllFlags(PlstByAlbumBoolean, True)
+    End Sub
+
+    Private Sub tsmiPlstRestrUncheckAlbums_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiPlstRestrUncheckAlbums.Click
+        SetAllFlags(PlstByAlbumBoolean, False)
+    End Sub
+
+    Private Sub tsmiPlstRestrCheckGenres_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiPlstRestrCheckGenres.Click
+        SetAllFlags(PlstByGenreBoolean, True)
+    End Sub
+
+    Private Sub tsmiPlstRestrUncheckGenres_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiPlstRestrUncheckGenres.Click
+        SetAllFlags(PlstByGenreBoolean, False)
+    End Sub
+
+    Private Sub tsmiPlstRestrCheckYears_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiPlstRestrCheckYears.Click
+        SetAllFlags(PlstByYearBoolean, True)
+    End Sub
+
+    Private Sub tsmiPlstRestrUncheckYears_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiPlstRestrUncheckYears.Click
+        SetAllFlags(PlstByYearBoolean, False)
+    End Sub
+
+    Private Sub tsmiPlstRestrCheckFolders_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiPlstRestrCheckFolders.Click
+        SetAllFlags(PlstByFolderBoolean, True)
+    End Sub
+
+    Private Sub tsmiPlstRestrUncheckFolders_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiPlstRestrUncheckFolders.Click
+        SetAllFlags(PlstByFolderBoolean, False)
+    End Sub
+
+    Private Sub tsmiPlstRestrCheckGroups_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiPlstRestrCheckGroups.Click
+        SetAllFlags(PlstByGroupsBoolean, True)
+    End Sub
+
+    Private Sub tsmiPlstRestrUncheckGroups_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiPlstRestrUncheckGroups.Click
+        SetAllFlags(PlstByGroupsBoolean, False)
+    End Sub
+
+    Private Sub tsmiPlstRestrCheckRatings_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiPlstRestrCheckRatings.Click
+        SetAllFlags(PlstByRatingBoolean, True)
+    End Sub
+
+    Private Sub tsmiPlstRestrUncheckRatings_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiPlstRestrUncheckRatings.Click
+        SetAllFlags(PlstByRatingBoolean, False)
+    End Sub
+
+    Private Sub tsmiPlstRestrCheckColors_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiPlstRestrCheckColors.Click
+        SetAllFlags(PlstByColorsBoolean, True)
+    End Sub
+
+    Private Sub tsmiPlstRestrUncheckColors_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiPlstRestrUncheckColors.Click
+        SetAllFlags(PlstByColorsBoolean, False)
+    End Sub
+
+    Private Sub btnAllColors_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnAllColors.Click
+        SetAllFlags(PlstByColorsBoolean, True)
+    End Sub
+
+    Private Sub btnAllGroups_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnAllGroups.Click
+        SetAllFlags(PlstByGroupsBoolean, True)
+    End Sub
+
+    ''' <summary>
+    ''' The restriction windows open below their button the first time, later where they were left.
+    ''' </summary>
+    Private Sub btnPlstByCol_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnPlstByCol.Click
+        PlstByColorsForm.UpdatePlstByColorsForm()
+        If PlstByColorsFormFirstShow Then
+            PlstByColorsForm.StartPosition = FormStartPosition.Manual
+            PlstByColorsForm.Location = btnPlstByCol.PointToScreen(New Point(0, btnPlstByCol.Height))
+            PlstByColorsFormFirstShow = False
+        End If
+        PlstByColorsForm.Show(Me)
+        PlstByColorsForm.BringToFront()
+    End Sub
+
+    Private Sub btnPlstByGroup_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnPlstByGroup.Click
+        PlstByGroupsForm.UpdatePlstByGroupForm()
+        If PlstByGroupFormFirstShow Then
+            PlstByGroupsForm.StartPosition = FormStartPosition.Manual
+            PlstByGroupsForm.Location = btnPlstByGroup.PointToScreen(New Point(0, btnPlstByGroup.Height))
+            PlstByGroupFormFirstShow = False
+        End If
+        PlstByGroupsForm.Show(Me)
+        PlstByGroupsForm.BringToFront()
+    End Sub
+
+    Private Sub rtbPlstByColors_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles rtbPlstByColors.TextChanged
+        LeftRtbPlstByColorsAlign()
+    End Sub
+
+    ''' <summary>
+    ''' The count turns red when the restrictions allow no track.
+    ''' </summary>
+    Private Sub tsmiEnqueuingFilesCount_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiEnqueuingFilesCount.TextChanged
+        tsmiEnqueuingFilesCount.ForeColor = If(tsmiEnqueuingFilesCount.Text = "0", Color.Red, SystemColors.ControlText)
+    End Sub
+
+    ''' <summary>
+    ''' Enqueuing needs the Winamp executable: when its path is unknown the user is asked for it.
+    ''' </summary>
+    Private Function WinampPathKnown() As Boolean
+        If Not IO.File.Exists(PathToWinamp) AndAlso ofdPathToWinamp.ShowDialog() = DialogResult.OK Then
+            PathToWinamp = ofdPathToWinamp.FileName
+        End If
+        Return IO.File.Exists(PathToWinamp)
+    End Function
+
+    ''' <summary>
+    ''' In Auto mode with no track allowed, or in Manual mode with an empty playlist window, the
+    ''' mode is turned off with a message (True); otherwise False.
+    ''' </summary>
+    Private Function NothingToEnqueue() As Boolean
+        Dim Reason As String
+        If EnqueuingEnabled = EnqState.Auto AndAlso EnqueuingList_Name.Count = 0 Then
+            SetAutoEnqInactive()
+            Reason = "no track passes the playlist restrictions."
+        ElseIf EnqueuingEnabled = EnqState.Manual AndAlso PlaylistForm.lvPlst.Items.Count = 0 Then
+            SetManualEnqInactive()
+            Reason = "the manual playlist is empty."
+        Else
+            Return False
+        End If
+        MessageBox.Show("There is nothing to enqueue: " & Reason, sProgNameShort, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' The path of the next track, "" when there is none: the last one again with Repeat Track; in
+    ''' Manual mode the playlist window's next entry; in Auto mode the first not yet played track of
+    ''' the queue (a random one with Random). With Repeat All the end of the list starts it again.
+    ''' </summary>
+    Private Function NextTrackPath() As String
+        If conf_RepeatEnq = RepeatEnqEnum.track AndAlso LastPlayedSongPath <> "" Then Return LastPlayedSongPath
+        If EnqueuingEnabled = EnqState.Manual Then
+            If ManualEnqIndex >= PlaylistForm.lvPlst.Items.Count AndAlso conf_RepeatEnq = RepeatEnqEnum.all Then ManualEnqIndex = 0
+            If ManualEnqIndex >= PlaylistForm.lvPlst.Items.Count Then Return ""
+            ManualEnqIndex += 1
+            Return PlaylistForm.lvPlst.Items(ManualEnqIndex - 1).SubItems(3).Text
+        End If
+        Dim Ready As List(Of String) = PrepareReadyToPlayTracks()
+        If Ready.Count = 0 AndAlso conf_RepeatEnq = RepeatEnqEnum.all Then
+            For i As Integer = 0 To EnqueuingList_Played.Count - 1
+                EnqueuingList_Played(i) = False
+            Next
+            Ready = PrepareReadyToPlayTracks()
+        End If
+        ReachedEndOfList = (Ready.Count = 0)
+        If ReachedEndOfList Then Return ""
+        Return Ready(If(conf_RandomEnq, EnqRandom.Next(Ready.Count), 0))
+    End Function
+
+    ''' <summary>
+    ''' Adds the track to Winamp's playlist, marks it played in the queue, counts it in its
+    ''' PlayedTimes (also in Files) and remembers it as the last played one.
+    ''' </summary>
+    Private Sub EnqueueTrack(ByVal PathToFile As String)
+        WinAMP_Enqueue(PathToFile)
+        Dim Index As Integer = EnqueuingList_Name.IndexOf(PathToFile)
+        If Index >= 0 Then EnqueuingList_Played(Index) = True
+        LastPlayedSongPath = PathToFile
+        Index = FindIndexByPathInFilesList(PathToFile)
+        If Index >= 0 Then
+            Dim tmpStruct As FilesStruct = FilesList(Index)
+            tmpStruct.PlayedTimes += 1
+            FilesList(Index) = tmpStruct
+            Dim ItemIndex As Integer = FindItemIndexInFiles(FormatID(tmpStruct.ID))
+            If ItemIndex >= 0 Then Files.Items(ItemIndex).SubItems(6).Text = CStr(tmpStruct.PlayedTimes)
+            ListChanged()
+        End If
+        SavePlaylistBackup()
+    End Sub
+
+    Private Function EnqueueNextTrack() As Boolean
+        Dim PathToFile As String = NextTrackPath()
+        If PathToFile = "" Then Return False
+        EnqueueTrack(PathToFile)
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Winamp plays the entry after its current one, enqueuing the next track first when there is
+    ''' none (Next Track); when Winamp is not playing (Starting), the newly enqueued track.
+    ''' </summary>
+    Private Sub PlayNextTrack(Optional ByVal Starting As Boolean = False)
+        If EnqueuingEnabled = EnqState.Off OrElse NothingToEnqueue() Then Exit Sub
+        If Starting Then
+            If WinampCurrentlyPlayingOrPaused() OrElse Not EnqueueNextTrack() Then Exit Sub
+            WinAMP_SetListPos(WinAMP_GetListLength() - 1)
+        Else
+            If WinAMP_GetListPos() >= WinAMP_GetListLength() - 1 AndAlso Not EnqueueNextTrack() Then Exit Sub
+            WinAMP_Next()
+        End If
+        WinAMP_Play()
+    End Sub
+
+    Public Sub StartAutoEnqueuing()
+        If Not WinampPathKnown() Then Exit Sub
+        If EnqueuingEnabled = EnqState.Manual Then SetManualEnqInactive()
+        EnqueuingEnabled = EnqState.Auto
+        pbAuto.Image = imgAutoOn
+        tsmiStartEnqueuing.Enabled = False
+        tsmiStopEnqueuing.Enabled = True
+        tsmiTrayStartEnq.Enabled = False
+        tsmiTrayStopEnq.Enabled = True
+        UpdateEnqueuingLists()
+        PlayNextTrack(True)
+    End Sub
+
+    Public Sub StartManualEnqueuing()
+        If Not WinampPathKnown() Then Exit Sub
+        If EnqueuingEnabled = EnqState.Auto Then SetAutoEnqInactive()
+        EnqueuingEnabled = EnqState.Manual
+        pbMan.Image = imgManOn
+        ManualEnqIndex = 0
+        PlayNextTrack(True)
+    End Sub
+
+    ''' <summary>
+    ''' Keeps Winamp's queue filled: while enqueuing is on and not paused, the next track is added
+    ''' whenever Winamp is on the last entry of its playlist.
+    ''' </summary>
+    Private Sub WinampActivityUpdater_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles WinampActivityUpdater.Tick
+        If EnqueuingEnabled = EnqState.Off OrElse EnqueuingPaused OrElse Scrolling OrElse WinAMP_FindWindow() = 0 Then Exit Sub
+        If NothingToEnqueue() Then Exit Sub
+        If WinAMP_GetListPos() >= WinAMP_GetListLength() - 1 Then EnqueueNextTrack()
+    End Sub
+
+    Private Sub pbAuto_Click(ByVal sender As Object, ByVal e As EventArgs) Handles pbAuto.Click
+        If EnqueuingEnabled = EnqState.Auto Then SetAutoEnqInactive() Else StartAutoEnqueuing()
+    End Sub
+
+    Private Sub pbAuto_MouseEnter(ByVal sender As Object, ByVal e As EventArgs) Handles pbAuto.MouseEnter
+        pbAuto.Image = If(EnqueuingEnabled = EnqState.Auto, imgAutoOnHighlight, imgAutoHighlight)
+    End Sub
+
+    Private Sub pbAuto_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles pbAuto.MouseDown
+        pbAuto.Image = If(EnqueuingEnabled = EnqState.Auto, imgAutoOnPressed, imgAutoPressed)
+    End Sub
+
+    Private Sub pbAuto_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs) Handles pbAuto.MouseUp
+        pbAuto.Image = If(EnqueuingEnabled = EnqState.Auto, imgAutoOnHighlight, imgAutoHighlight)
+    End Sub
+
+    Private Sub pbAuto_MouseLeave(ByVal sender As Object, ByVal e As EventArgs) Handles pbAuto.MouseLeave
+        pbAuto.Image = If(EnqueuingEnabled = EnqState.Auto, imgAutoOn, imgAuto)
+    End Sub
+
+    Private Sub pbMan_Click(ByVal sender As Object, ByVal e As EventArgs) Handles pbMan.Click
+        If EnqueuingEnabled = EnqState.Manual Then SetManualEnqInactive() Else StartManualEnqueuing()
+    End Sub
+
+    Private Sub pbMan_MouseEnter(ByVal sender As Object, ByVal e As EventArgs) Handles pbMan.MouseEnter
+        pbMan.Image = If(EnqueuingEnabled = EnqState.Manual, imgManOnHighlight, imgManHighlight)
+    End Sub
+
+    Private Sub pbMan_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles pbMan.MouseDown
+        pbMan.Image = If(EnqueuingEnabled = EnqState.Manual, imgManOnPressed, imgManPressed)
+    End Sub
+
+    Private Sub pbMan_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs) Handles pbMan.MouseUp
+        pbMan.Image = If(EnqueuingEnabled = EnqState.Manual, imgManOnHighlight, imgManHighlight)
+    End Sub
+
+    Private Sub pbMan_MouseLeave(ByVal sender As Object, ByVal e As EventArgs) Handles pbMan.MouseLeave
+        pbMan.Image = If(EnqueuingEnabled = EnqState.Manual, imgManOn, imgMan)
+    End Sub
+
+    Private Sub tsmiStartEnqueuing_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiStartEnqueuing.Click, tsmiTrayStartEnq.Click
+        StartAutoEnqueuing()
+    End Sub
+
+    Private Sub tsmiStopEnqueuing_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiStopEnqueuing.Click, tsmiTrayStopEnq.Click
+        SetAutoEnqInactive()
+    End Sub
+
+    Private Sub pbEnqueuingPaused_Click(ByVal sender As Object, ByVal e As EventArgs) Handles pbEnqueuingPaused.Click
+        EnqueuingPaused = Not EnqueuingPaused
+        pbEnqueuingPaused.Image = If(EnqueuingPaused, ImgPaused, ImgPlaying)
+    End Sub
+
+    Private Sub pbNextTrack_Click(ByVal sender As Object, ByVal e As EventArgs) Handles pbNextTrack.Click, tsmiTrayNextTrack.Click
+        PlayNextTrack()
+    End Sub
+
+    Private Sub pbNextTrack_MouseEnter(ByVal sender As Object, ByVal e As EventArgs) Handles pbNextTrack.MouseEnter
+        pbNextTrack.Image = imgNextTrackHighlight
+    End Sub
+
+    Private Sub pbNextTrack_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles pbNextTrack.MouseDown
+        pbNextTrack.Image = imgNextTrackPressed
+    End Sub
+
+    Private Sub pbNextTrack_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs) Handles pbNextTrack.MouseUp
+        pbNextTrack.Image = imgNextTrackHighlight
+    End Sub
+
+    Private Sub pbNextTrack_MouseLeave(ByVal sender As Object, ByVal e As EventArgs) Handles pbNextTrack.MouseLeave
+        pbNextTrack.Image = imgNextTrack
+    End Sub
+
+    Private Sub btnRandom_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnRandom.Click, lblRandom.Click, tsmiTrayRandom.Click
+        If conf_RandomEnq Then SetRandomOff() Else SetRandomOn()
+    End Sub
+
+    ''' <summary>
+    ''' Cycles No-Repeat, Repeat Track, Repeat All.
+    ''' </summary>
+    Private Sub btnRepeat_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnRepeat.Click, lblRepeat.Click
+        Select Case conf_RepeatEnq
+            Case RepeatEnqEnum.no : SetRepeatTrack()
+            Case RepeatEnqEnum.track : SetRepeatAll()
+            Case Else : SetRepeatNo()
+        End Select
+    End Sub
+
+    Private Sub tsmiTrayRepeatDisabled_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiTrayRepeatDisabled.Click
+        SetRepeatNo()
+    End Sub
+
+    Private Sub tsmiTrayRepeatTrack_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiTrayRepeatTrack.Click
+        SetRepeatTrack()
+    End Sub
+
+    Private Sub tsmiTrayRepeatAll_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiTrayRepeatAll.Click
+        SetRepeatAll()
+    End Sub
+
+    ''' <summary>
+    ''' Enqueues the tracks selected in Files at once, in the view's order.
+    ''' </summary>
+    Private Sub tsmiAddToPlst_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiAddToPlst.Click
+        If Not WinampPathKnown() Then Exit Sub
+        For Each Index As Integer In SelectedFilesListIndexes()
+            EnqueueTrack(FilesList(Index).Path)
+        Next
     End Sub
 
 #End Region

@@ -547,7 +547,7 @@ Friend Module Methods
     Public Sub LeftRtbPlstByColorsAlign()
         With MainForm
             .rtbPlstByColors.SelectAll()
-            .rtbPlstByColors.SelectionAlignment = HorizontalAlignment.Center
+            .rtbPlstByColors.SelectionAlignment = HorizontalAlignment.Left
             .rtbPlstByColors.Select(0, 0)
         End With
     End Sub
@@ -1217,6 +1217,7 @@ Friend Module Methods
         If MainForm.lvPlstRestrictions.Visible = False Then
             Exit Sub
         End If
+        MainForm.UpdateRestrictionValues()
         Dim tmpLvi As ListViewItem
         Dim AlbumSel As Boolean = False
         Dim ArtistsSel As Boolean = False
