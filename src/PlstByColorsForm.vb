@@ -8,17 +8,22 @@ Public Class PlstByColorsForm
     Public Sub UpdatePlstByColorsForm()
         Updating = True
         lvColors.Items.Clear()
-        Dim Item As New ListViewItem("Default")
-        Item.BackColor = Color.FromArgb(conf_iFontColor)
-        Item.Checked = DefaultColorEnqueuing
-        lvColors.Items.Add(Item)
+        AddColor("Default", Color.FromArgb(conf_iFontColor), DefaultColorEnqueuing)
         For i As Integer = 0 To PlstByColors.Count - 1
-            Item = New ListViewItem("#" & i)
-            Item.BackColor = PlstByColors(i)
-            Item.Checked = PlstByColorsBoolean(i)
-            lvColors.Items.Add(Item)
+            AddColor("#" & i, PlstByColors(i), PlstByColorsBoolean(i))
         Next
         Updating = False
+    End Sub
+
+    ''' <summary>
+    ''' A row on its color, its text in the inverted color so that it stays readable.
+    ''' </summary>
+    Private Sub AddColor(ByVal Text As String, ByVal Clr As Color, ByVal Checked As Boolean)
+        Dim Item As New ListViewItem(Text)
+        Item.BackColor = Clr
+        Item.ForeColor = Color.FromArgb(255 - Clr.R, 255 - Clr.G, 255 - Clr.B)
+        Item.Checked = Checked
+        lvColors.Items.Add(Item)
     End Sub
 
     Private Sub lvColors_ItemChecked(ByVal sender As Object, ByVal e As ItemCheckedEventArgs) Handles lvColors.ItemChecked
