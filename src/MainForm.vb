@@ -1271,6 +1271,7 @@ Partial Public Class MainForm
             cmsDeleteGroup.Items.Add(GroupName, Nothing, AddressOf DeleteGroupClicked)
         Next
         tsslGroupsCount.Text = CStr(PlstByGroups.Count)
+        UpdateRtbPlstByGroups()
     End Sub
 
     ''' <summary>
@@ -1289,6 +1290,7 @@ Partial Public Class MainForm
             Node.ForeColor = Color.FromArgb(255 - Node.BackColor.R, 255 - Node.BackColor.G, 255 - Node.BackColor.B)
         Next
         UpdateCmsColors()
+        UpdateRtbPlstByColors()
     End Sub
 
     ''' <summary>
@@ -1660,12 +1662,13 @@ Partial Public Class MainForm
 #Region "Lists"
 
     ''' <summary>
-    ''' After any change to the list: it is no longer saved, and the Auto queue follows the change.
+    ''' After any change to the list: it is no longer saved, and the queue and its count follow the
+    ''' change.
     ''' </summary>
     Public Sub ListChanged()
         ListSaved = False
         tsslState.Text = "Not Saved"
-        If EnqueuingEnabled = EnqState.Auto Then UpdateEnqueuingLists()
+        UpdateEnqueuingLists()
     End Sub
 
     ''' <summary>
@@ -1993,15 +1996,16 @@ Partial Public Class MainForm
     ''' </summary>
     Public Sub UpdateEnqueuingLists()
         UpdateRestrictionValues()
-        Dim OldNames As New List(Of String)(EnqueuingList_Name)
-        Dim OldPlayed As New List(Of Boolean)(EnqueuingList_Played)
+        Dim Played As New HashSet(Of String)
+        For i As Integer = 0 To EnqueuingList_Name.Count - 1
+            If EnqueuingList_Played(i) Then Played.Add(EnqueuingList_Name(i))
+        Next
         EnqueuingList_Name.Clear()
         EnqueuingList_Played.Clear()
         For i As Integer = 0 To FilesList.Count - 1
             If CheckItemRestrictions(i) Then
-                Dim OldIndex As Integer = OldNames.IndexOf(FilesList(i).Path)
                 EnqueuingList_Name.Add(FilesList(i).Path)
-                EnqueuingList_Played.Add(OldIndex >= 0 AndAlso OldPlayed(OldIndex))
+                EnqueuingList_Played.Add(Played.Contains(FilesList(i).Path))
             End If
         Next
         tsmiEnqueuingFilesCount.Text = CStr(EnqueuingList_Name.Count)

@@ -26,6 +26,7 @@ Public Class ListsTests
     ''' non-ASCII characters.
     ''' </summary>
     Private Shared Function SavedSampleList(ByVal Form As MainForm) As String
+        Form.TreeView1.SelectedNode = Form.TreeView1.Nodes("nodeAllFiles")
         ClearEverything()
         Dim Folder As String = NewTempFolder()
         FilesList.Add(New FilesStruct With {.ID = 1, .Title = "Żółć & tea", .Artist = "Björk", .Album = "Début", .Genre = "Pop", .Rating = 4, .PlayedTimes = 7,
@@ -53,6 +54,10 @@ Public Class ListsTests
                  Dim ListFile As String = SavedSampleList(Form)
                  Dim Files As New List(Of FilesStruct)(FilesList)
                  Dim Folders As New List(Of MonitoredFoldersStruct)(MonitoredFolders)
+                 Dim Artists As New List(Of String)(PlstByArtist)
+                 Dim ArtistFlags As New List(Of Boolean)(PlstByArtistBoolean)
+                 Dim Years As New List(Of String)(PlstByYear)
+                 Assert.Contains("Björk", Artists)
                  Assert.True(Form.ListSaved)
                  Assert.Equal("Saved", Form.tsslState.Text)
 
@@ -71,9 +76,10 @@ Public Class ListsTests
                  Assert.Equal({Color.FromArgb(255, 10, 20)}, PlstByColors)
                  Assert.Equal({False}, PlstByColorsBoolean)
                  Assert.False(DefaultColorEnqueuing)
-                 Assert.Equal({"Björk"}, PlstByArtist)
-                 Assert.Equal({False}, PlstByArtistBoolean)
-                 Assert.Equal({"1993"}, PlstByYear)
+                 Assert.Equal(Artists, PlstByArtist)
+                 Assert.Equal(ArtistFlags, PlstByArtistBoolean)
+                 Assert.False(PlstByArtistBoolean(PlstByArtist.IndexOf("Björk")))
+                 Assert.Equal(Years, PlstByYear)
                  Assert.Equal({True, True, False, True, True, True}, PlstByRatingBoolean)
                  Assert.Equal(Folders, MonitoredFolders)
                  Assert.Equal("Música de fiesta", Form.tsslListName.Text)

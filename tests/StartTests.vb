@@ -5,10 +5,9 @@ Public Class StartTests
     Public Sub LoadingReadsMainCfgAndSaveConfigWritesItBackUnchanged()
         OnUi(Sub()
                  LoadedMainForm()
-                 Assert.Equal(9, conf_iFontSize)
-                 Assert.False(conf_bShowWelcomeBox)
-                 SaveConfig()
-                 Assert.Equal(MainCfgLines, File.ReadAllLines(Path.Combine(ConfigFolder, "main.cfg")))
+                 ' Load read every value (the defaults differ, e.g. font size 8, welcome box on) and
+                 ' its closing SaveConfig wrote them back unchanged.
+                 Assert.Equal(MainCfgLines, MainCfgAfterLoad)
              End Sub)
     End Sub
 

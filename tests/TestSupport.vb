@@ -55,6 +55,11 @@ Friend Module TestSupport
         "0", "1", "0", "1"}
 
     ''' <summary>
+    ''' main.cfg as MainForm_Load left it (it ends with SaveConfig).
+    ''' </summary>
+    Public MainCfgAfterLoad As String()
+
+    ''' <summary>
     ''' MainForm, loaded on the first call. Call on the UI thread (OnUi).
     ''' </summary>
     Public Function LoadedMainForm() As MainForm
@@ -68,6 +73,7 @@ Friend Module TestSupport
             AddHandler Application.ThreadException, Sub(s, e) Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(e.Exception).Throw()
             Form.Show()
             Application.DoEvents()
+            MainCfgAfterLoad = File.ReadAllLines(Path.Combine(ConfigFolder, "main.cfg"))
         End If
         Return Form
     End Function
