@@ -321,6 +321,176 @@ Partial Public Class MainForm
         SplitContainer2.SplitterDistance = Math.Max(0, SplitContainer2.Width - PanelWidth)
     End Sub
 
+    ''' <summary>
+    ''' Every 10 ms: hides the window from the taskbar while minimized when so set, shows the tray icon
+    ''' when always wanted or the window is minimized or hidden, keeps a locked window in place and size, and records the
+    ''' normal window's bounds for SaveConfig. Skipped while a restore settles (FormWinStateRestoring).
+    ''' </summary>
+    Private Sub FormResizeUpdater_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles FormResizeUpdater.Tick
+        Dim Minimized As Boolean = WindowState = FormWindowState.Minimized
+        Dim InTaskbar As Boolean = Not (Minimized And conf_bHideFromTaskbar)
+        If ShowInTaskbar <> InTaskbar Then ShowInTaskbar = InTaskbar
+        Dim InTray As Boolean = conf_bShowTray Or Minimized Or Not Visible
+        If TrayIcon.Visible <> InTray Then TrayIcon.Visible = InTray
+        If WindowState <> FormWindowState.Normal Or FormWinStateRestoring Then Exit Sub
+        If conf_bLockPosition And Location <> New Point(conf_iLockedX, conf_iLockedY) Then Location = New Point(conf_iLockedX, conf_iLockedY)
+        If conf_bLockSize And Size <> New Size(conf_iMainFormWidth, conf_iMainFormHeight) Then Size = New Size(conf_iMainFormWidth, conf_iMainFormHeight)
+        conf_iMainFormLeft = Left : conf_iMainFormTop = Top
+        conf_iMainFormWidth = Width : conf_iMainFormHeight = Height
+    End Sub
+
+    Private Sub FormWinStateRestoringReset_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles FormWinStateRestoringReset.Tick
+        FormWinStateRestoringReset.Enabled = False
+        FormWinStateRestoring = False
+    End Sub
+
+    ''' <summary>
+    ''' A list view gets a new handle when its window is made again (ShowInTaskbar does that), and
+    ''' then its styles again.
+    ''' </summary>
+    Private Sub VistaStyleUpdater_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles VistaStyleUpdater.Tick
+        UpdateStylesOnNewHandle(Files, handleFiles)
+        UpdateStylesOnNewHandle(lvGroups, handleLvGroups)
+        UpdateStylesOnNewHandle(lvPlstRestrictions, handleLvPlstRestrictions)
+        UpdateStylesOnNewHandle(lvAlbums, handleLvAlbums)
+    End Sub
+
+    Private Sub UpdateStylesOnNewHandle(ByVal ListViewControl As ListView, ByRef OldHandle As IntPtr)
+        If ListViewControl.Handle <> OldHandle Then
+            UpdateListViewStyles(ListViewControl)
+            OldHandle = ListViewControl.Handle
+        End If
+    End Sub
+
+    Private Sub tsmiLockAll_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiLockAll.Click
+        Dim Lock As Boolean = Not (conf_bLockPosition And conf_bLockSize)
+        tsmiLockPos.Checked = Lock
+        tsmiLockSize.Checked = Lock
+    End Sub
+
+    Private Sub tsmiLockPos_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiLockPos.Click
+        tsmiLockPos.Checked = Not tsmiLockPos.Checked
+    End Sub
+
+    ''' <summary>
+    ''' Locking takes the window's place now; MainForm_Load sets the tick from the saved lock and
+    ''' keeps the saved place.
+    ''' </summary>
+    Private Sub tsmiLockPos_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiLockPos.CheckedChanged
+        If tsmiLockPos.Checked And Not conf_bLockPosition Then
+            conf_iLockedX = Left
+            conf_iLockedY = Top
+        End If
+        conf_bLockPosition = tsmiLockPos.Checked
+        tsmiCenterForm.Enabled = Not conf_bLockPosition
+        tsmiLockAll.Checked = conf_bLockPosition And conf_bLockSize
+    End Sub
+
+    Private Sub tsmiLockSize_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiLockSize.Click
+        tsmiLockSize.Checked = Not tsmiLockSize.Checked
+    End Sub
+
+    Private Sub tsmiLockSize_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiLockSize.CheckedChanged
+        If tsmiLockSize.Checked And Not conf_bLockSize And WindowState = FormWindowState.Normal Then
+            conf_iMainFormWidth = Width
+            conf_iMainFormHeight = Height
+        End If
+        conf_bLockSize = tsmiLockSize.Checked
+        tsmiResetFormSize.Enabled = Not conf_bLockSize
+        tsmiLockAll.Checked = conf_bLockPosition And conf_bLockSize
+    End Sub
+
+    Private Sub tsmiCenterForm_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiCenterForm.Click
+        Location = New Point((Screen.PrimaryScreen.WorkingArea.Width - Width) \ 2, (Screen.PrimaryScreen.WorkingArea.Height - Height) \ 2)
+    End Sub
+
+    Private Sub tsmiResetFormSize_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiResetFormSize.Click
+        WindowState = FormWindowState.Normal
+        Size = MinimumSize
+    End Sub
+
+    Private Sub ResetColumnsSizeToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ResetColumnsSizeToolStripMenuItem.Click
+        Dim Widths As Integer() = {DefColumn0Width, DefColumn1Width, DefColumn2Width, DefColumn3Width, DefColumn4Width, DefColumn5Width, DefColumn6Width}
+        For i As Integer = 0 To Widths.Length - 1
+            Files.Columns(i).Width = Widths(i)
+        Next
+    End Sub
+
+    Private Sub ResetPanelsWidthsToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ResetPanelsWidthsToolStripMenuItem.Click
+        SplitContainer1.SplitterDistance = LeftPanelDefaultWidth
+        SplitContainer2.Panel2Collapsed = False
+        ResetRightPanelWidth(RightPanelDefaultWidth)
+    End Sub
+
+    Private Sub ResetPanelSizeToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ResetPanelSizeToolStripMenuItem.Click
+        ResetRightPanelWidth(RightPanelDefaultWidth)
+    End Sub
+
+    ''' <summary>
+    ''' View, Reset Panels Widths shows it again.
+    ''' </summary>
+    Private Sub tsmiHideRightPanel_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiHideRightPanel.Click
+        SplitContainer2.Panel2Collapsed = True
+    End Sub
+
+    Private Sub pbRightPanelOptions_Click(ByVal sender As Object, ByVal e As EventArgs) Handles pbRightPanelOptions.Click
+        cmsRightPanelOptions.Show(pbRightPanelOptions, New Point(0, pbRightPanelOptions.Height))
+    End Sub
+
+    Private Sub pbRightPanelOptions_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles pbRightPanelOptions.MouseDown
+        pbRightPanelOptions.Image = imgArrowMorePressed
+    End Sub
+
+    Private Sub pbRightPanelOptions_MouseEnter(ByVal sender As Object, ByVal e As EventArgs) Handles pbRightPanelOptions.MouseEnter
+        pbRightPanelOptions.Image = imgArrowMoreHighlight
+    End Sub
+
+    Private Sub pbRightPanelOptions_MouseLeave(ByVal sender As Object, ByVal e As EventArgs) Handles pbRightPanelOptions.MouseLeave
+        pbRightPanelOptions.Image = imgArrowMore
+    End Sub
+
+    Private Sub pbRightPanelOptions_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs) Handles pbRightPanelOptions.MouseUp
+        pbRightPanelOptions.Image = imgArrowMoreHighlight
+    End Sub
+
+    Private Sub tsmiAlwaysShowTrayIcon_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiAlwaysShowTrayIcon.Click
+        conf_bShowTray = Not conf_bShowTray
+        tsmiAlwaysShowTrayIcon.Checked = conf_bShowTray
+    End Sub
+
+    Private Sub tsmiHideFromTaskbar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiHideFromTaskbar.Click
+        conf_bHideFromTaskbar = Not conf_bHideFromTaskbar
+        tsmiHideFromTaskbar.Checked = conf_bHideFromTaskbar
+    End Sub
+
+    Private Sub tsmiExitMenu_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiExitMenu.Click
+        Close()
+    End Sub
+
+    Private Sub tsmiTrayExit_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiTrayExit.Click
+        Close()
+    End Sub
+
+    ''' <summary>
+    ''' An unsaved list with tracks is offered for saving first (File, Save List); Cancel, or a save
+    ''' that did not happen, keeps the program open. Then main.cfg is written and the tray icon goes.
+    ''' </summary>
+    Private Sub MainForm_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
+        If Not ListSaved And FilesList.Count > 0 Then
+            Select Case MessageBox.Show("The list has not been saved. Save it before exiting?", sProgNameShort, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
+                Case DialogResult.Cancel
+                    e.Cancel = True
+                Case DialogResult.Yes
+                    tsmiSaveList.PerformClick()
+                    e.Cancel = Not ListSaved
+            End Select
+            If e.Cancel Then Exit Sub
+        End If
+        TurnOffTimers()
+        SaveConfig()
+        TrayIcon.Visible = False
+    End Sub
+
 #End Region
 
 #Region "Import And Monitored Folders"
@@ -540,6 +710,132 @@ Partial Public Class MainForm
 #End Region
 
 #Region "Windows And Tray"
+
+    Private Sub tsmiSettings_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiSettings.Click
+        SettingsForm.ShowDialog()
+    End Sub
+
+    Private Sub tsmiRunConfig_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiRunConfig.Click
+        ConfigWizardShownOnStartup = False
+        ConfigWizard.ShowDialog()
+    End Sub
+
+    Private Sub tsmiRunQuickTutorial_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiRunQuickTutorial.Click
+        Tutorial.Show()
+        Tutorial.Activate()
+    End Sub
+
+    Private Sub tsmiTrayQuickTut_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiTrayQuickTut.Click
+        Tutorial.Show()
+        Tutorial.Activate()
+    End Sub
+
+    Private Sub tsmiAbout_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiAbout.Click
+        AboutBox.ShowDialog()
+    End Sub
+
+    Private Sub tsmiTrayAboutDPC_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiTrayAboutDPC.Click
+        AboutBox.ShowDialog()
+    End Sub
+
+    Private Sub tsmiIfYouLikeDPC_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiIfYouLikeDPC.Click
+        DonateForm.ShowDialog()
+    End Sub
+
+    Private Sub tsmiTrayIfYouLikeDPC_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiTrayIfYouLikeDPC.Click
+        DonateForm.ShowDialog()
+    End Sub
+
+    ''' <summary>
+    ''' The lyrics window ticks and unticks tsmiShowLyrics itself when shown and closed.
+    ''' </summary>
+    Private Sub tsmiShowLyrics_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiShowLyrics.Click
+        ShowOrCloseLyrics()
+    End Sub
+
+    Private Sub tsmiTrayShowLyrics_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiTrayShowLyrics.Click
+        ShowOrCloseLyrics()
+    End Sub
+
+    Private Sub ShowOrCloseLyrics()
+        If tsmiShowLyrics.Checked Then
+            LyricsForm.Close()
+        Else
+            LyricsForm.Show()
+        End If
+    End Sub
+
+    Private Sub tsmiManualPlaylistWindow_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiManualPlaylistWindow.Click
+        ShowOrHidePlaylistForm()
+    End Sub
+
+    Private Sub tsmiTrayShowPlstWnd_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiTrayShowPlstWnd.Click
+        ShowOrHidePlaylistForm()
+    End Sub
+
+    Private Sub ShowOrHidePlaylistForm()
+        PlaylistForm.Visible = Not PlaylistForm.Visible
+        tsmiManualPlaylistWindow.Checked = PlaylistForm.Visible
+        tsmiTrayShowPlstWnd.Checked = PlaylistForm.Visible
+    End Sub
+
+    ''' <summary>
+    ''' Hide leaves only the tray icon; Show brings the window back, also from minimized, and the lock
+    ''' and bounds in FormResizeUpdater wait until the restore has settled.
+    ''' </summary>
+    Private Sub tsmiTrayShowHide_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiTrayShowHide.Click
+        If Visible And WindowState <> FormWindowState.Minimized Then
+            Hide()
+        Else
+            FormWinStateRestoring = True
+            FormWinStateRestoringReset.Enabled = True
+            Show()
+            WindowState = FormWindowState.Normal
+            Activate()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Keeps the tray menu (and the playlist window's tick) in step with the program.
+    ''' </summary>
+    Private Sub TrayMenuUpdater_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles TrayMenuUpdater.Tick
+        tsmiTrayShowHide.Text = If(Visible And WindowState <> FormWindowState.Minimized, "Hide", "Show")
+        Dim Playing As Boolean = WinAMP_GetStatus() = "PLAYING"
+        tsmiTrayPlayPause.Text = If(Playing, "Pause", "Play")
+        tsmiTrayPlayPause.Image = If(Playing, imgTrayPause, imgTrayPlay)
+        tsmiTrayStartEnq.Enabled = EnqueuingEnabled <> EnqState.Auto
+        tsmiTrayStopEnq.Enabled = EnqueuingEnabled = EnqState.Auto
+        tsmiTrayRandom.Checked = conf_RandomEnq
+        tsmiTrayRepeatDisabled.Checked = conf_RepeatEnq = RepeatEnqEnum.no
+        tsmiTrayRepeatTrack.Checked = conf_RepeatEnq = RepeatEnqEnum.track
+        tsmiTrayRepeatAll.Checked = conf_RepeatEnq = RepeatEnqEnum.all
+        tsmiTrayRating.Enabled = IsWinampActive
+        tsmiTrayShowLyrics.Checked = tsmiShowLyrics.Checked
+        tsmiManualPlaylistWindow.Checked = PlaylistForm.Visible
+        tsmiTrayShowPlstWnd.Checked = PlaylistForm.Visible
+    End Sub
+
+    ''' <summary>
+    ''' Moving over the tray icon notes the current track and where the mouse is; if the mouse is
+    ''' still there when NotifyIconMouseHover ticks, the track is shown in a pop-up.
+    ''' </summary>
+    Private Sub TrayIcon_MouseMove(ByVal sender As Object, ByVal e As MouseEventArgs) Handles TrayIcon.MouseMove
+        If Not conf_bShowPopUps Then Exit Sub
+        Dim Title As String = WinAMP_GetWindowTitle()
+        If Title.EndsWith(" - Winamp") Then Title = Title.Substring(0, Title.Length - " - Winamp".Length)
+        NotifyIconTxt = If(Title = "", "Winamp is not running.", Title & vbCrLf & WinAMP_GetStatus())
+        NotifyIconMouseLocation = MousePosition
+        NotifyIconMouseHover.Enabled = False
+        NotifyIconMouseHover.Enabled = True
+    End Sub
+
+    Private Sub NotifyIconMouseHover_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles NotifyIconMouseHover.Tick
+        NotifyIconMouseHover.Enabled = False
+        If MousePosition <> NotifyIconMouseLocation Then Exit Sub
+        NotificationForm.lblTitle.Text = sProgNameLong
+        NotificationForm.tbMsg.Text = NotifyIconTxt
+        NotificationForm.ShowWithFadeInAndWait(5000)
+    End Sub
 
 #End Region
 
