@@ -323,8 +323,9 @@ Partial Public Class MainForm
 
     ''' <summary>
     ''' Every 10 ms: hides the window from the taskbar while minimized when so set, shows the tray icon
-    ''' when always wanted or the window is minimized or hidden, keeps a locked window in place and size, and records the
-    ''' normal window's bounds for SaveConfig. Skipped while a restore settles (FormWinStateRestoring).
+    ''' when always wanted or the window is minimized or hidden, keeps a locked window in place and
+    ''' size, and records the normal window's bounds for SaveConfig. The last two wait while a restore
+    ''' settles (FormWinStateRestoring).
     ''' </summary>
     Private Sub FormResizeUpdater_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles FormResizeUpdater.Tick
         Dim Minimized As Boolean = WindowState = FormWindowState.Minimized
@@ -715,8 +716,12 @@ Partial Public Class MainForm
         SettingsForm.ShowDialog()
     End Sub
 
+    ''' <summary>
+    ''' A fresh wizard each time, starting at its first page with the current settings.
+    ''' </summary>
     Private Sub tsmiRunConfig_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiRunConfig.Click
         ConfigWizardShownOnStartup = False
+        ConfigWizard.Dispose()
         ConfigWizard.ShowDialog()
     End Sub
 
