@@ -55,7 +55,7 @@ Friend Module TestSupport
         "0", "1", "0", "1"}
 
     ''' <summary>
-    ''' main.cfg as MainForm_Load left it (it ends with SaveConfig).
+    ''' main.cfg as the first MainForm_Load left it (it ends with SaveConfig).
     ''' </summary>
     Public MainCfgAfterLoad As String()
 
@@ -73,7 +73,7 @@ Friend Module TestSupport
             AddHandler Application.ThreadException, Sub(s, e) Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(e.Exception).Throw()
             Form.Show()
             Application.DoEvents()
-            MainCfgAfterLoad = File.ReadAllLines(Path.Combine(ConfigFolder, "main.cfg"))
+            If MainCfgAfterLoad Is Nothing Then MainCfgAfterLoad = File.ReadAllLines(Path.Combine(ConfigFolder, "main.cfg"))
         End If
         Return Form
     End Function

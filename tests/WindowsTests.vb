@@ -179,6 +179,8 @@ Public Class WindowsTests
                  Assert.False(Form.TrayIcon.Visible)
                  Assert.Equal(MainCfgLines, File.ReadAllLines(MainCfg))
                  LoadedMainForm()
+                 ' The second load added a second set of rating flags, which a program only loads once.
+                 PlstByRatingBoolean.RemoveRange(6, PlstByRatingBoolean.Count - 6)
              End Sub)
     End Sub
 End Class
