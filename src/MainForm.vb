@@ -788,8 +788,16 @@ Partial Public Class MainForm
     ''' <summary>
     ''' The tree is the main navigation: each node lists its tracks (UpdateFilesContent).
     ''' </summary>
+    ''' <summary>
+    ''' The Groups node's "Add Group..." child asks for a new group, then the Groups view is shown.
+    ''' </summary>
     Private Sub TreeView1_AfterSelect(ByVal sender As Object, ByVal e As TreeViewEventArgs) Handles TreeView1.AfterSelect
-        ListFiles()
+        If e.Node.Name = "nodeAddGroup" Then
+            AddGroup()
+            TreeView1.SelectedNode = TreeView1.Nodes("nodeGroups")
+        Else
+            ListFiles()
+        End If
     End Sub
 
     ''' <summary>
