@@ -24,7 +24,6 @@ Module WinAMP_Control
     ''' </summary>
     Private Const IPC_READ As Integer = -666
 
-    Private Const BUTTON_PREVIOUS As Integer = 40044
     Private Const BUTTON_PLAY As Integer = 40045
     Private Const BUTTON_PAUSE As Integer = 40046
     Private Const BUTTON_STOP As Integer = 40047
@@ -122,10 +121,6 @@ Module WinAMP_Control
 
     Public Sub WinAMP_Next()
         Command(BUTTON_NEXT)
-    End Sub
-
-    Public Sub WinAMP_Previous()
-        Command(BUTTON_PREVIOUS)
     End Sub
 
     Public Sub WinAMP_Forward5s()
