@@ -992,13 +992,7 @@ Partial Public Class MainForm
     ''' view does not hold it.
     ''' </summary>
     Private Sub tsmiMainMenuSelectCurr_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiMainMenuSelectCurr.Click
-        Dim Index As Integer = FindIndexByPathInFilesList(LastPlayedSongPath)
-        If Index < 0 Then Exit Sub
-        Dim ID As String = FormatID(FilesList(Index).ID)
-        If FindItemIndexInFiles(ID) < 0 Then TreeView1.SelectedNode = TreeView1.Nodes("nodeAllFiles")
-        SelectFilesWhere(Function(Item) Item.Text = ID)
-        If FindItemIndexInFiles(ID) >= 0 Then Files.Items(FindItemIndexInFiles(ID)).EnsureVisible()
-        Files.Focus()
+        SelectCurrentTrack()
     End Sub
 
     Private Sub tsmiShowPaths_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiShowPaths.Click
@@ -3100,17 +3094,10 @@ Partial Public Class MainForm
     End Sub
 
     ''' <summary>
-    ''' The FilesList index of the track Winamp plays (LastPlayedSongPath), -1 when it is not listed.
-    ''' </summary>
-    Private Function CurrentTrackIndex() As Integer
-        Return FilesList.FindIndex(Function(f) f.Path = LastPlayedSongPath)
-    End Function
-
-    ''' <summary>
     ''' Selects the current track in Files, switching to All Files when the view does not show it.
     ''' </summary>
     Private Sub SelectCurrentTrack()
-        Dim Index As Integer = CurrentTrackIndex()
+        Dim Index As Integer = FindIndexByPathInFilesList(LastPlayedSongPath)
         If Index < 0 Then Exit Sub
         Dim ID As String = FormatID(FilesList(Index).ID)
         If FindItemIndexInFiles(ID) < 0 Then
@@ -3131,7 +3118,7 @@ Partial Public Class MainForm
 
     Private Sub tsmiTrayRating0_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiTrayRating0.Click, _
             tsmiTrayRating1.Click, tsmiTrayRating2.Click, tsmiTrayRating3.Click, tsmiTrayRating4.Click, tsmiTrayRating5.Click
-        Dim Index As Integer = CurrentTrackIndex()
+        Dim Index As Integer = FindIndexByPathInFilesList(LastPlayedSongPath)
         If Index < 0 Then Exit Sub
         Dim Track As FilesStruct = FilesList(Index)
         Track.Rating = CByte(Array.IndexOf({tsmiTrayRating0, tsmiTrayRating1, tsmiTrayRating2, tsmiTrayRating3, tsmiTrayRating4, tsmiTrayRating5}, sender))
