@@ -1071,7 +1071,7 @@ Partial Public Class MainForm
             DeleteFileFromList(PathToFile)
         Next
         Files.EndUpdate()
-        tsslFilesCount.Text = CStr(FilesList.Count)
+        FilesCountChangesUpdater_Tick(Me, EventArgs.Empty)
         ListChanged()
     End Sub
 
