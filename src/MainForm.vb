@@ -1030,19 +1030,21 @@ Partial Public Class MainForm
     End Sub
 
     ''' <summary>
-    ''' Moves the selection one row up (-1) or down (+1) in Files; with nothing selected, down
-    ''' starts at the first row and up at the last.
+    ''' Moves the selection one row up (-1) or down (+1) in Files, in the rows' order on screen
+    ''' (with groups shown, not the items' order); with nothing selected, down starts at the first
+    ''' row and up at the last.
     ''' </summary>
     Private Sub MoveSelection(ByVal Direction As Integer)
         If Files.Items.Count = 0 Then Exit Sub
+        Dim Rows As List(Of ListViewItem) = Files.Items.Cast(Of ListViewItem).OrderBy(Function(Item) Item.Bounds.Top).ToList()
         Dim Index As Integer
         If Files.SelectedIndices.Count = 0 Then
-            Index = If(Direction > 0, 0, Files.Items.Count - 1)
+            Index = If(Direction > 0, 0, Rows.Count - 1)
         Else
-            Index = Math.Max(0, Math.Min(Files.Items.Count - 1, Files.SelectedIndices(If(Direction > 0, Files.SelectedIndices.Count - 1, 0)) + Direction))
+            Index = Math.Max(0, Math.Min(Rows.Count - 1, If(Direction > 0, Rows.FindLastIndex(Function(Item) Item.Selected), Rows.FindIndex(Function(Item) Item.Selected)) + Direction))
         End If
-        SelectFilesWhere(Function(Item) Item.Index = Index)
-        Files.Items(Index).EnsureVisible()
+        SelectFilesWhere(Function(Item) Item Is Rows(Index))
+        Rows(Index).EnsureVisible()
     End Sub
 
     ''' <summary>
@@ -1056,7 +1058,6 @@ Partial Public Class MainForm
             Paths.Add(FilesList(Index).Path)
         Next
         If Paths.Count = 0 Then Exit Sub
-        Files.BeginUpdate()
         For Each PathToFile As String In Paths
             If FromDisk Then
                 FilesDeletedPermInDPC.Add(PathToFile)
@@ -1070,12 +1071,12 @@ Partial Public Class MainForm
             End If
             DeleteFileFromList(PathToFile)
         Next
-        Files.EndUpdate()
         FilesCountChangesUpdater_Tick(Me, EventArgs.Empty)
         ListChanged()
     End Sub
 
     Private Sub DeleteAllButSelected()
+        If Files.SelectedItems.Count = 0 Then Exit Sub
         SelectFilesWhere(Function(Item) Not Item.Selected)
         DeleteSelectedTracks(False)
     End Sub

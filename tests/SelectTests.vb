@@ -22,6 +22,28 @@ Public Class SelectTests
     End Sub
 
     <Fact>
+    Public Sub InAViewWithGroupsMovingFollowsTheRowsOnScreenAndDeletingGoesOn()
+        OnUi(Sub()
+                 Dim Form As MainForm = LoadedLibrary()
+                 Form.AddGroupNamed("My Music")
+                 Form.MoveTracksToGroup(New List(Of Integer) From {0, 2}, "My Music")
+                 Pick(Form, "nodeAllFiles")
+                 ' On screen: [Imported] holds 2, 4, 5, then My Music 1, 3.
+                 Form.Files.Items(4).Selected = True
+                 Raise(Form.pbMoveDown, "OnClick", EventArgs.Empty)
+                 Assert.Equal("1", Selected(Form))
+                 Raise(Form.pbSelectNone, "OnClick", EventArgs.Empty)
+                 Form.tsmiMainMenuDeleteAllButSelected.PerformClick()
+                 Assert.Equal(5, FilesList.Count)
+                 Form.Files.FocusedItem = Form.Files.Items(2)
+                 Form.tsmiMainMenuSelectAll.PerformClick()
+                 Form.tsmiMainMenuDeleteSelected.PerformClick()
+                 Assert.Empty(FilesList)
+                 Assert.Equal(0, Form.Files.Items.Count)
+             End Sub)
+    End Sub
+
+    <Fact>
     Public Sub SelectWhereAppliesToTheNodePickedNextAndEscapeDropsIt()
         OnUi(Sub()
                  Dim Form As MainForm = LoadedLibrary()

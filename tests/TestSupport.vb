@@ -63,6 +63,8 @@ Friend Module TestSupport
     ''' MainForm, loaded on the first call. Call on the UI thread (OnUi).
     ''' </summary>
     Public Function LoadedMainForm() As MainForm
+        ' As My.Application does at start; without them Mono's ListView shows no groups.
+        Application.EnableVisualStyles()
         Dim Form As MainForm = DynamicPlaylistCreator.My.MyProject.Forms.MainForm
         If Not Form.Visible Then
             Directory.CreateDirectory(ConfigFolder)
