@@ -988,7 +988,7 @@ Partial Public Class MainForm
     End Sub
 
     ''' <summary>
-    ''' Selects the track Winamp plays (LastPlayedSongPath), listing all files when the current
+    ''' Selects the track Winamp plays (CurrentTrackPath), listing all files when the current
     ''' view does not hold it.
     ''' </summary>
     Private Sub tsmiMainMenuSelectCurr_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiMainMenuSelectCurr.Click
@@ -2241,6 +2241,27 @@ Partial Public Class MainForm
     Private EnqRandom As New Random
 
     ''' <summary>
+    ''' The tracks the program put into Winamp's playlist, in its order: they end that playlist.
+    ''' </summary>
+    Private WinampListPaths As New List(Of String)
+
+    ''' <summary>
+    ''' Winamp's list position when the program last looked (every tick, and after Next Track);
+    ''' with Repeat Track, Winamp moving on from it by one entry by itself is sent back to it.
+    ''' </summary>
+    Private WinampListPosSeen As Integer = -1
+
+    ''' <summary>
+    ''' The track Winamp plays, found by its list position among WinampListPaths, and kept in
+    ''' LastPlayedSongPath; the last one found when Winamp plays none of them.
+    ''' </summary>
+    Private Function CurrentTrackPath() As String
+        Dim Index As Integer = WinAMP_GetListPos() - WinAMP_GetListLength() + WinampListPaths.Count
+        If Index >= 0 AndAlso Index < WinampListPaths.Count Then LastPlayedSongPath = WinampListPaths(Index)
+        Return LastPlayedSongPath
+    End Function
+
+    ''' <summary>
     ''' Fills the value lists of the restrictions from FilesList: a new value is enabled, a value
     ''' still in use keeps its flag, a value no track has any more is dropped. Folders are matched
     ''' by ExtractFolderName, as CheckItemRestrictions and the folders view do.
@@ -2509,7 +2530,7 @@ Partial Public Class MainForm
     ''' the queue (a random one with Random). With Repeat All the end of the list starts it again.
     ''' </summary>
     Private Function NextTrackPath() As String
-        If conf_RepeatEnq = RepeatEnqEnum.track AndAlso LastPlayedSongPath <> "" Then Return LastPlayedSongPath
+        If conf_RepeatEnq = RepeatEnqEnum.track AndAlso CurrentTrackPath() <> "" Then Return LastPlayedSongPath
         If EnqueuingEnabled = EnqState.Manual Then
             If ManualEnqIndex >= PlaylistForm.lvPlst.Items.Count AndAlso conf_RepeatEnq = RepeatEnqEnum.all Then ManualEnqIndex = 0
             If ManualEnqIndex >= PlaylistForm.lvPlst.Items.Count Then Return ""
@@ -2530,13 +2551,13 @@ Partial Public Class MainForm
 
     ''' <summary>
     ''' Adds the track to Winamp's playlist, marks it played in the queue, counts it in its
-    ''' PlayedTimes (also in Files) and remembers it as the last played one.
+    ''' PlayedTimes (also in Files) and notes it in WinampListPaths.
     ''' </summary>
     Private Sub EnqueueTrack(ByVal PathToFile As String)
         WinAMP_Enqueue(PathToFile)
         Dim Index As Integer = EnqueuingList_Name.IndexOf(PathToFile)
         If Index >= 0 Then EnqueuingList_Played(Index) = True
-        LastPlayedSongPath = PathToFile
+        WinampListPaths.Add(PathToFile)
         Index = FindIndexByPathInFilesList(PathToFile)
         If Index >= 0 Then
             Dim tmpStruct As FilesStruct = FilesList(Index)
@@ -2570,6 +2591,7 @@ Partial Public Class MainForm
             WinAMP_Next()
         End If
         WinAMP_Play()
+        WinampListPosSeen = WinAMP_GetListPos()
     End Sub
 
     Public Sub StartAutoEnqueuing()
@@ -2599,9 +2621,16 @@ Partial Public Class MainForm
     ''' whenever Winamp is on the last entry of its playlist.
     ''' </summary>
     Private Sub WinampActivityUpdater_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles WinampActivityUpdater.Tick
+        Dim PosSeen As Integer = WinampListPosSeen
+        WinampListPosSeen = WinAMP_GetListPos()
         If EnqueuingEnabled = EnqState.Off OrElse EnqueuingPaused OrElse Scrolling OrElse WinAMP_FindWindow() = 0 Then Exit Sub
         If NothingToEnqueue() Then Exit Sub
-        If WinAMP_GetListPos() >= WinAMP_GetListLength() - 1 Then EnqueueNextTrack()
+        If conf_RepeatEnq = RepeatEnqEnum.track AndAlso WinampListPosSeen = PosSeen + 1 Then
+            WinampListPosSeen = PosSeen
+            WinAMP_SetListPos(PosSeen)
+            WinAMP_Play()
+        End If
+        If WinampListPosSeen >= WinAMP_GetListLength() - 1 Then EnqueueNextTrack()
     End Sub
 
     Private Sub pbAuto_Click(ByVal sender As Object, ByVal e As EventArgs) Handles pbAuto.Click
@@ -3098,7 +3127,7 @@ Partial Public Class MainForm
     ''' Selects the current track in Files, switching to All Files when the view does not show it.
     ''' </summary>
     Private Sub SelectCurrentTrack()
-        Dim Index As Integer = FindIndexByPathInFilesList(LastPlayedSongPath)
+        Dim Index As Integer = FindIndexByPathInFilesList(CurrentTrackPath())
         If Index < 0 Then Exit Sub
         Dim ID As String = FormatID(FilesList(Index).ID)
         If FindItemIndexInFiles(ID) < 0 Then
@@ -3119,7 +3148,7 @@ Partial Public Class MainForm
 
     Private Sub tsmiTrayRating0_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiTrayRating0.Click, _
             tsmiTrayRating1.Click, tsmiTrayRating2.Click, tsmiTrayRating3.Click, tsmiTrayRating4.Click, tsmiTrayRating5.Click
-        Dim Index As Integer = FindIndexByPathInFilesList(LastPlayedSongPath)
+        Dim Index As Integer = FindIndexByPathInFilesList(CurrentTrackPath())
         If Index < 0 Then Exit Sub
         Dim Track As FilesStruct = FilesList(Index)
         Track.Rating = CByte(Array.IndexOf({tsmiTrayRating0, tsmiTrayRating1, tsmiTrayRating2, tsmiTrayRating3, tsmiTrayRating4, tsmiTrayRating5}, sender))
@@ -3211,6 +3240,7 @@ Partial Public Class MainForm
         If Paths.Count = 0 Then Exit Sub
         Try
             WinAMP_PlayFiles(Paths)
+            WinampListPaths = Paths
             LastPlayedSongPath = Paths(0)
         Catch ex As Exception
             Notify("Couldn't start Winamp (""" & PathToWinamp & """): " & ex.Message)
@@ -3277,7 +3307,7 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub tsmiTrayShowCurrInExplorer_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiTrayShowCurrInExplorer.Click
-        If IO.File.Exists(LastPlayedSongPath) Then ShellOpen(ExtractFileFullPath(LastPlayedSongPath))
+        If IO.File.Exists(CurrentTrackPath()) Then ShellOpen(ExtractFileFullPath(LastPlayedSongPath))
     End Sub
 
     Private Sub tsmiTrayShowCurrTrack_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiTrayShowCurrTrack.Click

@@ -114,11 +114,33 @@ Public Class EnqueuingTests
                  EndCurrentTrack()
                  Tick(Form)
                  Assert.Equal({T(0), T(1), T(2)}, Received())
-                 Assert.Equal(T(2), LastPlayedSongPath)
                  Form.tsmiStopEnqueuing.PerformClick()
                  EndCurrentTrack()
                  Tick(Form)
                  Assert.Equal(3, Received().Length)
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TrayRatingRatesTheTrackWinampPlaysAndNowPlayingSelectsIt()
+        OnUi(Sub()
+                 Dim Form As MainForm = LoadedMainForm()
+                 Dim T As List(Of String) = Library(Form, "A", "A", "A")
+                 Form.StartAutoEnqueuing()
+                 Tick(Form)
+                 Assert.Equal({T(0), T(1)}, Received())
+                 Form.tsmiTrayRating4.PerformClick()
+                 Assert.Equal(4, FilesList(0).Rating)
+                 Assert.False(Form.ListSaved)
+                 Form.tsmiNowPlaying.PerformClick()
+                 Assert.Equal({0}, Form.SelectedFilesListIndexes())
+                 Assert.Equal("****", Form.Files.SelectedItems(0).SubItems(4).Text)
+                 ' Repeat Track, switched on while T(0) plays and T(1) is queued, repeats T(0).
+                 Raise(Form.btnRepeat, "OnClick")
+                 EndCurrentTrack()
+                 Tick(Form)
+                 Assert.Equal(0, WinAMP_GetListPos())
+                 Form.SetRepeatNo()
              End Sub)
     End Sub
 

@@ -195,25 +195,4 @@ Public Class WinampControlTests
                  DynamicPlaylistCreator.My.MyProject.Forms.NotificationForm.Close()
              End Sub)
     End Sub
-
-    <Fact>
-    Public Sub TrayRatingRatesTheTrackWinampPlaysAndNowPlayingSelectsIt()
-        OnUi(Sub()
-                 Dim Form As MainForm = LoadedMainForm()
-                 ClearEverything()
-                 Dim Folder As String = NewTempFolder()
-                 AppendFileToList(MakeMp3(Path.Combine(Folder, "a.mp3"), "A"))
-                 Dim Track As String = MakeMp3(Path.Combine(Folder, "b.mp3"), "B")
-                 AppendFileToList(Track)
-                 LastPlayedSongPath = Track
-                 Form.tsmiTrayRating4.PerformClick()
-                 Assert.Equal(4, FilesList(1).Rating)
-                 Assert.False(Form.ListSaved)
-                 Form.tsmiNowPlaying.PerformClick()
-                 Assert.Equal({1}, Form.SelectedFilesListIndexes())
-                 Assert.Equal("****", Form.Files.SelectedItems(0).SubItems(4).Text)
-                 LastPlayedSongPath = ""
-                 ClearEverything()
-             End Sub)
-    End Sub
 End Class
