@@ -23,7 +23,7 @@ Friend Module LibraryFixture
             Track.PlayedTimes = {2, 9, 0, 4, 1}(i)
             FilesList(i) = Track
         Next
-        Form.tsslFilesCount.Text = CStr(FilesList.Count)
+        Raise(Form.FilesCountChangesUpdater, "OnTick", EventArgs.Empty)
         Form.UpdateTreeCategories()
         Pick(Form, "nodeAllFiles")
         Form.SortFiles(0, SortOrder.Ascending)
