@@ -147,6 +147,32 @@ Public Class BrowseTests
              End Sub)
     End Sub
 
+    Private Declare Function XOpenDisplay Lib "libX11.so.6" (ByVal Name As IntPtr) As IntPtr
+    Private Declare Function XCloseDisplay Lib "libX11.so.6" (ByVal Display As IntPtr) As Integer
+    Private Declare Function XDefaultRootWindow Lib "libX11.so.6" (ByVal Display As IntPtr) As IntPtr
+    Private Declare Function XTranslateCoordinates Lib "libX11.so.6" (ByVal Display As IntPtr, ByVal Source As IntPtr, ByVal Target As IntPtr, ByVal X As Integer, ByVal Y As Integer,
+                                                                      ByRef TargetX As Integer, ByRef TargetY As Integer, ByRef Child As IntPtr) As Integer
+
+    ''' <summary>
+    ''' A click goes to the topmost window under it (the X server's): there the search icon's.
+    ''' </summary>
+    <Fact>
+    Public Sub TheSearchIconLiesAboveTheSearchBoxSoItTakesClicks()
+        OnUi(Sub()
+                 Dim Form As MainForm = LoadedMainForm()
+                 Dim Display As IntPtr = XOpenDisplay(IntPtr.Zero)
+                 Dim Click As Point = Form.pbSearchIcon.PointToScreen(New Point(7, 7))
+                 Dim Window As IntPtr = Form.WinampPanel.Handle, Child As IntPtr, X, Y As Integer
+                 Dim Under As New List(Of IntPtr)
+                 While XTranslateCoordinates(Display, XDefaultRootWindow(Display), Window, Click.X, Click.Y, X, Y, Child) <> 0 AndAlso Child <> IntPtr.Zero
+                     Window = Child
+                     Under.Add(Child)
+                 End While
+                 XCloseDisplay(Display)
+                 Assert.Contains(Form.pbSearchIcon.Handle, Under)
+             End Sub)
+    End Sub
+
     <Fact>
     Public Sub SearchMatchesTagsPaddedIDAndTheFileNameOnlyOfUntaggedTracks()
         OnUi(Sub()
