@@ -1425,20 +1425,23 @@ Partial Public Class MainForm
     End Function
 
     ''' <summary>
-    ''' Rebuilds what lists the groups: the children of the tree's Groups node (Add Group... stays
-    ''' last), the Groups view with each group's files count, and the groups and delete-group menus.
+    ''' Rebuilds what lists the groups: the children of the tree's Groups node (a remaining group keeps
+    ''' its node, so the view stays; a viewed group that is gone shows the Groups view, not Add
+    ''' Group...; Add Group... stays last), the Groups view with each group's files count, and the
+    ''' groups and delete-group menus.
     ''' </summary>
     Public Sub UpdateGroupsControls()
         Dim nodeGroups As TreeNode = TreeView1.Nodes("nodeGroups")
+        If TreeShows("nodeGroups") AndAlso Not PlstByGroups.Contains(TreeView1.SelectedNode.Name) Then TreeView1.SelectedNode = nodeGroups
         For i As Integer = nodeGroups.Nodes.Count - 1 To 0 Step -1
-            If nodeGroups.Nodes(i).Name <> "nodeAddGroup" Then nodeGroups.Nodes.RemoveAt(i)
+            If nodeGroups.Nodes(i).Name <> "nodeAddGroup" AndAlso Not PlstByGroups.Contains(nodeGroups.Nodes(i).Name) Then nodeGroups.Nodes.RemoveAt(i)
         Next
         lvGroups.Items.Clear()
         cmsGroupsNames.Items.Clear()
         cmsDeleteGroup.Items.Clear()
         For i As Integer = 0 To PlstByGroups.Count - 1
             Dim GroupName As String = PlstByGroups(i)
-            nodeGroups.Nodes.Insert(i, GroupName, GroupName)
+            If Not nodeGroups.Nodes.Cast(Of TreeNode).Any(Function(n) n.Name = GroupName) Then nodeGroups.Nodes.Insert(i, GroupName, GroupName)
             lvGroups.Items.Add(GroupName).SubItems.Add(CStr(FilesList.FindAll(Function(f) f.GroupName = GroupName).Count))
             cmsGroupsNames.Items.Add(GroupName, Nothing, AddressOf GroupNameClicked)
             cmsDeleteGroup.Items.Add(GroupName, Nothing, AddressOf DeleteGroupClicked)

@@ -73,6 +73,34 @@ Public Class OrganiseTests
     End Sub
 
     <Fact>
+    Public Sub ChangingGroupsKeepsTheViewedGroupAndAsksForNoNewGroup()
+        OnUi(Sub()
+                 Dim Form As MainForm = WithTracks(2)
+                 Form.AddGroupNamed("My Music")
+                 Form.AddGroupNamed("Favourites")
+                 Form.MoveTracksToGroup(New List(Of Integer) From {0, 1}, "Favourites")
+                 Dim Favourites As TreeNode = Form.TreeView1.Nodes("nodeGroups").Nodes("Favourites")
+                 Form.TreeView1.SelectedNode = Favourites
+                 Dim Asked As Integer = 0
+                 Dim Closer As New Timer With {.Interval = 100, .Enabled = True}
+                 AddHandler Closer.Tick, Sub()
+                                             If Not DynamicPlaylistCreator.My.MyProject.Forms.TextQuery.Visible Then Exit Sub
+                                             DynamicPlaylistCreator.My.MyProject.Forms.TextQuery.Close()
+                                             Asked += 1
+                                         End Sub
+                 SelectTracks(Form, 0)
+                 Form.MoveTracksToGroup(Form.SelectedFilesListIndexes(), "My Music")
+                 Assert.Same(Favourites, Form.TreeView1.SelectedNode)
+                 Assert.Equal(1, Form.Files.Items.Count)
+                 ' The viewed group, the last, deleted: the Groups view, not Add Group...
+                 Form.DeleteGroup("Favourites")
+                 Closer.Dispose()
+                 Assert.Equal(0, Asked)
+                 Assert.Equal("nodeGroups", Form.TreeView1.SelectedNode.Name)
+             End Sub)
+    End Sub
+
+    <Fact>
     Public Sub DeletedGroupsTracksGoToTheImportedGroupWhichComesBackIfDeleted()
         OnUi(Sub()
                  Dim Form As MainForm = WithTracks(2)
