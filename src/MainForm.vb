@@ -626,6 +626,9 @@ Partial Public Class MainForm
             If FindIndexByPathInFilesList(Renamed.OldPath) >= 0 Then
                 ChangePathInList(Renamed.OldPath, Renamed.NewPath)
                 Changed = True
+            ElseIf IO.File.Exists(Renamed.NewPath) Then
+                AppendFileToList(Renamed.NewPath)
+                Changed = True
             End If
         Next
         If Changed Then ListFilesChanged()

@@ -94,6 +94,11 @@ Public Class ImportTests
                  File.Delete(Renamed)
                  PumpUntil(Function() FilesList.Count = 0)
                  Assert.Equal(0, Form.Files.Items.Count)
+                 ' Renamed from a name never listed, as a download from x.part: added. Mono's watcher here
+                 ' reports a rename as a deletion and a creation, so the rename is given as a watcher gives it.
+                 Dim Downloaded As String = MakeMp3(Path.Combine(NewTempFolder(), "x.mp3"))
+                 FilesRenamedList.Add(New FileRenamedStruct With {.OldPath = Path.ChangeExtension(Downloaded, "part"), .NewPath = Downloaded})
+                 PumpUntil(Function() FindIndexByPathInFilesList(Downloaded) = 0)
                  DynamicPlaylistCreator.My.MyProject.Forms.MonitoredFoldersForm.RemoveFolder(0)
                  Assert.Empty(MonitoredFolders)
                  Assert.Empty(FSWatchers)
