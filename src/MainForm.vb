@@ -936,7 +936,7 @@ Partial Public Class MainForm
     ''' (ID3v2, else ID3v1; the list's values when the file has no tag or cannot be read), and its
     ''' details in rtbInfo; otherwise the help text.
     ''' </summary>
-    Private Sub ShowTrackInfo()
+    Public Sub ShowTrackInfo()
         lblHelpHeader.Visible = (Files.SelectedItems.Count <> 1)
         If Files.SelectedItems.Count <> 1 Then Exit Sub
         Dim Index As Integer = FindIndexByIDInFilesList(CInt(Files.SelectedItems(0).Text))
@@ -1667,6 +1667,7 @@ Partial Public Class MainForm
             Item.SubItems(4).Text = GetStarsFromRating(Rating)
             If ByRating Then RegroupItem(Item, CStr(Rating))
         Next
+        ShowTrackInfo()
         ListChanged()
     End Sub
 
@@ -3131,6 +3132,7 @@ Partial Public Class MainForm
         FilesList(Index) = Track
         Dim Row As Integer = FindItemIndexInFiles(FormatID(Track.ID))
         If Row >= 0 Then Files.Items(Row).SubItems(4).Text = GetStarsFromRating(Track.Rating)
+        ShowTrackInfo()
         ListChanged()
     End Sub
 

@@ -26,8 +26,8 @@ Public Class TagsEditor
     End Sub
 
     ''' <summary>
-    ''' Writes the changed fields into each track's ID3v2 tag and FilesList entry, and shows them in
-    ''' the track's row when it is listed.
+    ''' Writes the changed fields into each track's ID3v2 tag and FilesList entry; the right panel, the
+    ''' tree's categories and the listed tracks then show them.
     ''' </summary>
     Public Sub SaveTags()
         For Each Index As Integer In Indexes
@@ -41,16 +41,10 @@ Public Class TagsEditor
             Tag.Save(Track.Path)
             Track.Title = Values(0) : Track.Artist = Values(1) : Track.Album = Values(2) : Track.Genre = Values(3) : Track.Year = Values(4)
             FilesList(Index) = Track
-            Dim ItemIndex As Integer = FindItemIndexInFiles(FormatID(Track.ID))
-            If ItemIndex >= 0 Then
-                With MainForm.Files.Items(ItemIndex)
-                    ' As AddItem shows it: the file name for a track without artist and title.
-                    .SubItems(1).Text = If(Track.Artist = "" And Track.Title = "", ExtractFileName(Track.Path), Track.Artist & " - " & Track.Title)
-                    .SubItems(2).Text = Track.Album
-                    .SubItems(3).Text = Track.Genre
-                End With
-            End If
         Next
+        MainForm.ShowTrackInfo()
+        MainForm.UpdateTreeCategories()
+        UpdateFilesContent()
         MainForm.ListChanged()
     End Sub
 

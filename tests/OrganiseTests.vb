@@ -167,6 +167,9 @@ Public Class OrganiseTests
                  Assert.Equal({4, 4, 0}, FilesList.Select(Function(f) CInt(f.Rating)))
                  Assert.Equal("****", Row(Form, 0).SubItems(4).Text)
                  Assert.False(Form.ListSaved)
+                 SelectTracks(Form, 2)
+                 Form.tsmi1Star.PerformClick()
+                 Assert.Contains("Rating: *" & vbLf, Form.rtbInfo.Text)
                  UpdateFilesByRating(4)
                  Assert.Equal(2, Form.Files.Items.Count)
              End Sub)
@@ -191,7 +194,7 @@ Public Class OrganiseTests
     <Fact>
     Public Sub EditedTagsAreWrittenToTheFilesAndTheListKeepingUnchangedFields()
         OnUi(Sub()
-                 Dim Form As MainForm = WithTracks(2)
+                 Dim Form As MainForm = WithTracks(3)
                  Dim Editor As TagsEditor = DynamicPlaylistCreator.My.MyProject.Forms.TagsEditor
                  Editor.LoadTracks(New List(Of Integer) From {0, 1})
                  Assert.Equal("Artist 1", Editor.tbArtist.Text)
@@ -206,6 +209,15 @@ Public Class OrganiseTests
                      Assert.Equal("Band - Title " & (i + 1), Row(Form, i).SubItems(1).Text)
                  Next
                  Assert.False(Form.ListSaved)
+                 ' In Artists > Band, one track's artist changed: it leaves the list, the tree and the right panel follow.
+                 Form.TreeView1.SelectedNode = Form.TreeView1.Nodes("nodeArtists").Nodes("Band")
+                 SelectTracks(Form, 0)
+                 Editor.LoadTracks(New List(Of Integer) From {0})
+                 Editor.tbArtist.Text = "Solo"
+                 Editor.SaveTags()
+                 Assert.Equal({"Artist 3", "Band", "Solo"}, Form.TreeView1.Nodes("nodeArtists").Nodes.Cast(Of TreeNode).Select(Function(n) n.Text))
+                 Assert.Equal({FormatID(FilesList(1).ID)}, Form.Files.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
+                 Assert.Equal("Solo", Form.lblArtist.Text)
              End Sub)
     End Sub
 End Class

@@ -206,8 +206,10 @@ Public Class WinampControlTests
                  Dim Track As String = MakeMp3(Path.Combine(Folder, "b.mp3"), "B")
                  AppendFileToList(Track)
                  LastPlayedSongPath = Track
+                 Form.Files.Items(1).Selected = True
                  Form.tsmiTrayRating4.PerformClick()
                  Assert.Equal(4, FilesList(1).Rating)
+                 Assert.Contains("Rating: ****", Form.rtbInfo.Text)
                  Assert.False(Form.ListSaved)
                  Form.tsmiNowPlaying.PerformClick()
                  Assert.Equal({1}, Form.SelectedFilesListIndexes())
