@@ -626,6 +626,9 @@ Partial Public Class MainForm
             If FindIndexByPathInFilesList(Renamed.OldPath) >= 0 Then
                 ChangePathInList(Renamed.OldPath, Renamed.NewPath)
                 Changed = True
+            ElseIf IO.File.Exists(Renamed.NewPath) Then
+                AppendFileToList(Renamed.NewPath)
+                Changed = True
             End If
         Next
         If Changed Then ListFilesChanged()
@@ -933,7 +936,7 @@ Partial Public Class MainForm
     ''' (ID3v2, else ID3v1; the list's values when the file has no tag or cannot be read), and its
     ''' details in rtbInfo; otherwise the help text.
     ''' </summary>
-    Private Sub ShowTrackInfo()
+    Public Sub ShowTrackInfo()
         lblHelpHeader.Visible = (Files.SelectedItems.Count <> 1)
         If Files.SelectedItems.Count <> 1 Then Exit Sub
         Dim Index As Integer = FindIndexByIDInFilesList(CInt(Files.SelectedItems(0).Text))
@@ -1426,20 +1429,23 @@ Partial Public Class MainForm
     End Function
 
     ''' <summary>
-    ''' Rebuilds what lists the groups: the children of the tree's Groups node (Add Group... stays
-    ''' last), the Groups view with each group's files count, and the groups and delete-group menus.
+    ''' Rebuilds what lists the groups: the children of the tree's Groups node (a remaining group keeps
+    ''' its node, so the view stays; a viewed group that is gone shows the Groups view, not Add
+    ''' Group...; Add Group... stays last), the Groups view with each group's files count, and the
+    ''' groups and delete-group menus.
     ''' </summary>
     Public Sub UpdateGroupsControls()
         Dim nodeGroups As TreeNode = TreeView1.Nodes("nodeGroups")
+        If TreeShows("nodeGroups") AndAlso Not PlstByGroups.Contains(TreeView1.SelectedNode.Name) Then TreeView1.SelectedNode = nodeGroups
         For i As Integer = nodeGroups.Nodes.Count - 1 To 0 Step -1
-            If nodeGroups.Nodes(i).Name <> "nodeAddGroup" Then nodeGroups.Nodes.RemoveAt(i)
+            If nodeGroups.Nodes(i).Name <> "nodeAddGroup" AndAlso Not PlstByGroups.Contains(nodeGroups.Nodes(i).Name) Then nodeGroups.Nodes.RemoveAt(i)
         Next
         lvGroups.Items.Clear()
         cmsGroupsNames.Items.Clear()
         cmsDeleteGroup.Items.Clear()
         For i As Integer = 0 To PlstByGroups.Count - 1
             Dim GroupName As String = PlstByGroups(i)
-            nodeGroups.Nodes.Insert(i, GroupName, GroupName)
+            If Not nodeGroups.Nodes.Cast(Of TreeNode).Any(Function(n) n.Name = GroupName) Then nodeGroups.Nodes.Insert(i, GroupName, GroupName)
             lvGroups.Items.Add(GroupName).SubItems.Add(CStr(FilesList.FindAll(Function(f) f.GroupName = GroupName).Count))
             cmsGroupsNames.Items.Add(GroupName, Nothing, AddressOf GroupNameClicked)
             cmsDeleteGroup.Items.Add(GroupName, Nothing, AddressOf DeleteGroupClicked)
@@ -1662,6 +1668,7 @@ Partial Public Class MainForm
             Item.SubItems(4).Text = GetStarsFromRating(Rating)
             If ByRating Then RegroupItem(Item, CStr(Rating))
         Next
+        ShowTrackInfo()
         ListChanged()
     End Sub
 
@@ -3155,6 +3162,7 @@ Partial Public Class MainForm
         FilesList(Index) = Track
         Dim Row As Integer = FindItemIndexInFiles(FormatID(Track.ID))
         If Row >= 0 Then Files.Items(Row).SubItems(4).Text = GetStarsFromRating(Track.Rating)
+        ShowTrackInfo()
         ListChanged()
     End Sub
 

@@ -129,8 +129,10 @@ Public Class EnqueuingTests
                  Form.StartAutoEnqueuing()
                  Tick(Form)
                  Assert.Equal({T(0), T(1)}, Received())
+                 Form.Files.Items(0).Selected = True
                  Form.tsmiTrayRating4.PerformClick()
                  Assert.Equal(4, FilesList(0).Rating)
+                 Assert.Contains("Rating: ****", Form.rtbInfo.Text)
                  Assert.False(Form.ListSaved)
                  Form.tsmiNowPlaying.PerformClick()
                  Assert.Equal({0}, Form.SelectedFilesListIndexes())
