@@ -782,6 +782,7 @@ Partial Class MainForm
         '
         'tsmiStopEnqueuing
         '
+        Me.tsmiStopEnqueuing.Enabled = False
         Me.tsmiStopEnqueuing.Name = "tsmiStopEnqueuing"
         Me.tsmiStopEnqueuing.ShortcutKeys = System.Windows.Forms.Keys.F6
         Me.tsmiStopEnqueuing.Size = New System.Drawing.Size(275, 22)

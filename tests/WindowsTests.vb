@@ -181,6 +181,8 @@ Public Class WindowsTests
                  LoadedMainForm()
                  ' The second load added a second set of rating flags, which a program only loads once.
                  PlstByRatingBoolean.RemoveRange(6, PlstByRatingBoolean.Count - 6)
+                 ' At start nothing is enqueued, so Stop Auto Enqueuing is greyed.
+                 Assert.False(LoadedMainForm().tsmiStopEnqueuing.Enabled)
              End Sub)
     End Sub
 End Class
