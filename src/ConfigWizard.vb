@@ -193,6 +193,8 @@ Public Class ConfigWizard
                 MainForm.TrayIcon.Visible = False
             End If
         End If
+        MainForm.tsmiAlwaysShowTrayIcon.Checked = conf_bShowTray
+        MainForm.tsmiHideFromTaskbar.Checked = conf_bHideFromTaskbar
 
         UpdateRegistry()
         UpdateFormsOpacityWithConfVars()

@@ -72,6 +72,29 @@ Public Class WindowsTests
     End Sub
 
     <Fact>
+    Public Sub TheViewMenusTrayAndTaskbarTicksFollowTheWizard()
+        OnUi(Sub()
+                 Dim Form As MainForm = LoadedMainForm()
+                 Dim Wizard As New ConfigWizard
+                 Wizard.Show()
+                 Application.DoEvents()
+                 Wizard.cbOpacityEnabled.Checked = False
+                 Wizard.rbTrayAlwaysVisible.Checked = Not conf_bShowTray
+                 Wizard.rbHideToTray.Checked = Not conf_bHideFromTaskbar
+                 Wizard.btnAlreadyKnow.PerformClick()
+                 Try
+                     Assert.Equal(conf_bShowTray, Form.tsmiAlwaysShowTrayIcon.Checked)
+                     Assert.Equal(conf_bHideFromTaskbar, Form.tsmiHideFromTaskbar.Checked)
+                 Finally
+                     ' Each click turns its setting back and sets its tick from it.
+                     Form.tsmiAlwaysShowTrayIcon.PerformClick()
+                     Form.tsmiHideFromTaskbar.PerformClick()
+                     SaveConfig()
+                 End Try
+             End Sub)
+    End Sub
+
+    <Fact>
     Public Sub LockedPositionPutsAMovedWindowBack()
         OnUi(Sub()
                  Dim Form As MainForm = LoadedMainForm()
