@@ -1992,7 +1992,6 @@ Partial Public Class MainForm
         DefaultColorEnqueuing = DefColor
         tsslListName.Text = Name
         UpdateListViews()
-        If EnqueuingEnabled = EnqState.Auto Then UpdateEnqueuingLists()
         conf_sLastOpenedPlst = PathToList
         ListSaved = True
         tsslState.Text = "Saved"
@@ -2010,6 +2009,7 @@ Partial Public Class MainForm
         UpdateRtbPlstByGroups()
         UpdateLvPlstRestrictions()
         UpdateFSWatchers()
+        UpdateEnqueuingLists()
     End Sub
 
     ''' <summary>

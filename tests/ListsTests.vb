@@ -93,6 +93,22 @@ Public Class ListsTests
     End Sub
 
     <Fact>
+    Public Sub TheEnqueuingCountFollowsTheOpenedListAndNewList()
+        OnUi(Sub()
+                 Dim Form As MainForm = LoadedMainForm()
+                 Dim ListFile As String = SavedSampleList(Form)
+                 Form.ClearAllRestrictionsEnqEverythingToolStripMenuItem.PerformClick()
+                 Assert.True(Form.SaveList(ListFile))
+                 Form.tsmiPlstRestrUncheckRatings.PerformClick()
+                 Assert.Equal("0", Form.tsmiEnqueuingFilesCount.Text)
+                 Form.OpenList(ListFile)
+                 Assert.Equal("2", Form.tsmiEnqueuingFilesCount.Text)
+                 Form.tsmiNewList.PerformClick()
+                 Assert.Equal("0", Form.tsmiEnqueuingFilesCount.Text)
+             End Sub)
+    End Sub
+
+    <Fact>
     Public Sub AFileThatIsNotAListOrIsCutShortIsRefusedAndTheOpenListKept()
         OnUi(Sub()
                  Dim Form As MainForm = LoadedMainForm()
