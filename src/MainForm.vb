@@ -2118,6 +2118,14 @@ Partial Public Class MainForm
         tstbListName.SelectAll()
     End Sub
 
+    ''' <summary>
+    ''' Under Mono the name box's text field is only as wide as the name it was laid out with; a click
+    ''' on the rest of the box lands on the menu bar, and must focus the box too.
+    ''' </summary>
+    Private Sub MainMenuStrip1_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs) Handles MainMenuStrip1.MouseUp
+        If New Rectangle(tstbListName.Bounds.Location, tstbListName.Size).Contains(e.Location) Then lblListName_Click(sender, e)
+    End Sub
+
     Private Sub lblListName_MouseEnter(ByVal sender As Object, ByVal e As EventArgs) Handles lblListName.MouseEnter
         lblListName.ForeColor = Color.White
     End Sub
