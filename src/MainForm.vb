@@ -2000,7 +2000,6 @@ Partial Public Class MainForm
         DefaultColorEnqueuing = DefColor
         tsslListName.Text = Name
         UpdateListViews()
-        If EnqueuingEnabled = EnqState.Auto Then UpdateEnqueuingLists()
         conf_sLastOpenedPlst = PathToList
         ListSaved = True
         tsslState.Text = "Saved"
@@ -2018,6 +2017,7 @@ Partial Public Class MainForm
         UpdateRtbPlstByGroups()
         UpdateLvPlstRestrictions()
         UpdateFSWatchers()
+        UpdateEnqueuingLists()
     End Sub
 
     ''' <summary>
@@ -2124,6 +2124,14 @@ Partial Public Class MainForm
     Private Sub lblListName_Click(ByVal sender As Object, ByVal e As EventArgs) Handles lblListName.Click
         tstbListName.Focus()
         tstbListName.SelectAll()
+    End Sub
+
+    ''' <summary>
+    ''' Under Mono the name box's text field is only as wide as the name it was laid out with; a click
+    ''' on the rest of the box lands on the menu bar, and must focus the box too.
+    ''' </summary>
+    Private Sub MainMenuStrip1_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs) Handles MainMenuStrip1.MouseUp
+        If New Rectangle(tstbListName.Bounds.Location, tstbListName.Size).Contains(e.Location) Then lblListName_Click(sender, e)
     End Sub
 
     Private Sub lblListName_MouseEnter(ByVal sender As Object, ByVal e As EventArgs) Handles lblListName.MouseEnter
