@@ -1285,11 +1285,11 @@ Partial Public Class PlaylistForm
     End Sub
 
     Private Sub pbFF_Click(ByVal sender As Object, ByVal e As EventArgs) Handles pbFF.Click
-        WinAMP_Forward5s()
+        WinAMP_FFFR(True)
     End Sub
 
     Private Sub pbFR_Click(ByVal sender As Object, ByVal e As EventArgs) Handles pbFR.Click
-        WinAMP_Back5s()
+        WinAMP_FFFR(False)
     End Sub
 
     ''' <summary>

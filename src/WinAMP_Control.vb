@@ -28,8 +28,6 @@ Module WinAMP_Control
     Private Const BUTTON_PAUSE As Integer = 40046
     Private Const BUTTON_STOP As Integer = 40047
     Private Const BUTTON_NEXT As Integer = 40048
-    Private Const BUTTON_BACK5S As Integer = 40144
-    Private Const BUTTON_FORWARD5S As Integer = 40148
 
     ''' <summary>
     ''' The Winamp window handle, 0 when Winamp is not running.
@@ -121,14 +119,6 @@ Module WinAMP_Control
 
     Public Sub WinAMP_Next()
         Command(BUTTON_NEXT)
-    End Sub
-
-    Public Sub WinAMP_Forward5s()
-        Command(BUTTON_FORWARD5S)
-    End Sub
-
-    Public Sub WinAMP_Back5s()
-        Command(BUTTON_BACK5S)
     End Sub
 
     ''' <summary>

@@ -153,6 +153,9 @@ Public Class WinampControlTests
                  Fire(Form.pbFR, "OnClick")
                  Fire(Form.pbFR, "OnMouseUp", AtX(1))
                  Assert.InRange(Before - WinAMP_GetPosition(), 1500, 2000)
+                 Before = WinAMP_GetPosition()
+                 Fire(DynamicPlaylistCreator.My.MyProject.Forms.PlaylistForm.pbFF, "OnClick")
+                 Assert.InRange(WinAMP_GetPosition() - Before, 2000, 2500)
                  conf_FFFRJumpLen = 360
                  Fire(Form.pbFR, "OnMouseDown", AtX(1))
                  Fire(Form.pbFR, "OnClick")
