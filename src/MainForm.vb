@@ -3094,10 +3094,10 @@ Partial Public Class MainForm
     End Sub
 
     ''' <summary>
-    ''' Selects the current track in Files, switching to All Files when the view does not show it.
+    ''' Selects the current track (or PathToTrack) in Files, switching to All Files when the view does not show it.
     ''' </summary>
-    Private Sub SelectCurrentTrack()
-        Dim Index As Integer = FindIndexByPathInFilesList(LastPlayedSongPath)
+    Friend Sub SelectCurrentTrack(Optional ByVal PathToTrack As String = Nothing)
+        Dim Index As Integer = FindIndexByPathInFilesList(If(PathToTrack, LastPlayedSongPath))
         If Index < 0 Then Exit Sub
         Dim ID As String = FormatID(FilesList(Index).ID)
         If FindItemIndexInFiles(ID) < 0 Then

@@ -1343,16 +1343,7 @@ Partial Public Class PlaylistForm
 
     Private Sub tsmiSelectInDPC_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiSelectInDPC.Click
         If lvPlst.SelectedItems.Count = 0 Then Exit Sub
-        Dim Index As Integer = FindIndexByPathInFilesList(lvPlst.SelectedItems(0).SubItems(3).Text)
-        If Index < 0 Then Exit Sub
-        Dim ItemIndex As Integer = FindItemIndexInFiles(FormatID(FilesList(Index).ID))
-        If ItemIndex < 0 Then Exit Sub
-        With MainForm.Files
-            .SelectedItems.Clear()
-            .Items(ItemIndex).Selected = True
-            .Items(ItemIndex).EnsureVisible()
-            .Focus()
-        End With
+        MainForm.SelectCurrentTrack(lvPlst.SelectedItems(0).SubItems(3).Text)
         MainForm.Activate()
     End Sub
 

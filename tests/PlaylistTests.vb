@@ -192,6 +192,19 @@ Public Class PlaylistTests
     End Sub
 
     <Fact>
+    Public Sub SelectInDpcShowsAllFilesAndSelectsTheTrack()
+        WithPlaylist({}, Sub(Form)
+                             Dim Main As MainForm = LoadedLibrary()
+                             Pick(Main, "nodeArtists", "Abba")
+                             Form.AddFiles({FilesList(1).Path})
+                             SelectOnly(Form, 0)
+                             Form.tsmiSelectInDPC.PerformClick()
+                             Assert.Equal("nodeAllFiles", Main.TreeView1.SelectedNode.Name)
+                             Assert.Equal("2", Selected(Main))
+                         End Sub)
+    End Sub
+
+    <Fact>
     Public Sub PlayingAnEntryMakesWinampPlayIt()
         Dim Track As String = MakeMp3(Path.Combine(NewTempFolder(), "played.mp3"))
         RunWinamp("")
