@@ -1196,7 +1196,18 @@ Partial Public Class PlaylistForm
 #Region "Playlist Files"
 
     Private Sub tsmiOpenPlst_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiOpenPlst.Click
-        If ofdOpenPlst.ShowDialog() = DialogResult.OK Then OpenPlaylist(ofdOpenPlst.FileName)
+        If ofdOpenPlst.ShowDialog() = DialogResult.OK Then WithMessageOnError(Sub() OpenPlaylist(ofdOpenPlst.FileName))
+    End Sub
+
+    ''' <summary>
+    ''' Reads or writes a playlist file; a failure is shown in a message, not thrown.
+    ''' </summary>
+    Private Sub WithMessageOnError(ByVal FileAction As Action)
+        Try
+            FileAction()
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+        End Try
     End Sub
 
     ''' <summary>
@@ -1225,11 +1236,11 @@ Partial Public Class PlaylistForm
     End Sub
 
     Private Sub AsM3UM3u8ToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AsM3UM3u8ToolStripMenuItem.Click
-        If sfdSavePlstM3U.ShowDialog() = DialogResult.OK Then SavePlaylistAsM3U(sfdSavePlstM3U.FileName)
+        If sfdSavePlstM3U.ShowDialog() = DialogResult.OK Then WithMessageOnError(Sub() SavePlaylistAsM3U(sfdSavePlstM3U.FileName))
     End Sub
 
     Private Sub AsPLSToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AsPLSToolStripMenuItem.Click
-        If sfdSavePlstPLS.ShowDialog() = DialogResult.OK Then SavePlaylistAsPLS(sfdSavePlstPLS.FileName)
+        If sfdSavePlstPLS.ShowDialog() = DialogResult.OK Then WithMessageOnError(Sub() SavePlaylistAsPLS(sfdSavePlstPLS.FileName))
     End Sub
 
     ''' <summary>
