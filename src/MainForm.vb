@@ -3160,13 +3160,13 @@ Partial Public Class MainForm
     End Sub
 
     ''' <summary>
-    ''' Paths of the selected tracks whose files exist; the missing ones are reported.
+    ''' Paths of the selected tracks (or of Selected) whose files exist; the missing ones are reported.
     ''' </summary>
-    Private Function SelectedExistingPaths() As List(Of String)
+    Private Function SelectedExistingPaths(Optional ByVal Selected As IEnumerable(Of String) = Nothing) As List(Of String)
         Dim Paths As New List(Of String)
         Dim Missing As New List(Of String)
-        For Each Index As Integer In SelectedFilesListIndexes()
-            If IO.File.Exists(FilesList(Index).Path) Then Paths.Add(FilesList(Index).Path) Else Missing.Add(FilesList(Index).Path)
+        For Each FilePath As String In If(Selected, SelectedFilesListIndexes().Select(Function(Index) FilesList(Index).Path))
+            If IO.File.Exists(FilePath) Then Paths.Add(FilePath) Else Missing.Add(FilePath)
         Next
         If Missing.Count > 0 Then Notify("File(s) not found:" & vbNewLine & String.Join(vbNewLine, Missing))
         Return Paths
@@ -3205,8 +3205,8 @@ Partial Public Class MainForm
         If InstalledApps.sSelectedAppPath <> "" Then OpenSelectedFiles()
     End Sub
 
-    Private Sub PlaySelectedFilesWithWinamp()
-        Dim Paths As List(Of String) = SelectedExistingPaths()
+    Friend Sub PlaySelectedFilesWithWinamp(Optional ByVal Selected As IEnumerable(Of String) = Nothing)
+        Dim Paths As List(Of String) = SelectedExistingPaths(Selected)
         If Paths.Count = 0 Then Exit Sub
         Try
             WinAMP_PlayFiles(Paths)

@@ -1272,7 +1272,7 @@ Partial Public Class PlaylistForm
 #Region "Playing"
 
     Private Sub PlaySelected()
-        If lvPlst.SelectedItems.Count > 0 Then WinAMP_PlayFiles(lvPlst.SelectedItems.Cast(Of ListViewItem)().Select(Function(Item) Item.SubItems(3).Text).ToList())
+        MainForm.PlaySelectedFilesWithWinamp(lvPlst.SelectedItems.Cast(Of ListViewItem)().Select(Function(Item) Item.SubItems(3).Text))
     End Sub
 
     Private Sub lvPlst_DoubleClick(ByVal sender As Object, ByVal e As EventArgs) Handles lvPlst.DoubleClick

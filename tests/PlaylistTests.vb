@@ -207,8 +207,8 @@ Public Class PlaylistTests
     <Fact>
     Public Sub PlayingAnEntryMakesWinampPlayIt()
         Dim Track As String = MakeMp3(Path.Combine(NewTempFolder(), "played.mp3"))
-        RunWinamp("")
         WithPlaylist({"/m/a.mp3", Track}, Sub(Form)
+                                              RunWinamp("")
                                               SelectOnly(Form, 1)
                                               Form.tsmiPlay.PerformClick()
                                               Assert.Equal("PLAYING", WinAMP_GetStatus())
