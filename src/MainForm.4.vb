@@ -864,6 +864,10 @@ Partial Public Class MainForm
         PlaylistForm.Top = conf_iPlstWndPosY
         PlaylistForm.Width = conf_iPlstWndWidth
         PlaylistForm.Height = conf_iPlstWndHeight
+        PlaylistForm.lvPlst.Columns(0).Width = conf_iPlstWndCol0Width
+        PlaylistForm.lvPlst.Columns(1).Width = conf_iPlstWndCol1Width
+        PlaylistForm.lvPlst.Columns(2).Width = conf_iPlstWndCol2Width
+        PlaylistForm.lvPlst.Columns(3).Width = conf_iPlstWndCol3Width
 
         'Configuration is saved to main.cfg file
         SaveConfig()

@@ -912,10 +912,6 @@ Partial Public Class PlaylistForm
         Next
         StartPosition = FormStartPosition.Manual
         Bounds = New Rectangle(conf_iPlstWndPosX, conf_iPlstWndPosY, conf_iPlstWndWidth, conf_iPlstWndHeight)
-        lvPlst.Columns(0).Width = conf_iPlstWndCol0Width
-        lvPlst.Columns(1).Width = conf_iPlstWndCol1Width
-        lvPlst.Columns(2).Width = conf_iPlstWndCol2Width
-        lvPlst.Columns(3).Width = conf_iPlstWndCol3Width
     End Sub
 
     Private Sub tmrVistaStyleUpdater_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles tmrVistaStyleUpdater.Tick
