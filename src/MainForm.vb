@@ -3139,10 +3139,10 @@ Partial Public Class MainForm
     End Sub
 
     ''' <summary>
-    ''' Selects the current track in Files, switching to All Files when the view does not show it.
+    ''' Selects the current track (or PathToTrack) in Files, switching to All Files when the view does not show it.
     ''' </summary>
-    Private Sub SelectCurrentTrack()
-        Dim Index As Integer = FindIndexByPathInFilesList(CurrentTrackPath())
+    Friend Sub SelectCurrentTrack(Optional ByVal PathToTrack As String = Nothing)
+        Dim Index As Integer = FindIndexByPathInFilesList(If(PathToTrack, CurrentTrackPath()))
         If Index < 0 Then Exit Sub
         Dim ID As String = FormatID(FilesList(Index).ID)
         If FindItemIndexInFiles(ID) < 0 Then
@@ -3206,13 +3206,13 @@ Partial Public Class MainForm
     End Sub
 
     ''' <summary>
-    ''' Paths of the selected tracks whose files exist; the missing ones are reported.
+    ''' Paths of the selected tracks (or of Selected) whose files exist; the missing ones are reported.
     ''' </summary>
-    Private Function SelectedExistingPaths() As List(Of String)
+    Private Function SelectedExistingPaths(Optional ByVal Selected As IEnumerable(Of String) = Nothing) As List(Of String)
         Dim Paths As New List(Of String)
         Dim Missing As New List(Of String)
-        For Each Index As Integer In SelectedFilesListIndexes()
-            If IO.File.Exists(FilesList(Index).Path) Then Paths.Add(FilesList(Index).Path) Else Missing.Add(FilesList(Index).Path)
+        For Each FilePath As String In If(Selected, SelectedFilesListIndexes().Select(Function(Index) FilesList(Index).Path))
+            If IO.File.Exists(FilePath) Then Paths.Add(FilePath) Else Missing.Add(FilePath)
         Next
         If Missing.Count > 0 Then Notify("File(s) not found:" & vbNewLine & String.Join(vbNewLine, Missing))
         Return Paths
@@ -3251,8 +3251,8 @@ Partial Public Class MainForm
         If InstalledApps.sSelectedAppPath <> "" Then OpenSelectedFiles()
     End Sub
 
-    Private Sub PlaySelectedFilesWithWinamp()
-        Dim Paths As List(Of String) = SelectedExistingPaths()
+    Friend Sub PlaySelectedFilesWithWinamp(Optional ByVal Selected As IEnumerable(Of String) = Nothing)
+        Dim Paths As List(Of String) = SelectedExistingPaths(Selected)
         If Paths.Count = 0 Then Exit Sub
         Try
             WinAMP_PlayFiles(Paths)

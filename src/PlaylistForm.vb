@@ -912,10 +912,6 @@ Partial Public Class PlaylistForm
         Next
         StartPosition = FormStartPosition.Manual
         Bounds = New Rectangle(conf_iPlstWndPosX, conf_iPlstWndPosY, conf_iPlstWndWidth, conf_iPlstWndHeight)
-        lvPlst.Columns(0).Width = conf_iPlstWndCol0Width
-        lvPlst.Columns(1).Width = conf_iPlstWndCol1Width
-        lvPlst.Columns(2).Width = conf_iPlstWndCol2Width
-        lvPlst.Columns(3).Width = conf_iPlstWndCol3Width
     End Sub
 
     Private Sub tmrVistaStyleUpdater_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles tmrVistaStyleUpdater.Tick
@@ -1196,7 +1192,18 @@ Partial Public Class PlaylistForm
 #Region "Playlist Files"
 
     Private Sub tsmiOpenPlst_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiOpenPlst.Click
-        If ofdOpenPlst.ShowDialog() = DialogResult.OK Then OpenPlaylist(ofdOpenPlst.FileName)
+        If ofdOpenPlst.ShowDialog() = DialogResult.OK Then WithMessageOnError(Sub() OpenPlaylist(ofdOpenPlst.FileName))
+    End Sub
+
+    ''' <summary>
+    ''' Reads or writes a playlist file; a failure is shown in a message, not thrown.
+    ''' </summary>
+    Private Sub WithMessageOnError(ByVal FileAction As Action)
+        Try
+            FileAction()
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+        End Try
     End Sub
 
     ''' <summary>
@@ -1225,11 +1232,11 @@ Partial Public Class PlaylistForm
     End Sub
 
     Private Sub AsM3UM3u8ToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AsM3UM3u8ToolStripMenuItem.Click
-        If sfdSavePlstM3U.ShowDialog() = DialogResult.OK Then SavePlaylistAsM3U(sfdSavePlstM3U.FileName)
+        If sfdSavePlstM3U.ShowDialog() = DialogResult.OK Then WithMessageOnError(Sub() SavePlaylistAsM3U(sfdSavePlstM3U.FileName))
     End Sub
 
     Private Sub AsPLSToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AsPLSToolStripMenuItem.Click
-        If sfdSavePlstPLS.ShowDialog() = DialogResult.OK Then SavePlaylistAsPLS(sfdSavePlstPLS.FileName)
+        If sfdSavePlstPLS.ShowDialog() = DialogResult.OK Then WithMessageOnError(Sub() SavePlaylistAsPLS(sfdSavePlstPLS.FileName))
     End Sub
 
     ''' <summary>
@@ -1261,7 +1268,7 @@ Partial Public Class PlaylistForm
 #Region "Playing"
 
     Private Sub PlaySelected()
-        If lvPlst.SelectedItems.Count > 0 Then WinAMP_PlayFiles(lvPlst.SelectedItems.Cast(Of ListViewItem)().Select(Function(Item) Item.SubItems(3).Text).ToList())
+        MainForm.PlaySelectedFilesWithWinamp(lvPlst.SelectedItems.Cast(Of ListViewItem)().Select(Function(Item) Item.SubItems(3).Text))
     End Sub
 
     Private Sub lvPlst_DoubleClick(ByVal sender As Object, ByVal e As EventArgs) Handles lvPlst.DoubleClick
@@ -1285,11 +1292,11 @@ Partial Public Class PlaylistForm
     End Sub
 
     Private Sub pbFF_Click(ByVal sender As Object, ByVal e As EventArgs) Handles pbFF.Click
-        WinAMP_Forward5s()
+        WinAMP_FFFR(True)
     End Sub
 
     Private Sub pbFR_Click(ByVal sender As Object, ByVal e As EventArgs) Handles pbFR.Click
-        WinAMP_Back5s()
+        WinAMP_FFFR(False)
     End Sub
 
     ''' <summary>
@@ -1343,16 +1350,7 @@ Partial Public Class PlaylistForm
 
     Private Sub tsmiSelectInDPC_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiSelectInDPC.Click
         If lvPlst.SelectedItems.Count = 0 Then Exit Sub
-        Dim Index As Integer = FindIndexByPathInFilesList(lvPlst.SelectedItems(0).SubItems(3).Text)
-        If Index < 0 Then Exit Sub
-        Dim ItemIndex As Integer = FindItemIndexInFiles(FormatID(FilesList(Index).ID))
-        If ItemIndex < 0 Then Exit Sub
-        With MainForm.Files
-            .SelectedItems.Clear()
-            .Items(ItemIndex).Selected = True
-            .Items(ItemIndex).EnsureVisible()
-            .Focus()
-        End With
+        MainForm.SelectCurrentTrack(lvPlst.SelectedItems(0).SubItems(3).Text)
         MainForm.Activate()
     End Sub
 
