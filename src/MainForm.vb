@@ -2131,7 +2131,7 @@ Partial Public Class MainForm
     ''' on the rest of the box lands on the menu bar, and must focus the box too.
     ''' </summary>
     Private Sub MainMenuStrip1_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs) Handles MainMenuStrip1.MouseUp
-        If tstbListName.Bounds.Contains(e.Location) Then lblListName_Click(sender, e)
+        If New Rectangle(tstbListName.Bounds.Location, tstbListName.Size).Contains(e.Location) Then lblListName_Click(sender, e)
     End Sub
 
     Private Sub lblListName_MouseEnter(ByVal sender As Object, ByVal e As EventArgs) Handles lblListName.MouseEnter
