@@ -2134,6 +2134,16 @@ Partial Public Class MainForm
         If New Rectangle(tstbListName.Bounds.Location, tstbListName.Size).Contains(e.Location) Then lblListName_Click(sender, e)
     End Sub
 
+    ''' <summary>
+    ''' In the list-name box Delete and Ctrl+A edit the name, as in any text box; the Edit menu's shortcuts
+    ''' for them act on the tracks. Under Mono the menu item's shortcut moves the focus from the box to the
+    ''' menu bar before its Click runs, so the box's focus is tested here, before the shortcuts.
+    ''' </summary>
+    Protected Overrides Function ProcessCmdKey(ByRef msg As Message, ByVal keyData As Keys) As Boolean
+        If tstbListName.Focused AndAlso (keyData = Keys.Delete OrElse keyData = (Keys.Control Or Keys.A)) Then Return False
+        Return MyBase.ProcessCmdKey(msg, keyData)
+    End Function
+
     Private Sub lblListName_MouseEnter(ByVal sender As Object, ByVal e As EventArgs) Handles lblListName.MouseEnter
         lblListName.ForeColor = Color.White
     End Sub

@@ -57,6 +57,14 @@ Friend Module LibraryFixture
     Public Sub Raise(ByVal Target As Object, ByVal OnMethod As String, ByVal e As EventArgs)
         Target.GetType().GetMethod(OnMethod, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Target, {e})
     End Sub
+
+    ''' <summary>
+    ''' A key pressed in a control, as the message loop hands it on: first to the shortcuts, then to the control.
+    ''' </summary>
+    Public Sub PressKey(ByVal Target As Control, ByVal Key As Keys)
+        Dim KeyDown As Message = Message.Create(Target.Handle, &H100, New IntPtr(Key), IntPtr.Zero)
+        If Not Target.PreProcessMessage(KeyDown) Then Target.WindowTarget.OnMessage(KeyDown)
+    End Sub
 End Module
 
 Public Class BrowseTests

@@ -76,12 +76,18 @@ Public Class SelectTests
                  Form.tsmiMainMenuDeleteSelected.PerformClick()
                  Assert.Equal("bc", Form.tbSearch.Text)
                  Assert.Equal(5, FilesList.Count)
+                 Form.tstbListName.Focus()
+                 Form.tstbListName.SelectAll()
+                 PressKey(Form.tstbListName.TextBox, Keys.Delete)
+                 Assert.Equal("", Form.tstbListName.Text)
+                 Assert.Equal(5, FilesList.Count)
+                 Form.tsmiPlstNameButton.PerformClick()
                  Form.tbSearch.Text = ""
                  Form.SearchActivator.Stop()
                  Form.Files.Focus()
                  Form.Files.Items(1).Selected = True
                  Form.Files.Items(2).Selected = True
-                 Form.tsmiMainMenuDeleteSelected.PerformClick()
+                 PressKey(Form.Files, Keys.Delete)
                  Assert.Equal("1,4,5", Listed(Form))
                  Assert.Equal({1, 4, 5}, FilesList.Select(Function(f) f.ID))
                  Assert.Equal("3", Form.tsslFilesCount.Text)
