@@ -789,10 +789,8 @@ Partial Public Class MainForm
     End Function
 
     ''' <summary>
-    ''' The tree is the main navigation: each node lists its tracks (UpdateFilesContent).
-    ''' </summary>
-    ''' <summary>
-    ''' The Groups node's "Add Group..." child asks for a new group, then the Groups view is shown.
+    ''' The tree is the main navigation: each node lists its tracks (UpdateFilesContent). The Groups
+    ''' node's "Add Group..." child asks for a new group, then the Groups view is shown.
     ''' </summary>
     Private Sub TreeView1_AfterSelect(ByVal sender As Object, ByVal e As TreeViewEventArgs) Handles TreeView1.AfterSelect
         If e.Node.Name = "nodeAddGroup" Then
