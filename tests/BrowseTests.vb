@@ -54,8 +54,8 @@ Friend Module LibraryFixture
     ''' <summary>
     ''' Raises a control's event through its protected On... method, as the user's action does.
     ''' </summary>
-    Public Sub Raise(ByVal Target As Object, ByVal OnMethod As String, ByVal e As EventArgs)
-        Target.GetType().GetMethod(OnMethod, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Target, {e})
+    Public Sub Raise(ByVal Target As Object, ByVal OnMethod As String, Optional ByVal e As EventArgs = Nothing)
+        Target.GetType().GetMethod(OnMethod, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Target, {If(e, EventArgs.Empty)})
     End Sub
 
     ''' <summary>

@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Reflection
 
 ''' <summary>
 ''' Enqueuing into the Winamp stand-in: its playlist file is what Winamp received. Tracks last
@@ -13,10 +12,6 @@ Public Class EnqueuingTests
             Return DynamicPlaylistCreator.My.MyProject.Forms
         End Get
     End Property
-
-    Private Shared Sub Raise(ByVal Target As Object, ByVal Method As String)
-        Target.GetType().GetMethod(Method, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Target, {EventArgs.Empty})
-    End Sub
 
     Private Shared Sub Tick(ByVal Form As MainForm)
         Raise(Form.WinampActivityUpdater, "OnTick")
