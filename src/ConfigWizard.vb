@@ -15,6 +15,7 @@ Public Class ConfigWizard
         Dim myBmp As Image = Image.FromFile(Application.StartupPath & "/Graphics/icon0.ico")
 
         pbIcon.Image = myBmp.GetThumbnailImage(pbIcon.Width, pbIcon.Height, Nothing, Nothing)
+        myBmp.Dispose()
 
         Me.Icon = New Icon(Application.StartupPath & "\Graphics\icon0.ico")
 

@@ -78,6 +78,10 @@ Public Class ImportParams
         If tbSizeValue.Text = "" Then
             ImportParamsSizeValue = 0
             ImportParamsSizeMode = ImportSizeMode.Any
+        ElseIf Not IsNumeric(tbSizeValue.Text) Then
+            ' Commas alone pass the box's filter but are no number: the dialog stays open.
+            MessageBox.Show("""" & tbSizeValue.Text & """ is not a size.", "Warning", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Exit Sub
         Else
             ImportParamsSizeValue = CDbl(tbSizeValue.Text)
 
@@ -176,9 +180,11 @@ Public Class ImportParams
     Private Sub tbSizeValue_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbSizeValue.TextChanged
         Dim i As Integer = 0
         For i = tbSizeValue.Text.Length - 1 To 0 Step -1
-            ' Keeps only digits and commas. Setting Text raises this event again.
+            ' Keeps only digits and commas. Setting Text raises this event again, which checks the
+            ' shortened text, so this loop stops there.
             If Not Char.IsDigit(tbSizeValue.Text(i)) And Not tbSizeValue.Text(i) = "," Then
                 tbSizeValue.Text = tbSizeValue.Text.Remove(i, 1)
+                Exit For
             End If
 
             ' Moves the caret to the end, because replacing Text resets its position.

@@ -24,7 +24,7 @@ Public Class InstalledApps
             If ico IsNot Nothing Then : ImageList.Images.Add(ico) : End If
             lvApplications.SmallImageList = ImageList
             lvApplications.LargeImageList = ImageList
-            lvApplications.Items(I).ImageIndex = I
+            lvApplications.Items(I).ImageIndex = If(ico Is Nothing, -1, ImageList.Images.Count - 1)
         Next
     End Sub
 
@@ -80,8 +80,9 @@ Public Class InstalledApps
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelApp.Click
         If lvApplications.SelectedItems.Count > 0 Then
-            ' Only the list view item goes; its pair stays in scDefaultApps but is not saved,
-            ' since only listed items are written on close.
+            ' Its pair goes too, so an application added later under the same file name is found
+            ' by its own path.
+            scDefaultApps.RemoveRange(scDefaultApps.IndexOf(lvApplications.SelectedItems.Item(0).Text), 2)
             lvApplications.SelectedItems.Item(0).Remove()
         End If
         Call UpdateIcons()
@@ -89,6 +90,7 @@ Public Class InstalledApps
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnErase.Click
         lvApplications.Items.Clear()
+        scDefaultApps.Clear()
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddApp.Click

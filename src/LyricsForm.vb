@@ -4,9 +4,12 @@ Public Class LyricsForm
 
     ''' <summary>
     ''' Combo items are added in LyricsList order, so a combo's SelectedIndex is also the LyricsList
-    ''' index. lvLyrics sorts ascending, so its order can differ.
+    ''' index. lvLyrics sorts ascending, so its order can differ. The entry being edited stays
+    ''' selected in cbEdit with its unsaved text; once it is removed, Save is off.
     ''' </summary>
     Private Sub UpdateFieldsFromLyricsList()
+        Dim EditedTitle As Object = cbEdit.SelectedItem
+        Dim EditedText As String = rtbEdit.Text
         cbTitleRead.Items.Clear()
         cbTitleRemove.Items.Clear()
         cbEdit.Items.Clear()
@@ -19,6 +22,9 @@ Public Class LyricsForm
             cbEdit.Items.Add(title)
             lvLyrics.Items.Add(title)
         Next
+        cbEdit.SelectedItem = EditedTitle
+        rtbEdit.Text = EditedText
+        btnSave.Enabled = cbEdit.SelectedIndex >= 0
     End Sub
 
     Private Sub LyricsForm_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load

@@ -362,18 +362,18 @@ Partial Public Class MainForm
         'Reading path to winamp
         Dim subKey As RegistryKey = My.Computer.Registry.ClassesRoot.OpenSubKey("Winamp.File\shell\Play\command", False)
         Dim sKeyValue As Object = Nothing
-        If Not subKey Is Nothing Then sKeyValue = subKey.GetValue("")
+        If Not subKey Is Nothing Then sKeyValue = subKey.GetValue("") : subKey.Close()
 
         If Not sKeyValue Is Nothing Then
             Dim bIndexPos As Integer
 
             ' The command value normally looks like "C:\Program Files\Winamp\winamp.exe" "%1";
             ' dropping the leading quote and cutting at the next quote leaves C:\Program
-            ' Files\Winamp\winamp.exe. This assumes the executable path is enclosed in quotes.
+            ' Files\Winamp\winamp.exe. A value with no quote (or an empty one) is kept as it is.
             PathToWinamp = sKeyValue.ToString()
-            If PathToWinamp.Chars(0) = CChar("""") Then PathToWinamp = PathToWinamp.Remove(0, 1)
+            If PathToWinamp.StartsWith("""") Then PathToWinamp = PathToWinamp.Remove(0, 1)
             bIndexPos = PathToWinamp.IndexOf(CChar(""""))
-            PathToWinamp = PathToWinamp.Remove(bIndexPos, PathToWinamp.Length - bIndexPos)
+            If bIndexPos >= 0 Then PathToWinamp = PathToWinamp.Remove(bIndexPos, PathToWinamp.Length - bIndexPos)
         Else
             PathToWinamp = ""
             ' The warning is shown only once: the flag is set here and written to main.cfg by

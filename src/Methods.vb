@@ -996,10 +996,10 @@ Friend Module Methods
     End Function
     ''' <summary>
     ''' "song.MP3" gives "MP3". Case is kept, so callers lowercase before comparing with the
-    ''' extension lists. No dot gives "".
+    ''' extension lists. No dot in the file name gives "", even in a folder "my.music".
     ''' </summary>
     Public Function ExtractFileExtension(ByVal Path As String) As String
-        If Path.Contains(".") Then
+        If Path.LastIndexOf(".") > Path.LastIndexOf(IO.Path.DirectorySeparatorChar) Then
             Return Path.Remove(0, Path.LastIndexOf(".") + 1)
         Else
             Return ""
@@ -2412,7 +2412,8 @@ Friend Module Methods
     ''' updater timers there never meet a list that another thread is filling.
     ''' </summary>
     Public Sub FSWatch_NewFileFound(ByVal sender As Object, ByVal e As IO.FileSystemEventArgs)
-        If Not ((IO.File.GetAttributes(e.FullPath) And IO.FileAttributes.Directory) = IO.FileAttributes.Directory) Then
+        ' Exists is False for a folder and for a file already gone again, as a temporary one.
+        If IO.File.Exists(e.FullPath) Then
             FilesCreatedList.Add(e.FullPath)
         End If
     End Sub
@@ -2428,7 +2429,7 @@ Friend Module Methods
         End If
     End Sub
     Public Sub FSWatch_FileRenamed(ByVal sender As Object, ByVal e As IO.RenamedEventArgs)
-        If Not ((IO.File.GetAttributes(e.FullPath) And IO.FileAttributes.Directory) = IO.FileAttributes.Directory) Then
+        If IO.File.Exists(e.FullPath) Then
             Dim tmpFileStruct As FileRenamedStruct
             tmpFileStruct.NewPath = e.FullPath
             tmpFileStruct.OldPath = e.OldFullPath

@@ -14,8 +14,8 @@ Public Class NotificationForm
     Private Sub NotificationForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Places the pop-up at the bottom-right of the primary screen's working area, 15 pixels in
         ' from the right edge.
-        Top = Screen.PrimaryScreen.WorkingArea.Height - Height
-        Left = Screen.PrimaryScreen.WorkingArea.Width - Width - 15
+        Top = Screen.PrimaryScreen.WorkingArea.Bottom - Height
+        Left = Screen.PrimaryScreen.WorkingArea.Right - Width - 15
 
         Me.BackColor = DarkerCol
         pbClose.Image = ImgClose
@@ -25,6 +25,8 @@ Public Class NotificationForm
         Me.BackgroundImage = Image.FromFile(Application.StartupPath & "/Graphics/notification_back.png")
     End Sub
     Private Sub pbClose_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles pbClose.Click
+        ' A fade-in still running would undo the fade-out tick by tick.
+        FadeInTimer.Enabled = False
         FadeOutTimer.Enabled = True
     End Sub
     Private Sub pbClose_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles pbClose.MouseDown
@@ -59,13 +61,14 @@ Public Class NotificationForm
     End Sub
 
     Public Sub ShowWithFadeInAndWait(ByVal DurationTimeMs As Integer)
-        ' A call during the wait restarts it with the new duration and skips the fade; only this
-        ' path sets the interval.
+        ' A call during the wait restarts it with the new duration and skips the fade; otherwise
+        ' the pop-up fades in and then waits that long.
         If WaitTimer.Enabled = True Then
             WaitTimer.Enabled = False
             WaitTimer.Interval = DurationTimeMs
             WaitTimer.Enabled = True
         Else
+            WaitTimer.Interval = DurationTimeMs
             Me.Opacity = 0.0
             Show()
 

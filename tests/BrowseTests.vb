@@ -65,6 +65,38 @@ Friend Module LibraryFixture
         Dim KeyDown As Message = Message.Create(Target.Handle, &H100, New IntPtr(Key), IntPtr.Zero)
         If Not Target.PreProcessMessage(KeyDown) Then Target.WindowTarget.OnMessage(KeyDown)
     End Sub
+
+    ''' <summary>
+    ''' Runs the UI thread's messages (the watchers' events, the updater timers) until Done holds.
+    ''' </summary>
+    Public Sub PumpUntil(ByVal Done As Func(Of Boolean))
+        Dim Until As Date = Now.AddSeconds(15)
+        While Not Done() AndAlso Now < Until
+            Application.DoEvents()
+            Threading.Thread.Sleep(50)
+        End While
+        Assert.True(Done())
+    End Sub
+
+    ''' <summary>
+    ''' Answers the next message box (a timer on the UI thread ticks inside its modal loop) and
+    ''' collects its caption, so a test sees whether one was shown.
+    ''' </summary>
+    Public Function AnswerNextMessage(ByVal Answer As DialogResult) As List(Of String)
+        Dim Captions As New List(Of String)
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each Box As Form In Application.OpenForms
+                                   If Box.GetType.Name <> "MessageBoxForm" Then Continue For
+                                   t.Stop()
+                                   Captions.Add(Box.Text)
+                                   Box.DialogResult = Answer
+                                   Exit For
+                               Next
+                           End Sub
+        t.Start()
+        Return Captions
+    End Function
 End Module
 
 Public Class BrowseTests

@@ -1,18 +1,6 @@
 Imports System.IO
 
 Public Class ImportTests
-    ''' <summary>
-    ''' Runs the UI thread's messages (the watchers' events, the updater timers) until Done holds.
-    ''' </summary>
-    Private Shared Sub PumpUntil(ByVal Done As Func(Of Boolean))
-        Dim Until As Date = Now.AddSeconds(15)
-        While Not Done() AndAlso Now < Until
-            Application.DoEvents()
-            Threading.Thread.Sleep(50)
-        End While
-        Assert.True(Done())
-    End Sub
-
     Private Shared Sub SetImportParams(ByVal Group As String, ByVal Paths As String(), ByVal ParamArray Extensions As String())
         ImportParamsFilesList.Clear() : ImportParamsFilesList.AddRange(Paths)
         ImportParamsCheckedGroup = Group
@@ -69,6 +57,18 @@ Public Class ImportTests
                  ImportParamsSizeMode = ImportSizeMode.LessThan : ImportParamsSizePrefix = ImportSizePrefix.MB
                  Assert.Equal(1, Form.ImportFiles())
                  Assert.Equal(Small, FilesList(1).Path)
+                 ' The dialog's size box: pasted text keeps its digits; commas alone are refused at OK.
+                 Dim Dialog As ImportParams = DynamicPlaylistCreator.My.MyProject.Forms.ImportParams
+                 Dialog.tbSizeValue.Text = "1ab"
+                 Assert.Equal("1", Dialog.tbSizeValue.Text)
+                 Dialog.lvSelectedGroups.Items.Add("0").SubItems.Add("G")
+                 Dialog.lvSelectedGroups.Items(0).Checked = True
+                 Dialog.tbSizeValue.Text = ",,"
+                 Dim Captions As List(Of String) = AnswerNextMessage(DialogResult.OK)
+                 Raise(Dialog.btnOK, "OnClick")
+                 Assert.Equal({"Warning"}, Captions)
+                 Assert.NotEqual(DialogResult.OK, Dialog.DialogResult)
+                 Dialog.Dispose()
                  ClearEverything()
              End Sub)
     End Sub
@@ -94,6 +94,11 @@ Public Class ImportTests
                  File.Delete(Renamed)
                  PumpUntil(Function() FilesList.Count = 0)
                  Assert.Equal(0, Form.Files.Items.Count)
+                 ' A file gone again before its events are handled (a temporary one) is skipped.
+                 FSWatch_NewFileFound(Nothing, New FileSystemEventArgs(WatcherChangeTypes.Created, SubDir, "gone.tmp"))
+                 FSWatch_FileRenamed(Nothing, New RenamedEventArgs(WatcherChangeTypes.Renamed, SubDir, "gone.mp3", "gone.tmp"))
+                 Assert.Empty(FilesCreatedList)
+                 Assert.Empty(FilesRenamedList)
                  ' Renamed from a name never listed, as a download from x.part: added. Mono's watcher here
                  ' reports a rename as a deletion and a creation, so the rename is given as a watcher gives it.
                  Dim Downloaded As String = MakeMp3(Path.Combine(NewTempFolder(), "x.mp3"))

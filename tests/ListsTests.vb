@@ -2,26 +2,6 @@ Imports System.IO
 
 Public Class ListsTests
     ''' <summary>
-    ''' Answers the next message box (a timer on the UI thread ticks inside its modal loop) and
-    ''' collects its caption, so a test sees whether one was shown.
-    ''' </summary>
-    Private Shared Function AnswerNextMessage(ByVal Answer As DialogResult) As List(Of String)
-        Dim Captions As New List(Of String)
-        Dim t As New Timer With {.Interval = 100}
-        AddHandler t.Tick, Sub()
-                               For Each Box As Form In Application.OpenForms
-                                   If Box.GetType.Name <> "MessageBoxForm" Then Continue For
-                                   t.Stop()
-                                   Captions.Add(Box.Text)
-                                   Box.DialogResult = Answer
-                                   Exit For
-                               Next
-                           End Sub
-        t.Start()
-        Return Captions
-    End Function
-
-    ''' <summary>
     ''' A list with something in every part, named and saved to a file whose name has spaces and
     ''' non-ASCII characters.
     ''' </summary>

@@ -69,10 +69,41 @@ Public Class OpenTracksTests
                  File.Delete(Path.Combine(OpenerFolder, "opened"))
                  Form.tsmiOpenMenuOpen.PerformClick()
                  Assert.Equal({Track}, Recorded(OpenerFolder))
+                 ' Chosen in the window: an application deleted there and added again under the same file
+                 ' name from another folder runs from that folder, and is saved so.
+                 Dim Other As String = Recorder(Path.Combine(NewTempFolder(), "player"))
+                 File.WriteAllLines(ConfigDir & CfgFileName, {"player", App})
+                 Dim Apps As InstalledApps = DynamicPlaylistCreator.My.MyProject.Forms.InstalledApps
+                 Apps.Show()
+                 Apps.lvApplications.Items(0).Selected = True
+                 Raise(Apps.btnDelApp, "OnClick")
+                 Dim t As New Timer With {.Interval = 200}
+                 AddHandler t.Tick, Sub()
+                                        Dim Dialog As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Modal)
+                                        If Dialog Is Nothing Then Exit Sub
+                                        t.Stop()
+                                        For Each c As Control In AllControls(Dialog)
+                                            If TypeOf c Is ComboBox AndAlso CType(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDown Then c.Text = Other
+                                        Next
+                                        For Each c As Control In AllControls(Dialog)
+                                            If TypeOf c Is Button AndAlso c.Text.Contains("Open") Then CType(c, Button).PerformClick()
+                                        Next
+                                    End Sub
+                 t.Start()
+                 Raise(Apps.btnAddApp, "OnClick")
+                 Apps.lvApplications.Items(0).Selected = True
+                 Raise(Apps.btnOK, "OnClick")
+                 Form.tsmiOpen.PerformClick()
+                 Assert.Equal({Track}, Recorded(Path.GetDirectoryName(Other)))
+                 Assert.Equal({"player", Other}, File.ReadAllLines(ConfigDir & CfgFileName))
                  InstalledApps.sSelectedAppPath = ""
                  ClearEverything()
              End Sub)
     End Sub
+
+    Private Shared Function AllControls(ByVal Parent As Control) As IEnumerable(Of Control)
+        Return Parent.Controls.Cast(Of Control).SelectMany(Function(c) {c}.Concat(AllControls(c)))
+    End Function
 
     <Fact>
     Public Sub PlayWithWinampMakesItPlayTheSelectedTracks()
@@ -127,8 +158,13 @@ Public Class OpenTracksTests
                  File.Delete(Track)
                  Form.tsmiOpen.PerformClick()
                  Assert.Empty(Recorded(OpenerFolder))
-                 Assert.Contains(Track, DynamicPlaylistCreator.My.MyProject.Forms.NotificationForm.tbMsg.Text)
-                 DynamicPlaylistCreator.My.MyProject.Forms.NotificationForm.Close()
+                 Dim Pop As NotificationForm = DynamicPlaylistCreator.My.MyProject.Forms.NotificationForm
+                 Assert.Contains(Track, Pop.tbMsg.Text)
+                 Assert.Equal(5000, Pop.WaitTimer.Interval)
+                 ' Its close button, clicked while it still fades in, fades it out and closes it.
+                 PumpUntil(Function() Pop.Opacity >= 0.3)
+                 Raise(Pop.pbClose, "OnClick")
+                 PumpUntil(Function() Not Pop.Visible)
                  ClearEverything()
              End Sub)
     End Sub

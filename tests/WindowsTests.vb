@@ -188,6 +188,26 @@ Public Class WindowsTests
              End Sub)
     End Sub
 
+    <Fact>
+    Public Sub LyricsBeingEditedAreSavedAfterAnotherIsAddedAndKeptInLyricsCfg()
+        OnUi(Sub()
+                 Dim Form As MainForm = LoadedMainForm()
+                 File.Delete(Path.Combine(ConfigFolder, "lyrics.cfg"))
+                 Form.tsmiShowLyrics.PerformClick()
+                 Dim Lyrics As LyricsForm = DynamicPlaylistCreator.My.MyProject.Forms.LyricsForm
+                 Lyrics.tbTitleAdd.Text = "A" : Lyrics.rtbNewLyrics.Text = "one"
+                 Raise(Lyrics.btnAdd, "OnClick")
+                 Lyrics.cbEdit.SelectedIndex = 0
+                 Lyrics.rtbEdit.Text = "one" & vbLf & "two"
+                 Lyrics.tbTitleAdd.Text = "B"
+                 Raise(Lyrics.btnAdd, "OnClick")
+                 Raise(Lyrics.btnSave, "OnClick")
+                 Lyrics.Close()
+                 Assert.Equal({"3", "A", "one", "two", "1", "B"}, File.ReadAllLines(Path.Combine(ConfigFolder, "lyrics.cfg")))
+                 Assert.False(Form.tsmiShowLyrics.Checked)
+             End Sub)
+    End Sub
+
     ''' <summary>
     ''' Exit closes MainForm, so the test loads it again afterwards for the other tests.
     ''' </summary>
