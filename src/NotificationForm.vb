@@ -63,12 +63,11 @@ Public Class NotificationForm
     Public Sub ShowWithFadeInAndWait(ByVal DurationTimeMs As Integer)
         ' A call during the wait restarts it with the new duration and skips the fade; otherwise
         ' the pop-up fades in and then waits that long.
+        WaitTimer.Interval = DurationTimeMs
         If WaitTimer.Enabled = True Then
             WaitTimer.Enabled = False
-            WaitTimer.Interval = DurationTimeMs
             WaitTimer.Enabled = True
         Else
-            WaitTimer.Interval = DurationTimeMs
             Me.Opacity = 0.0
             Show()
 

@@ -67,7 +67,7 @@ Friend Module LibraryFixture
     End Sub
 
     ''' <summary>
-    ''' Runs the UI thread's messages (the watchers' events, the updater timers) until Done holds.
+    ''' Runs the UI thread's messages (watcher events, timer ticks) until Done holds.
     ''' </summary>
     Public Sub PumpUntil(ByVal Done As Func(Of Boolean))
         Dim Until As Date = Now.AddSeconds(15)
