@@ -1,6 +1,0 @@
-Imports System.Drawing.Drawing2D
-
-Partial Public Class MainForm
-    Inherits System.Windows.Forms.Form
-
-End Class
