@@ -469,8 +469,7 @@ Friend Module Methods
     ''' </summary>
     Public Function GetIcon(ByVal sResource As String) As Icon
         Try
-            Dim ExtractIcon As Icon = Icon.ExtractAssociatedIcon(sResource)
-            Return ExtractIcon
+            Return Icon.ExtractAssociatedIcon(sResource)
         Catch ex As Exception
             Return Nothing
         End Try
@@ -952,8 +951,7 @@ Friend Module Methods
     Public Function FindPathByIDInFilesList(ByVal ID As Integer) As String
         FindPathByIDInFilesList = ""
         For i As Integer = 0 To FilesList.Count - 1
-            Dim tmpstruct As FilesStruct = FilesList(i)
-            If tmpstruct.ID = ID Then
+            If FilesList(i).ID = ID Then
                 Return FilesList(i).Path
             End If
         Next
@@ -1021,13 +1019,11 @@ Friend Module Methods
     Public Function MonitoredFoldersContainsDir(ByVal DirPath As String) As Boolean
         Dim s As String
         For i As Integer = 0 To MonitoredFolders.Count - 1
-            Dim struct As MonitoredFoldersStruct = MonitoredFolders(i)
             Dim s2 As String
-            If Not struct.Path.EndsWith(IO.Path.DirectorySeparatorChar) Then
+            If Not MonitoredFolders(i).Path.EndsWith(IO.Path.DirectorySeparatorChar) Then
                 s2 = MonitoredFolders(i).Path
             Else
-                Dim tmpStruct As MonitoredFoldersStruct = MonitoredFolders(i)
-                s2 = tmpStruct.Path.Remove(MonitoredFolders(i).Path.Length - 1, 1)
+                s2 = MonitoredFolders(i).Path.Remove(MonitoredFolders(i).Path.Length - 1, 1)
             End If
             If DirPath.EndsWith(IO.Path.DirectorySeparatorChar) Then
                 s = DirPath.Remove(DirPath.Length - 1, 1)
@@ -2206,7 +2202,6 @@ Friend Module Methods
 
             Dim exten As String = ExtractFileExtension(PathToFile)
             Dim newID As Integer = FindHighestFreeIndex()
-            Dim fileName As String = ExtractFileName(PathToFile)
             Dim tmpFilesStruct As New FilesStruct
             ' The group is created on first use, both in the view and in the parallel
             ' PlstByGroups lists, enabled for enqueuing, and the group controls are refreshed.
