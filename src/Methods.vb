@@ -851,7 +851,7 @@ Friend Module Methods
     ''' are never filled, but removing the file with the highest ID lets that ID be handed out
     ''' again.
     ''' </summary>
-    Public Function FindHighestFreeIndex() As Integer
+    Public Function FindNextFreeID() As Integer
         Dim HighestID As Integer = 0
         Dim CurID As Integer
         For i As Integer = 0 To FilesList.Count - 1
@@ -2201,7 +2201,7 @@ Friend Module Methods
         If Not FileExists Then ' avoids duplicates in DPC
 
             Dim exten As String = ExtractFileExtension(PathToFile)
-            Dim newID As Integer = FindHighestFreeIndex()
+            Dim newID As Integer = FindNextFreeID()
             Dim tmpFilesStruct As New FilesStruct
             ' The group is created on first use, both in the view and in the parallel
             ' PlstByGroups lists, enabled for enqueuing, and the group controls are refreshed.
@@ -2350,7 +2350,7 @@ Friend Module Methods
                 End If
             End If
             FilesList.Add(tmpFilesStruct)
-            ' The new entry is found by its ID, which FindHighestFreeIndex made unique.
+            ' The new entry is found by its ID, which FindNextFreeID made unique.
             AddItem(FindIndexByIDInFilesList(tmpFilesStruct.ID), tmpFilesStruct.GroupName)
             MainForm.Files.Sort()
         End If
