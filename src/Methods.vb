@@ -824,27 +824,27 @@ Friend Module Methods
     ''' subfolder.
     ''' </summary>
     Public Function GetFilesInSubDirectories(ByVal DirPath As String) As List(Of String)
-        Dim FilesList As New List(Of String)
+        Dim FoundFiles As New List(Of String)
         Try
             Dim FileAttribs As IO.FileAttributes
             For Each Path As String In IO.Directory.GetFiles(DirPath)
                 Dim FileInf As New IO.FileInfo(Path)
                 FileAttribs = FileInf.Attributes
                 If Not ((FileAttribs And IO.FileAttributes.System) = IO.FileAttributes.System) And Not ((FileAttribs And IO.FileAttributes.Temporary) = IO.FileAttributes.Temporary) Then
-                    FilesList.Add(Path)
+                    FoundFiles.Add(Path)
                 End If
             Next
             If IO.Directory.GetDirectories(DirPath).Length = 0 Then
-                Return FilesList
+                Return FoundFiles
             Else
                 For Each Dir As String In IO.Directory.GetDirectories(DirPath)
-                    FilesList.AddRange(GetFilesInSubDirectories(Dir))
+                    FoundFiles.AddRange(GetFilesInSubDirectories(Dir))
                 Next
             End If
         Catch Ex As Exception
         End Try
         Threading.Thread.CurrentThread.Join(0)
-        Return FilesList
+        Return FoundFiles
     End Function
     ''' <summary>
     ''' Returns one more than the largest ID, so an empty list gives 1. Gaps left by removed files
