@@ -57,95 +57,40 @@ Partial Public Class MainForm
     Friend WithEvents ToolStripSeparator11 As ToolStripSeparator
     Friend WithEvents tsmiPlstRestrCheckColors As ToolStripMenuItem
 
-    ''' <summary>
-    ''' Private compile-time constant, like the one below; only code in this class can read it.
-    ''' </summary>
     Private Const LeftPanelDefaultWidth As Integer = 155
     Private Const RightPanelDefaultWidth As Integer = 130
-    ''' <summary>
-    ''' Private Const, so it is fixed at compile time and visible only inside this class.
-    ''' </summary>
     Private Const lblHelpHeaderText As String = "Click on a track to see information about it here."
     Private tmrFFFRMode As MainForm.tmrFFFRModeStruct
-    ''' <summary>
-    ''' A Double that starts at 0.
-    ''' </summary>
     Private tmrFFFRCount As Double
     Private WinampVer As String
     Private WinampState As String
     Private WinampSongName As String
-    ''' <summary>
-    ''' Holds 0 until assigned. Dividing by it before then gives Infinity or NaN with /, and throws
-    ''' DivideByZeroException with \.
-    ''' </summary>
     Private TrackLenght As Integer
-    ''' <summary>
-    ''' Starts at 0 rather than -1, so before anything assigns it, it already points at the first
-    ''' row. It is Public, so code outside this class can change it.
-    ''' </summary>
     Public LvAlbumsSelectedIndex As Integer
     Private NotifyIconTxt As String
     Private NotifyIconMouseLocation As System.Drawing.Point
-    ''' <summary>
-    ''' Holds Nothing until assigned, as does the ID3v2 field below, so each use needs a Nothing
-    ''' check.
-    ''' </summary>
     Private idsID3v1 As IdSharp.Tagging.ID3v1.IID3v1
     Private idsID3v2 As IdSharp.Tagging.ID3v2.IID3v2
-    ''' <summary>
-    ''' False until set.
-    ''' </summary>
     Private FormWinStateRestoring As Boolean
-    ''' <summary>
-    ''' Public and starts at 0, so other classes can read and overwrite the stored count.
-    ''' </summary>
     Public OldFilesItemsCount As Integer
     Private OldGroupsCount As Integer
-    ''' <summary>
-    ''' Starts as Nothing, not an empty string. The VB = operator treats the two as equal, but
-    ''' String.Equals and .Length do not.
-    ''' </summary>
     Private OldPlstName As String
-    ''' <summary>
-    ''' Starts as Nothing, with the same comparison rule as the field above.
-    ''' </summary>
     Private OldLastOpenPlst As String
     Private OldColorsCount As Integer
-    ''' <summary>
-    ''' Public and False at start.
-    ''' </summary>
     Public ListSaved As Boolean
-    ''' <summary>
-    ''' Public and False at start; any class in the program can raise or clear it.
-    ''' </summary>
     Public DoingDragDropByDPC As Boolean
     Private pbAccToolTip As System.Windows.Forms.ToolTip
-    ''' <summary>
-    ''' IntPtr.Zero until assigned, as are the handle fields below it; a zero handle refers to no
-    ''' window.
-    ''' </summary>
     Private handleFiles As IntPtr
     Private handlePbVolume As IntPtr
     Private handleTreeView1 As IntPtr
     Private handleLvPlstRestrictions As IntPtr
     Private handleLvGroups As IntPtr
     Private handleLvAlbums As IntPtr
-    ''' <summary>
-    ''' Graphics implements IDisposable and holds GDI+ resources for as long as it is kept in this
-    ''' field.
-    ''' </summary>
     Private PositionTrackerGraphics As System.Drawing.Graphics
-    ''' <summary>
-    ''' Every image field holds Nothing until it is loaded. Image implements IDisposable, so
-    ''' replacing one leaves the previous instance to be disposed.
-    ''' </summary>
     Private ImgPaused As System.Drawing.Image
     Private ImgPlaying As System.Drawing.Image
     Public imgTssbLyrics_active As System.Drawing.Image
     Public imgTssbLyrics_inactive As System.Drawing.Image
-    ''' <summary>
-    ''' Also a Graphics object, with the same disposal rule as PositionTrackerGraphics.
-    ''' </summary>
     Private BalanceGraphics As System.Drawing.Graphics
     ''' <summary>
     ''' Most button images come in sets of three fields: plain, Highlight and Pressed.
@@ -268,10 +213,6 @@ Partial Public Class MainForm
     Public imgACCOnHighlight As System.Drawing.Image
     Public imgACCOnPressed As System.Drawing.Image
     Public imgPositionLong As System.Drawing.Image
-    ''' <summary>
-    ''' From here down the images are Private, unlike the Public ones above, so only MainForm code
-    ''' can read or replace them.
-    ''' </summary>
     Private imgNextTrack As System.Drawing.Image
     Private imgNextTrackHighlight As System.Drawing.Image
     Private imgNextTrackPressed As System.Drawing.Image
