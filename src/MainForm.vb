@@ -896,7 +896,7 @@ Partial Public Class MainForm
                 TagName = "ID3v1"
             End If
         Catch ex As Exception
-            ' Not a file TagLib reads, or gone from disk: the list's values stay.
+            ' Not a file IdSharp reads, or gone from disk: the list's values stay.
         End Try
         lblTitle.Text = Tags(0)
         lblArtist.Text = Tags(1)
