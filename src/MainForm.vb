@@ -65,7 +65,7 @@ Partial Public Class MainForm
     Private WinampVer As String
     Private WinampState As String
     Private WinampSongName As String
-    Private TrackLenght As Integer
+    Private TrackLength As Integer
     Public LvAlbumsSelectedIndex As Integer
     Private NotifyIconTxt As String
     Private NotifyIconMouseLocation As System.Drawing.Point
@@ -2733,15 +2733,15 @@ Partial Public Class MainForm
     ''' rate, and the volume and balance unless the user is dragging them.
     ''' </summary>
     Private Sub InfoUpdater_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles InfoUpdater.Tick
-        TrackLenght = Math.Max(0, WinAMP_GetLength())
+        TrackLength = Math.Max(0, WinAMP_GetLength())
         If Not Scrolling Then TrackPos = Math.Max(0, WinAMP_GetPosition())
         lblTime.Text = HHMMSS(TrackPos \ 1000)
-        lblTotal.Text = HHMMSS(TrackLenght)
-        lblRemaining.Text = "-" & HHMMSS(TrackLenght - TrackPos \ 1000)
+        lblTotal.Text = HHMMSS(TrackLength)
+        lblRemaining.Text = "-" & HHMMSS(TrackLength - TrackPos \ 1000)
         lblTrackPos.Text = If(IsWinampActive, (WinAMP_GetListPos() + 1) & "/" & WinAMP_GetListLength(), "n/p")
         lblKBPS.Text = CStr(WinAMP_GetBitrate())
         lblKHZ.Text = CStr(WinAMP_GetSampleRate())
-        If Not Scrolling Then DrawPositionTracker(If(TrackLenght > 0, TrackPos / (TrackLenght * 1000), 0))
+        If Not Scrolling Then DrawPositionTracker(If(TrackLength > 0, TrackPos / (TrackLength * 1000), 0))
         If IsWinampActive And Not VolumeScrolling Then ShowVolume(WinAMP_GetVolume())
         If IsWinampActive And Not BalanceScrolling Then ShowBalance(WinAMP_GetPanning())
     End Sub
@@ -3023,15 +3023,15 @@ Partial Public Class MainForm
     ''' jumps there when the button is released.
     ''' </summary>
     Private Sub pbPosition_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles pbPosition.MouseDown
-        TrackLenght = WinAMP_GetLength()
-        Scrolling = TrackLenght > 0
+        TrackLength = WinAMP_GetLength()
+        Scrolling = TrackLength > 0
         pbPosition_MouseMove(sender, e)
     End Sub
 
     Private Sub pbPosition_MouseMove(ByVal sender As Object, ByVal e As MouseEventArgs) Handles pbPosition.MouseMove
         If Not Scrolling Then Exit Sub
         Dim Fraction As Double = Math.Max(0, Math.Min(1, e.X / pbPosition.Width))
-        TrackPos = CInt(Fraction * TrackLenght * 1000)
+        TrackPos = CInt(Fraction * TrackLength * 1000)
         lblTime.Text = HHMMSS(TrackPos \ 1000)
         DrawPositionTracker(Fraction)
     End Sub
