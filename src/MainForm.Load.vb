@@ -49,13 +49,13 @@ Partial Public Class MainForm
         conf_bShowIcons = True
         conf_iIconsSize = 24
 
-        conf_iColumn0Width = 77
-        conf_iColumn1Width = 171
-        conf_iColumn2Width = 121
-        conf_iColumn3Width = 83
-        conf_iColumn4Width = 57
-        conf_iColumn5Width = 49
-        conf_iColumn6Width = 29
+        conf_iColumn0Width = DefColumn0Width
+        conf_iColumn1Width = DefColumn1Width
+        conf_iColumn2Width = DefColumn2Width
+        conf_iColumn3Width = DefColumn3Width
+        conf_iColumn4Width = DefColumn4Width
+        conf_iColumn5Width = DefColumn5Width
+        conf_iColumn6Width = DefColumn6Width
 
         'Storing actual DisplayIndex values in sCFG variables - in case user doesn't alter columns order, nothing will change.
         conf_iColumn0DI = Files.Columns(0).DisplayIndex
