@@ -622,7 +622,7 @@ Partial Public Class MainForm
 
         pbDelete.Image = imgDelete
         pbSearchIcon.Image = imgZoom
-        pbSearchIcon.BringToFront() ' it lies inside the search box, which under Mono took its clicks
+        pbSearchIcon.BringToFront() ' it lies inside the search box, which under Mono would otherwise take its clicks
 
         tsmiPlstRestrCheckAlbums.Image = imgCheck
         tsmiPlstRestrCheckArtists.Image = imgCheck

@@ -908,7 +908,7 @@ Partial Public Class PlaylistForm
         lblPos.Anchor = AnchorStyles.Bottom Or AnchorStyles.Right
         pnlToolsBackCenter.Anchor = AnchorStyles.Top ' stays centred
         For Each Corner As PictureBox In {pbLeftTop, pbRightTop, pbLeftBottom, pbRightBottom}
-            Corner.BringToFront() ' under Mono the edges and panels they overlap took their clicks
+            Corner.BringToFront() ' under Mono the edges and panels they overlap would otherwise take their clicks
         Next
         StartPosition = FormStartPosition.Manual
         Bounds = New Rectangle(conf_iPlstWndPosX, conf_iPlstWndPosY, conf_iPlstWndWidth, conf_iPlstWndHeight)
