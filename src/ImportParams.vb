@@ -136,7 +136,7 @@ Public Class ImportParams
 
             SetWindowTheme(lvSelectedGroups.Handle, "explorer", Nothing)
 
-            SendMessage(CInt(lvSelectedGroups.Handle), 4150, 65536, 65536)
+            SendMessage(CInt(lvSelectedGroups.Handle), LVM_SETEXTENDEDLISTVIEWSTYLE, LVS_EX_DOUBLEBUFFER, LVS_EX_DOUBLEBUFFER)
 
         End If
 
