@@ -12,7 +12,7 @@ Public Class InstalledApps
     ''' </summary>
     Sub UpdateIcons()
         Dim ico As Icon
-        Dim I As Integer, x As Integer = 1
+        Dim I As Integer
         Dim sIcPath, sFilename As String
         ImageList.Images.Clear()
         ' Items are sorted, so their order can differ from scDefaultApps; each path is found by
@@ -34,11 +34,10 @@ Public Class InstalledApps
         sSelectedAppPath = ""
         scDefaultApps = GetDefaultApps()
         lvApplications.Clear()
-        Dim i As Integer, namt As String
+        Dim i As Integer
         ' Step 2 visits only the names at even indices.
         For i = 0 To scDefaultApps.Count - 1 Step 2
-            namt = scDefaultApps(i)
-            lvApplications.Items.Add(namt)
+            lvApplications.Items.Add(scDefaultApps(i))
         Next
         tbInfo.Clear()
         tbInfo.AppendText("Select application, which will open files:" & ControlChars.NewLine)
@@ -71,8 +70,7 @@ Public Class InstalledApps
         Else
             Dim s As String = lvApplications.SelectedItems.Item(0).Text
             Dim i As Integer = scDefaultApps.IndexOf(s) + 1
-            Dim fullPath As String = scDefaultApps(i)
-            sSelectedAppPath = fullPath
+            sSelectedAppPath = scDefaultApps(i)
         End If
         Call UpdateIcons()
         Me.Close()
