@@ -7,9 +7,6 @@ Public Class InstalledApps
     ''' </summary>
     Public Shared scDefaultApps As New List(Of String)
     Public Shared sSelectedAppPath As String
-    ''' <summary>
-    ''' Update icons for installed apps
-    ''' </summary>
     Sub UpdateIcons()
         Dim ico As Icon
         Dim I As Integer
