@@ -64,7 +64,7 @@ Public Class NotificationForm
         ' A call during the wait restarts it with the new duration and skips the fade; otherwise
         ' the pop-up fades in and then waits that long.
         WaitTimer.Interval = DurationTimeMs
-        If WaitTimer.Enabled = True Then
+        If WaitTimer.Enabled Then
             WaitTimer.Enabled = False
             WaitTimer.Enabled = True
         Else
