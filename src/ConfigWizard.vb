@@ -17,8 +17,6 @@ Public Class ConfigWizard
         pbIcon.Image = myBmp.GetThumbnailImage(pbIcon.Width, pbIcon.Height, Nothing, Nothing)
         myBmp.Dispose()
 
-        Me.Icon = New Icon(Application.StartupPath & "\Graphics\icon0.ico")
-
     End Sub
 
     Private Sub ConfigWizard_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
