@@ -111,7 +111,7 @@ Public Class BrowseTests
                      ({"nodeYears", "1965", "2"}), ({"nodeExt", "txt", "5"}), ({"nodeGroups", ImportedFilesDefaultGrp, "1,2,3,4,5"}),
                      ({"nodeColors", "Default", "1,2,3,4,5"})}
                  For Each c As String() In Cases
-                     Pick(Form, c(0), If(c(1) Is Nothing, Nothing, c(1)))
+                     Pick(Form, c(0), c(1))
                      Assert.Equal(c(2), Listed(Form))
                  Next
                  Form.TreeView1.SelectedNode = Form.TreeView1.Nodes("nodeRatings").Nodes("node5Stars")
