@@ -3266,13 +3266,13 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub tsmiShowFolder_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiShowFolder.Click
-        For Each Folder As String In SelectedExistingPaths().ConvertAll(AddressOf ExtractFileFullPath).Distinct()
+        For Each Folder As String In SelectedExistingPaths().ConvertAll(AddressOf ExtractFolderPath).Distinct()
             ShellOpen(Folder)
         Next
     End Sub
 
     Private Sub tsmiTrayShowCurrInExplorer_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiTrayShowCurrInExplorer.Click
-        If IO.File.Exists(CurrentTrackPath()) Then ShellOpen(ExtractFileFullPath(LastPlayedSongPath))
+        If IO.File.Exists(CurrentTrackPath()) Then ShellOpen(ExtractFolderPath(LastPlayedSongPath))
     End Sub
 
     Private Sub tsmiTrayShowCurrTrack_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiTrayShowCurrTrack.Click

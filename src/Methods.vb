@@ -2,7 +2,7 @@ Imports System.Runtime.InteropServices
 
 Friend Module Methods
     Public Const MainConfigFile As String = "main.cfg"
-    Public Const CfgFileName As String = "applications.cfg"
+    Public Const ApplicationsFile As String = "applications.cfg"
     Public Const LyricsFile As String = "lyrics.cfg"
     Public Const PlaylistBackupFile As String = "plst.m3u"
     Public Const sProgIconPath As String = "icon0.ico"
@@ -347,8 +347,8 @@ Friend Module Methods
         GetDefaultApps = New List(Of String)
         Try
             Dim line As String
-            If IO.File.Exists(ConfigDir & CfgFileName) Then
-                Dim SR As IO.StreamReader = My.Computer.FileSystem.OpenTextFileReader(ConfigDir & CfgFileName)
+            If IO.File.Exists(ConfigDir & ApplicationsFile) Then
+                Dim SR As IO.StreamReader = My.Computer.FileSystem.OpenTextFileReader(ConfigDir & ApplicationsFile)
                 While Not SR.EndOfStream
                     line = SR.ReadLine
                     GetDefaultApps.Add(line)
@@ -989,7 +989,7 @@ Friend Module Methods
     ''' <summary>
     ''' Path must contain a backslash; "C:\a\song.mp3" gives "C:\a".
     ''' </summary>
-    Public Function ExtractFileFullPath(ByVal Path As String) As String
+    Public Function ExtractFolderPath(ByVal Path As String) As String
         Return Path.Remove(Path.LastIndexOf(IO.Path.DirectorySeparatorChar), Path.Length - Path.LastIndexOf(IO.Path.DirectorySeparatorChar))
     End Function
     ''' <summary>

@@ -58,13 +58,13 @@ Public Class OpenTracksTests
                  File.WriteAllBytes(Picture, {0})
                  Dim Form As MainForm = WithSelectedTracks(Track, Picture)
                  Dim App As String = Recorder(Path.Combine(NewTempFolder(), "player"))
-                 File.WriteAllLines(ConfigDir & CfgFileName, {"player", App})
+                 File.WriteAllLines(ConfigDir & ApplicationsFile, {"player", App})
                  InstalledApps.sSelectedAppPath = App
                  Form.tsmiOpen.PerformClick()
                  Assert.Equal({Track}, Recorded(Path.GetDirectoryName(App)))
                  Assert.Equal({Picture}, Recorded(OpenerFolder))
 
-                 File.Delete(ConfigDir & CfgFileName)
+                 File.Delete(ConfigDir & ApplicationsFile)
                  Form.Files.Items(1).Selected = False
                  File.Delete(Path.Combine(OpenerFolder, "opened"))
                  Form.tsmiOpenMenuOpen.PerformClick()
@@ -72,7 +72,7 @@ Public Class OpenTracksTests
                  ' Chosen in the window: an application deleted there and added again under the same file
                  ' name from another folder runs from that folder, and is saved so.
                  Dim Other As String = Recorder(Path.Combine(NewTempFolder(), "player"))
-                 File.WriteAllLines(ConfigDir & CfgFileName, {"player", App})
+                 File.WriteAllLines(ConfigDir & ApplicationsFile, {"player", App})
                  Dim Apps As InstalledApps = DynamicPlaylistCreator.My.MyProject.Forms.InstalledApps
                  Apps.Show()
                  Apps.lvApplications.Items(0).Selected = True
@@ -95,7 +95,7 @@ Public Class OpenTracksTests
                  Raise(Apps.btnOK, "OnClick")
                  Form.tsmiOpen.PerformClick()
                  Assert.Equal({Track}, Recorded(Path.GetDirectoryName(Other)))
-                 Assert.Equal({"player", Other}, File.ReadAllLines(ConfigDir & CfgFileName))
+                 Assert.Equal({"player", Other}, File.ReadAllLines(ConfigDir & ApplicationsFile))
                  InstalledApps.sSelectedAppPath = ""
                  ClearEverything()
              End Sub)

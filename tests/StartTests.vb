@@ -14,7 +14,7 @@ Public Class StartTests
     <Fact>
     Public Sub PathFunctionsCutAtSlashes()
         Assert.Equal("song.mp3", ExtractFileName("/music/rock/song.mp3"))
-        Assert.Equal("/music/rock", ExtractFileFullPath("/music/rock/song.mp3"))
+        Assert.Equal("/music/rock", ExtractFolderPath("/music/rock/song.mp3"))
         Assert.Equal("/music/rock", ExtractPathWOutFileName("/music/rock/song.mp3"))
         Assert.Equal("rock", ExtractFolderName("/music/rock/song.mp3"))
         MonitoredFolders.Clear()
