@@ -7,7 +7,6 @@ Namespace IdSharp.Tagging.ID3v1
         Property Album As String
         Property GenreIndex As Integer
         Property Year As String
-        Sub Save(path As String)
     End Interface
 
     Public Class ID3v1Helper
@@ -57,22 +56,6 @@ Namespace IdSharp.Tagging.ID3v1
         Public Property Album As String Implements IID3v1.Album
         Public Property GenreIndex As Integer = 255 Implements IID3v1.GenreIndex
         Public Property Year As String = "" Implements IID3v1.Year
-
-        Public Sub Save(path As String) Implements IID3v1.Save
-            Using f = TagLib.File.Create(path, TagLib.ReadStyle.None)
-                ' TagLib gives an MP3 both ID3 tags on opening, filled from the one on disk, and would
-                ' write both: drop those not on disk, except this one.
-                f.RemoveTags(TagLib.TagTypes.AllTags And Not (f.TagTypesOnDisk Or TagLib.TagTypes.Id3v1))
-                Dim t As TagLib.Tag = f.GetTag(TagLib.TagTypes.Id3v1, True)
-                t.Title = Title
-                t.Performers = If(String.IsNullOrEmpty(Artist), New String() {}, New String() {Artist})
-                t.Album = Album
-                Dim genre = GenreHelper.GenreByIndex(GenreIndex)
-                t.Genres = If(genre Is Nothing, New String() {}, New String() {genre})
-                t.Year = CUInt(Val(Year))
-                f.Save()
-            End Using
-        End Sub
 
     End Class
 

@@ -57,15 +57,12 @@ static void command(struct wa *w, int id)
 {
     if (!w->count) return;
     switch (id) {
-    case 40044: if (w->index > 0) w->index--; w->position = 0; break;  /* previous */
     case 40045: if (w->status == WA_STOPPED) w->position = 0; w->status = WA_PLAYING; break; /* play */
     case 40046: /* pause / resume */
         if (w->status != WA_STOPPED) w->status = w->status == WA_PLAYING ? WA_PAUSED : WA_PLAYING;
         break;
     case 40047: w->status = WA_STOPPED; w->position = 0; break;  /* stop */
     case 40048: if (w->index < w->count - 1) { w->index++; w->position = 0; } break; /* next */
-    case 40144: w->position = w->position > 5000 ? w->position - 5000 : 0; break; /* back 5 s */
-    case 40148: if (w->status != WA_STOPPED) w->position += 5000; break; /* forward 5 s */
     }
 }
 
